@@ -1,0 +1,50 @@
+Partial Class f77CACadastroDetalhe
+    Inherits VBLibrary.VB6Form
+
+    Public WithEvents CRTBAR1 As CRToolBar80.CRTBAR
+    Public WithEvents stBar As VBLibrary.VB6StatusBar
+    Public WithEvents Picture1 As VBLibrary.VB6PictureBox
+    Public WithEvents Label2 As VBLibrary.VB6Label
+    Public WithEvents Label1 As VBLibrary.VB6Label
+    Public WithEvents grCot As VBLibrary.VB6MSFlexGrid
+    Public WithEvents stBar_Control As System.Windows.Forms.StatusStrip
+    Public WithEvents stBar_Panel1 As System.Windows.Forms.ToolStripStatusLabel
+    Public WithEvents stBar_Panel2 As System.Windows.Forms.ToolStripStatusLabel
+    Public WithEvents frEdicao As VBLibrary.VB6Frame
+    Public WithEvents cmdPlstPr_003 As VBLibrary.VB6CommandButton
+    Public WithEvents txCodCAGED As VBLibrary.VB6TextBox
+    Public WithEvents cmdPlstPr_002 As VBLibrary.VB6CommandButton
+    Public WithEvents txCodRsRAIS As VBLibrary.VB6TextBox
+    Public WithEvents cmdPlstPr_001 As VBLibrary.VB6CommandButton
+    Public WithEvents txCodFGTS As VBLibrary.VB6TextBox
+    Public WithEvents txCodRAIS As VBLibrary.VB6TextBox
+    Public WithEvents txDenom As VBLibrary.VB6TextBox
+    Public WithEvents txCodCaract As VBLibrary.VB6TextBox
+    Public WithEvents txCodNivel As VBLibrary.VB6TextBox
+    Public WithEvents cmdPlstPr_000 As VBLibrary.VB6CommandButton
+    Public WithEvents PL1_Placeholder As VBLibrary.VB6Placeholder
+    Public WithEvents frAltSalarial As VBLibrary.VB6Frame
+    Public WithEvents frTpLocAcid As VBLibrary.VB6Frame
+    Public WithEvents Label8 As VBLibrary.VB6Label
+    Public WithEvents frCargosCipa As VBLibrary.VB6Frame
+    Public WithEvents Label3 As VBLibrary.VB6Label
+    Public WithEvents frIdentEquip As VBLibrary.VB6Frame
+    Public WithEvents Label4 As VBLibrary.VB6Label
+    Public WithEvents lblCodCAGED As VBLibrary.VB6Label
+    Public WithEvents lblCAGED As VBLibrary.VB6Label
+    Public WithEvents lblCodRsRAIS As VBLibrary.VB6Label
+    Public WithEvents lblRsRAIS As VBLibrary.VB6Label
+    Public WithEvents lblCodFGTS As VBLibrary.VB6Label
+    Public WithEvents lblFGTS As VBLibrary.VB6Label
+    Public WithEvents Label6 As VBLibrary.VB6Label
+    Public WithEvents Label7 As VBLibrary.VB6Label
+    Public WithEvents lblNivel As VBLibrary.VB6Label
+    Public WithEvents lbCodRais As VBLibrary.VB6Label
+    Public WithEvents lblCodNvl As VBLibrary.VB6Label
+    Public WithEvents PL1 As CRPLst80.PL
+    Public WithEvents Label5 As VBLibrary.VB6Label
+    Public WithEvents frTpContrESocial As VBLibrary.VB6Frame
+    Public WithEvents Label9 As VBLibrary.VB6Label
+    Public WithEvents txDescricao As VBLibrary.VB6TextBox
+    Public WithEvents lblDescricao As VBLibrary.VB6Label
+End Class
