@@ -1,0 +1,57 @@
+-- CadGer: the tables that its jobs use (PostgreSQL).
+
+-- Companies (company picker, Cadastros > Empresas).
+CREATE TABLE EMPRESA (
+    empCodEmpresa   VARCHAR(10) PRIMARY KEY,
+    empRazaoSocial  VARCHAR(100),
+    empReserva      VARCHAR(100),
+    empChave        VARCHAR(100)
+);
+
+-- The suite's modules.
+CREATE TABLE SIS_MODULO (
+    NroModulo  INTEGER PRIMARY KEY,
+    Nome       VARCHAR(60)
+);
+INSERT INTO SIS_MODULO (NroModulo, Nome) VALUES (1, 'Cadastros Gerais');
+
+-- Options of each module (module-options manager).
+CREATE TABLE OPCAO_MODULO (
+    NroModulo  INTEGER,
+    NroOpcao   INTEGER,
+    Valor      VARCHAR(255),
+    PRIMARY KEY (NroModulo, NroOpcao)
+);
+
+-- Privileges of each user on the resources of a module (security manager).
+CREATE TABLE SEG_RECURSO (
+    CodUsuario  VARCHAR(30),
+    NroModulo   INTEGER,
+    ItemID      VARCHAR(20),
+    Privilegio  VARCHAR(40),
+    PRIMARY KEY (CodUsuario, NroModulo, ItemID)
+);
+
+-- Audit trail.
+CREATE TABLE AUDITORIA (
+    DataHora    TIMESTAMP,
+    CodUsuario  VARCHAR(30),
+    CodEmpresa  VARCHAR(10),
+    NroModulo   INTEGER,
+    Texto       VARCHAR(255)
+);
+
+-- Help topics of each screen.
+CREATE TABLE TBLINTERNET (
+    CODTELA           INTEGER PRIMARY KEY,
+    codhelpcontextid  INTEGER,
+    arquivo           VARCHAR(255)
+);
+
+-- Versions of the programs.
+CREATE TABLE SIS_VERSAO_PROGRAMA (
+    vpgNomePrograma  VARCHAR(8) PRIMARY KEY,
+    vpgVersao        VARCHAR(20),
+    vpgTamanho       INTEGER,
+    vpgDataHora      VARCHAR(20)
+);

@@ -1,0 +1,194 @@
+Option Explicit On
+
+''' <summary>
+''' The session of the module: the settings, the connection, the user, the licence, the global
+''' objects and the company chosen.
+''' </summary>
+Module CR77LibLogin
+
+	Public Enum eBancos As Short
+		Access = 1
+		SQLServer = 2
+		Oracle = 3
+		POSTGRES = 4
+		Hana = 5
+	End Enum
+
+	Public Class TD_ConexLogin
+		Public FonteDados As String = ""
+		Public NroEstacao As String = ""
+		Public UserID As String = ""
+		Public UsrNivel As String = ""
+	End Class
+
+	Public Class TD_HSIS
+		Public BDConexao As ADODB.Connection
+		Public BDClasse As Short
+		Public BDMetodo As Short
+		Public CodEmpresa As String = ""
+		Public NomeEmpresa As String = ""
+		Public CustomID As String = ""
+		Public MostraTituloTBar As Boolean
+		Public NroModulo As Short
+		Public NroChaveModKey As Integer
+		Public NroEstacao As String = ""
+		Public NomeEstacao As String = ""
+		Public UsrNome As String = ""
+		Public UsrNivel As Short
+		Public UsrNomeNivel As String = ""
+		Public UsrPrivilegioNivel As String = ""
+		Public DiretorioRoot As String = ""
+		Public DiretorioTemp As String = ""
+		Public Drive As String = ""
+		Public GeraTrilha As Boolean
+		Public IndCandidato As Boolean
+		Public TipoPessoaPadrao As String = ""
+		Public VERSAO As String = ""
+	End Class
+
+	Public HSIS As New TD_HSIS
+	Public HConexLoginAtivo As New TD_ConexLogin
+
+	Public gsCommand As String = ""
+	Public gVersaoLicenca As String = ""
+	''' <summary>Minutes of inactivity after which the module locks; 0, never.</summary>
+	Public I_TempoMaxInatividade As Integer
+
+	Public oLogin As CRLgnMgr80.CRGerenciadorLogin
+	Public oRegistry As CRRegMgr80.CRGerenciadorRegistro
+	Public CR_oLicencaUso As CRLicMgr80.CRLicencaUso
+
+	Private msConexao As String = ""
+
+	''' <summary>
+	''' Reads the settings: the data source (the command line's, else the settings' FonteDados),
+	''' its connection, the user and the folders.
+	''' </summary>
+	Public Function CR_f77BuscaConfiguracao() As Boolean
+		Dim lSettings As System.Collections.Specialized.NameValueCollection = System.Configuration.ConfigurationManager.AppSettings
+
+		If HConexLoginAtivo.FonteDados = "" Then HConexLoginAtivo.FonteDados = lSettings("FonteDados") & ""
+		If HConexLoginAtivo.UserID = "" Then HConexLoginAtivo.UserID = lSettings("Usuario") & ""
+		If HConexLoginAtivo.UsrNivel = "" Then HConexLoginAtivo.UsrNivel = "0" & lSettings("NivelUsuario")
+
+		Dim lCnx As System.Configuration.ConnectionStringSettings = System.Configuration.ConfigurationManager.ConnectionStrings(HConexLoginAtivo.FonteDados)
+		If lCnx Is Nothing Then
+			MsgBox("Fonte de dados não configurada: " & HConexLoginAtivo.FonteDados, MsgBoxStyle.Critical, "Configuração")
+			Return False
+		End If
+		msConexao = lCnx.ConnectionString
+
+		With HSIS
+			.NroEstacao = HConexLoginAtivo.NroEstacao
+			.NomeEstacao = Environment.MachineName
+			.UsrNome = HConexLoginAtivo.UserID
+			.UsrNivel = CShort(Val(HConexLoginAtivo.UsrNivel))
+			.CustomID = lSettings("CustomID") & ""
+			.MostraTituloTBar = (lSettings("MostraTituloTBar") & "") = "1"
+			.GeraTrilha = (lSettings("GeraTrilha") & "") = "1"
+			.DiretorioRoot = System.AppDomain.CurrentDomain.BaseDirectory
+			.DiretorioTemp = System.IO.Path.GetTempPath()
+			.Drive = System.IO.Path.GetPathRoot(.DiretorioRoot)
+		End With
+		I_TempoMaxInatividade = CInt(Val(lSettings("TempoMaxInatividade") & ""))
+		Return True
+	End Function
+
+	''' <summary>Opens HSIS.BDConexao on the configured data source and sets the engine's class.</summary>
+	Public Function CR_f77AbreConexao(ByVal pModo As Short, ByVal pReconecta As Boolean, ByVal pTipo As Short, ByVal pExibe As Boolean, ByVal pUsuario As String, ByVal pSenha As String) As Boolean
+		Try
+			HSIS.BDConexao = New ADODB.Connection
+			HSIS.BDConexao.Open(msConexao)
+			Dim lNome As String = UCase(CStr(HSIS.BDConexao.Properties("DBMS Name").Value))
+			If lNome.Contains("POSTGRES") Then
+				HSIS.BDClasse = eBancos.POSTGRES
+				HSIS.BDConexao.Execute("Set DateStyle='European'")
+			ElseIf lNome.Contains("ORACLE") Then
+				HSIS.BDClasse = eBancos.Oracle
+			ElseIf lNome.Contains("SQL SERVER") Then
+				HSIS.BDClasse = eBancos.SQLServer
+			Else
+				HSIS.BDClasse = eBancos.Access
+			End If
+			Return True
+		Catch ex As Exception
+			MsgBox("Falha ao conectar ao banco de dados: " & ex.Message, MsgBoxStyle.Critical, "Conexão")
+			Return False
+		End Try
+	End Function
+
+	''' <summary>Signs the user in through the sign-in service.</summary>
+	Public Function CR_f77Login(ByVal pTrocaSenha As Boolean, ByVal pInterno As Boolean, ByVal pUsuario As String) As Boolean
+		oLogin = New CRLgnMgr80.CRGerenciadorLogin
+		Dim lPerfil As CRLgnMgr80.CRPerfil = oLogin.CR_Login(HSIS.UsrNome, HSIS.UsrNivel)
+		If lPerfil Is Nothing OrElse lPerfil.CR_UserID = "" Then
+			MsgBox("Usuário não informado.", MsgBoxStyle.Critical, "Login")
+			Return False
+		End If
+		HSIS.UsrNivel = lPerfil.CR_UserNivel
+		HSIS.UsrPrivilegioNivel = lPerfil.CR_UserPrivilegioNivel
+		Return True
+	End Function
+
+	''' <summary>Asks the licence service for the module's licence; a refusal is shown.</summary>
+	Public Function CR_f77VerificaLicenca(ByVal pNroModulo As Long, ByVal pChave As Long) As Boolean
+		CR_oLicencaUso = New CRLicMgr80.CRLicencaUso
+		If CR_oLicencaUso.CR_VerificaLicenca(HSIS.NroModulo, HSIS.NroChaveModKey) Then
+			gVersaoLicenca = CR_oLicencaUso.CR_Licenca
+			Return True
+		End If
+		MsgBox(CR_oLicencaUso.CR_MsgErro, MsgBoxStyle.Critical, "Licença")
+		Return False
+	End Function
+
+	''' <summary>Creates the module's global objects and joins them to the connection.</summary>
+	Public Function CR_f77BootUp() As Boolean
+		CR77Lib.oErr = New CR_ERRO80.crError
+		CR77Lib.oSQL = New CRSql80.CRSql
+		CR77Lib.oLib = New CRLib80.CRBiblioteca
+		CR77Lib.oModObj = New CRLib80.CRModObj With {.CR_BDConexao = HSIS.BDConexao, .CR_BDClasse = HSIS.BDClasse}
+		CR77Lib.oFAD = New CRLib80.CRFAD With {.CR_BDConexao = HSIS.BDConexao}
+		CR77Lib.oSegMgr = New CRSegMgr80.CRGerenciadorSeguranca With {.CR_Conexao = HSIS.BDConexao}
+		CR77Lib.oAudit = New CRAudit80.CRAuditoria With {.CR_aConexao = HSIS.BDConexao, .CR_aNroModulo = HSIS.NroModulo,
+			.CR_aUserID = HSIS.UsrNome, .CR_aAtiva = HSIS.GeraTrilha}
+		CR77Lib.CR_oRegConexao = New CRCnxMgr80.CRRegConexao With {.FonteDados = HConexLoginAtivo.FonteDados, .UserID = HSIS.UsrNome}
+		oRegistry = New CRRegMgr80.CRGerenciadorRegistro
+		If oLogin Is Nothing Then oLogin = New CRLgnMgr80.CRGerenciadorLogin
+		Return True
+	End Function
+
+	''' <summary>Starts the module's session: the user and station are recorded in the audit trail.</summary>
+	Public Function CR_f77Inicializa(ByVal pPrevInstance As Short, ByVal pCommand As String, ByVal pNroModulo As Short) As Boolean
+		CR77Lib.oAudit.CR_Registra("Início da sessão " & pCommand)
+		Return True
+	End Function
+
+	''' <summary>0: the module is up to date.</summary>
+	Public Function CR_f77VerificaAtualizacao() As Short
+		Return 0
+	End Function
+
+	''' <summary>Lists the companies of the register in the picker and shows it.</summary>
+	Public Function CR_f76CarregaEmpresasUsuario() As Boolean
+		Dim oEmp As New CREmpMgr80.CRGerenciadorEmpresas
+		With CR77LibView.FMDI
+			.cbEmpresa.Clear()
+			oEmp.CR_BDConexao = HSIS.BDConexao
+			oEmp.CR_BuscaEmpresas()
+			Do While oEmp.CR_Retorno = 0
+				.cbEmpresa.AddItem(oEmp.CR_CodEmpresa & " - " & oEmp.CR_RazaoSocial)
+				oEmp.CR_LeProximo()
+			Loop
+			.picSelEmp.Visible = True
+		End With
+		Return True
+	End Function
+
+	''' <summary>Starts the work on the company in HSIS.CodEmpresa.</summary>
+	Public Function CR_f77IniciaEmpresa() As Boolean
+		If HSIS.CodEmpresa = "" Then Return False
+		CR77Lib.oAudit.CR_aCodEmpresa = HSIS.CodEmpresa
+		Return True
+	End Function
+
+End Module

@@ -1,0 +1,410 @@
+' Stand-in for VBLibrary's VB6 controls (part of the VB6 migration runtime stand-in):
+' WinForms controls with the VB6 members and events that CadGer's forms use.
+Imports System.Windows.Forms
+Imports System.ComponentModel
+
+Namespace VBLibrary
+
+    Public Class VB6Menu
+        Inherits ToolStripMenuItem
+
+        Public Property Caption As String
+            Get
+                Return Text
+            End Get
+            Set(value As String)
+                Text = value
+            End Set
+        End Property
+
+        ''' <summary>VB6 Visible: the item's own setting, whether or not its menu is open.</summary>
+        Public Shadows Property Visible As Boolean
+            Get
+                Return Available
+            End Get
+            Set(value As Boolean)
+                Available = value
+            End Set
+        End Property
+    End Class
+
+    Public Class VB6MainMenu
+        Inherits MenuStrip
+    End Class
+
+    ''' <summary>A VB6 toolbar button over a ToolStrip item; its Key is read from the item's Tag ("Key" CR key LF).</summary>
+    Public Class VB6Button
+        Private ReadOnly mItem As ToolStripItem
+
+        Public Sub New(ByVal pItem As ToolStripItem)
+            mItem = pItem
+        End Sub
+
+        Public ReadOnly Property Item As ToolStripItem
+            Get
+                Return mItem
+            End Get
+        End Property
+
+        Public ReadOnly Property Key As String
+            Get
+                Return TagValue(mItem.Tag, "Key")
+            End Get
+        End Property
+
+        Public Property Enabled As Boolean
+            Get
+                Return mItem.Enabled
+            End Get
+            Set(value As Boolean)
+                mItem.Enabled = value
+            End Set
+        End Property
+
+        Public Property Visible As Boolean
+            Get
+                Return mItem.Available
+            End Get
+            Set(value As Boolean)
+                mItem.Available = value
+            End Set
+        End Property
+
+        Public Property Caption As String
+            Get
+                Return mItem.Text
+            End Get
+            Set(value As String)
+                mItem.Text = value
+            End Set
+        End Property
+
+        Friend Shared Function TagValue(ByVal pTag As Object, ByVal pName As String) As String
+            Dim lTag As String = CStr(If(pTag, ""))
+            For Each lLine As String In lTag.Split(ChrW(10))
+                Dim lParts As String() = lLine.Split(ChrW(13))
+                If lParts.Length = 2 AndAlso String.Equals(lParts(0), pName, StringComparison.OrdinalIgnoreCase) Then Return lParts(1)
+            Next
+            Return ""
+        End Function
+    End Class
+
+    ''' <summary>The buttons of a toolbar: Item(position from 1) or Item(key).</summary>
+    Public Class VB6Buttons
+        Implements IEnumerable
+
+        Private ReadOnly mStrip As ToolStrip
+
+        Public Sub New(ByVal pStrip As ToolStrip)
+            mStrip = pStrip
+        End Sub
+
+        Default Public ReadOnly Property Item(ByVal Index As Object) As VB6Button
+            Get
+                If TypeOf Index Is String Then
+                    For Each lItem As ToolStripItem In mStrip.Items
+                        If String.Equals(VB6Button.TagValue(lItem.Tag, "Key"), CStr(Index), StringComparison.OrdinalIgnoreCase) Then Return New VB6Button(lItem)
+                    Next
+                    Throw New ArgumentException("Button not found: " & CStr(Index))
+                End If
+                Return New VB6Button(mStrip.Items(CInt(Index) - 1))
+            End Get
+        End Property
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return mStrip.Items.Count
+            End Get
+        End Property
+
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Dim lList As New List(Of VB6Button)
+            For Each lItem As ToolStripItem In mStrip.Items
+                lList.Add(New VB6Button(lItem))
+            Next
+            Return lList.GetEnumerator()
+        End Function
+    End Class
+
+    ''' <summary>A VB6 toolbar wrapping the ToolStrip that the designer builds.</summary>
+    Public Class VB6Toolbar
+        Inherits Control
+        Implements ISupportInitialize
+
+        Public Event ButtonClick(ByVal Button As VB6Button)
+
+        Private WithEvents mStrip As ToolStrip
+
+        Public Property ButtonHeight As Single
+        Public Property ButtonWidth As Single
+        Public Property ImageList As VB6ImageList
+
+        Public Property ToolStrip As ToolStrip
+            Get
+                Return mStrip
+            End Get
+            Set(value As ToolStrip)
+                mStrip = value
+            End Set
+        End Property
+
+        Public ReadOnly Property Buttons As VB6Buttons
+            Get
+                Return New VB6Buttons(mStrip)
+            End Get
+        End Property
+
+        Private Sub mStrip_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles mStrip.ItemClicked
+            RaiseEvent ButtonClick(New VB6Button(e.ClickedItem))
+        End Sub
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+            Visible = False
+        End Sub
+    End Class
+
+    ''' <summary>The panels of a status bar, from 1.</summary>
+    Public Class VB6Panels
+        Private ReadOnly mStrip As StatusStrip
+
+        Public Sub New(ByVal pStrip As StatusStrip)
+            mStrip = pStrip
+        End Sub
+
+        Default Public ReadOnly Property Item(ByVal Index As Integer) As ToolStripItem
+            Get
+                Return mStrip.Items(Index - 1)
+            End Get
+        End Property
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return mStrip.Items.Count
+            End Get
+        End Property
+    End Class
+
+    ''' <summary>A VB6 status bar wrapping the StatusStrip that the designer builds.</summary>
+    Public Class VB6StatusBar
+        Inherits Control
+        Implements ISupportInitialize
+
+        Public Property StatusStrip As StatusStrip
+
+        Public ReadOnly Property Panels As VB6Panels
+            Get
+                Return New VB6Panels(StatusStrip)
+            End Get
+        End Property
+
+        ''' <summary>Width in pixels of the wrapped strip.</summary>
+        Public Shadows Property Width As Integer
+            Get
+                Return StatusStrip.Width
+            End Get
+            Set(value As Integer)
+                StatusStrip.Width = value
+            End Set
+        End Property
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+            Visible = False
+        End Sub
+    End Class
+
+    Public Class VB6ImageList
+        Inherits Component
+        Implements ISupportInitialize
+
+        Public Property ImageList As ImageList
+        Public Property MaskColor As System.Drawing.Color
+        Public Property Name As String
+        Public Property Name6 As String
+        Public Property ParentForm As Form
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    Public Class VB6Timer
+        Inherits Timer
+
+        Public Event Timer()
+
+        Public Property Name6 As String
+        Public Property ParentForm As Form
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(ByVal pContainer As IContainer)
+            MyBase.New(pContainer)
+        End Sub
+
+        Protected Overrides Sub OnTick(e As EventArgs)
+            MyBase.OnTick(e)
+            RaiseEvent Timer()
+        End Sub
+    End Class
+
+    Public Class VB6PictureBox
+        Inherits PictureBox
+
+        Public Shadows Property BorderStyle As VB6BorderStyleConstants
+            Get
+                Return CType(MyBase.BorderStyle, VB6BorderStyleConstants)
+            End Get
+            Set(value As VB6BorderStyleConstants)
+                MyBase.BorderStyle = If(value = 0, System.Windows.Forms.BorderStyle.None, System.Windows.Forms.BorderStyle.FixedSingle)
+            End Set
+        End Property
+
+        Public Property Picture As System.Drawing.Image
+            Get
+                Return Image
+            End Get
+            Set(value As System.Drawing.Image)
+                Image = value
+            End Set
+        End Property
+    End Class
+
+    Public Class VB6Label
+        Inherits Label
+
+        Public Property Caption As String
+            Get
+                Return Text
+            End Get
+            Set(value As String)
+                Text = value
+            End Set
+        End Property
+
+        Public Property BackStyle As VB6BackStyleConstants
+        Public Property Appearance As VB6AppearanceConstants
+    End Class
+
+    Public Class VB6CommandButton
+        Inherits Button
+
+        Public Property HelpContextID As Integer
+        Public Property Style As Integer
+        Public Property DisabledPicture As System.Drawing.Image
+
+        Public Property Caption As String
+            Get
+                Return Text
+            End Get
+            Set(value As String)
+                Text = value
+            End Set
+        End Property
+
+        Public Property Picture As System.Drawing.Image
+            Get
+                Return Image
+            End Get
+            Set(value As System.Drawing.Image)
+                Image = value
+            End Set
+        End Property
+
+        Public Sub SetFocus()
+            Focus()
+        End Sub
+    End Class
+
+    ''' <summary>An entry of a VB6 list: its text and its ItemData.</summary>
+    Friend Class VB6ListEntry
+        Friend Text As String
+        Friend Data As Integer
+
+        Public Overrides Function ToString() As String
+            Return Text
+        End Function
+    End Class
+
+    Public Class VB6ComboBox
+        Inherits ComboBox
+
+        ''' <summary>VB6 Click: the selection changed.</summary>
+        Public Shadows Event Click()
+        Public Event Change()
+
+        Private mNewIndex As Integer = -1
+
+        Public Property HelpContextID As Integer
+        Public Property Style As VBRUN.ComboBoxConstants
+
+        Public Sub AddItem(ByVal Item As Object, Optional ByVal Index As Object = -1)
+            Dim lEntry As New VB6ListEntry With {.Text = CStr(Item)}
+            If Index Is Nothing OrElse CInt(Index) < 0 Then
+                mNewIndex = Items.Add(lEntry)
+            Else
+                Items.Insert(CInt(Index), lEntry)
+                mNewIndex = CInt(Index)
+            End If
+        End Sub
+
+        Public ReadOnly Property NewIndex As Integer
+            Get
+                Return mNewIndex
+            End Get
+        End Property
+
+        Public ReadOnly Property ListCount As Integer
+            Get
+                Return Items.Count
+            End Get
+        End Property
+
+        Public Property ListIndex As Integer
+            Get
+                Return SelectedIndex
+            End Get
+            Set(value As Integer)
+                SelectedIndex = value
+            End Set
+        End Property
+
+        Public ReadOnly Property List(ByVal Index As Integer) As String
+            Get
+                Return Items(Index).ToString()
+            End Get
+        End Property
+
+        Public Property ItemData(ByVal Index As Integer) As Integer
+            Get
+                Return CType(Items(Index), VB6ListEntry).Data
+            End Get
+            Set(value As Integer)
+                CType(Items(Index), VB6ListEntry).Data = value
+            End Set
+        End Property
+
+        Public Shadows Sub Clear()
+            Items.Clear()
+        End Sub
+
+        Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
+            MyBase.OnSelectedIndexChanged(e)
+            RaiseEvent Click()
+        End Sub
+
+        Protected Overrides Sub OnTextChanged(e As EventArgs)
+            MyBase.OnTextChanged(e)
+            RaiseEvent Change()
+        End Sub
+    End Class
+
+End Namespace
