@@ -42,7 +42,9 @@ case "${1:-}" in
     start_db cadger_teste fresh
     dotnet build tests/CadGer.Tests/CadGer.Tests.vbproj -c Release -v q -nologo
     runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net452 | head -1)
-    with_display mono "$runner/xunit.console.exe" tests/CadGer.Tests/bin/Release/net48/CadGer.Tests.dll -parallel none -noappdomain
+    cd tests/CadGer.Tests/bin/Release/net48
+    # The test assembly is named without a path: Main then finds no data source on its command line.
+    with_display mono "$runner/xunit.console.exe" CadGer.Tests.dll -parallel none
     ;;
   start)
     install_missing

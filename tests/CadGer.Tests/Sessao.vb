@@ -1,0 +1,79 @@
+Imports System.Windows.Forms
+
+''' <summary>
+''' What the tests share: the program's start behind the licence gate (what Main runs after it),
+''' the test database, and the answers to the message boxes that the program shows.
+''' </summary>
+Friend Module Sessao
+
+    ''' <summary>The texts of the message boxes shown, in order.</summary>
+    Public Mensagens As New List(Of String)
+    Private ReadOnly mRespostas As New Queue(Of DialogResult)
+    Private WithEvents mVigia As Timer
+
+    ''' <summary>Answers the next message boxes, in order; past the queue, OK/Yes.</summary>
+    Public Sub Responder(ParamArray pRespostas As DialogResult())
+        For Each r As DialogResult In pRespostas
+            mRespostas.Enqueue(r)
+        Next
+    End Sub
+
+    Private Sub Vigiar()
+        If mVigia IsNot Nothing Then Return
+        mVigia = New Timer With {.Interval = 50}
+        mVigia.Start()
+    End Sub
+
+    Private Sub mVigia_Tick(sender As Object, e As EventArgs) Handles mVigia.Tick
+        For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
+            If f.GetType().Name <> "MessageBoxForm" OrElse Not f.Visible Then Continue For
+            Dim lCampo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            Mensagens.Add(CStr(lCampo.GetValue(f)))
+            Dim lResposta As DialogResult = If(mRespostas.Count > 0, mRespostas.Dequeue(), DialogResult.OK)
+            If lResposta = DialogResult.OK AndAlso f.Controls.OfType(Of Button)().Any(Function(b) b.DialogResult = DialogResult.Yes) Then lResposta = DialogResult.Yes
+            f.DialogResult = lResposta
+        Next
+    End Sub
+
+    ''' <summary>Runs SQL on the test database.</summary>
+    Public Function Sql(ByVal pSql As String) As ADODB.Recordset
+        Return CR77LibLogin.HSIS.BDConexao.Execute(pSql)
+    End Function
+
+    ''' <summary>What Main runs before the licence gate, then the global objects (CR_f77BootUp).</summary>
+    Public Sub Conecta()
+        Vigiar()
+        Mensagens.Clear()
+        mRespostas.Clear()
+        P_CAD.oOpcMgr = New CROpcMgr80.CRGerenciadorOpcoes
+        CR77LibLogin.HSIS.NroModulo = 1
+        CR77LibLogin.HSIS.VERSAO = "8.0"
+        If CR77LibLogin.HSIS.BDConexao Is Nothing Then
+            Assert.True(CR77LibLogin.CR_f77BuscaConfiguracao())
+            Assert.True(CR77LibLogin.CR_f77AbreConexao(0, False, 0, False, "", ""))
+            Assert.True(CR77LibLogin.CR_f77Login(False, False, ""))
+        End If
+        Assert.True(CR77LibLogin.CR_f77BootUp())
+    End Sub
+
+    ''' <summary>Closes the main window, if open, confirming the exit.</summary>
+    Public Sub FechaMDI()
+        If CR77LibView.FMDI Is Nothing Then Return
+        Responder(DialogResult.Yes)
+        VBLibrary.VB6Methods.Unload6(CR77LibView.FMDI)
+        Mensagens.Clear()
+    End Sub
+
+    ''' <summary>Behind the gate: the main window as Main loads it, with two companies in the database.</summary>
+    Public Function AbreMDI() As MDICadastros
+        FechaMDI()
+        Conecta()
+        Sql("DELETE FROM EMPRESA")
+        Sql("INSERT INTO EMPRESA (empCodEmpresa, empRazaoSocial) VALUES ('1', 'Matriz Teste'), ('2', 'Filial Teste')")
+        VBLibrary.VB6Methods.Load6(Global.CadGer.My.MyProject.Forms.MDICadastros)
+        Application.DoEvents()
+        Assert.True(CR77LibView.FMDI IsNot Nothing, String.Join(" | ", Mensagens))
+        Return CR77LibView.FMDI
+    End Function
+
+End Module
