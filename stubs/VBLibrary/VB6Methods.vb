@@ -52,32 +52,11 @@ Namespace VBLibrary
 
     End Module
 
-    Public Enum VB6BorderStyleConstants
-        vbBSNone = 0
-        vbFixedSingle = 1
-    End Enum
-
-    Public Enum VB6BackStyleConstants
-        vbTransparent = 0
-        vbOpaque = 1
-    End Enum
-
-    Public Enum VB6AppearanceConstants
-        vb6Flat = 0
-        vb63D = 1
-    End Enum
-
     Namespace VBRUN
 
         Public Enum MousePointerConstants As Short
             vbDefault = 0
             vbHourglass = 11
-        End Enum
-
-        Public Enum ComboBoxConstants
-            vbComboDropDown = 0
-            vbComboSimple = 1
-            vbComboDropdownList = 2
         End Enum
 
         Public Enum FormBorderStyleConstants
