@@ -2,10 +2,15 @@
 
 -- Companies (company picker, Cadastros > Empresas).
 CREATE TABLE EMPRESA (
-    empCodEmpresa   VARCHAR(10) PRIMARY KEY,
-    empRazaoSocial  VARCHAR(100),
-    empReserva      VARCHAR(100),
-    empChave        VARCHAR(100)
+    empCodEmpresa         VARCHAR(10) PRIMARY KEY,
+    empRazaoSocial        VARCHAR(100),
+    empNomeFantasia       VARCHAR(100),
+    empTipoEmpresa        VARCHAR(1),
+    empCodEmpresaHolding  VARCHAR(10),
+    empChaveAtivacao      VARCHAR(20),
+    empLogotipo           BYTEA,
+    empReserva            VARCHAR(100),
+    empChave              VARCHAR(100)
 );
 
 -- The suite's modules.
@@ -32,6 +37,16 @@ CREATE TABLE SEG_RECURSO (
     PRIMARY KEY (CodUsuario, NroModulo, ItemID)
 );
 
+-- Profiles of the suite and those of each user (security manager).
+CREATE TABLE SEG_PERFIL (
+    CodPerfil  VARCHAR(30) PRIMARY KEY
+);
+CREATE TABLE SEG_USUARIO_PERFIL (
+    CodUsuario  VARCHAR(30),
+    CodPerfil   VARCHAR(30),
+    PRIMARY KEY (CodUsuario, CodPerfil)
+);
+
 -- Audit trail.
 CREATE TABLE AUDITORIA (
     DataHora    TIMESTAMP,
@@ -54,4 +69,21 @@ CREATE TABLE SIS_VERSAO_PROGRAMA (
     vpgVersao        VARCHAR(20),
     vpgTamanho       INTEGER,
     vpgDataHora      VARCHAR(20)
+);
+
+-- Addresses by postal code (CEP), for the address look-ups of the registers.
+CREATE TABLE LOGRADOURO_CEP (
+    Cep      VARCHAR(8) PRIMARY KEY,
+    TpLogr   VARCHAR(10),
+    NoLogr   VARCHAR(100),
+    Bairro   VARCHAR(60),
+    Cidade   VARCHAR(60),
+    UnidFed  VARCHAR(2),
+    CodMun   VARCHAR(10)
+);
+
+-- Routines of the approval levels.
+CREATE TABLE APROVACAO_ROTINA (
+    Rotina     INTEGER PRIMARY KEY,
+    Descricao  VARCHAR(60)
 );

@@ -6,6 +6,16 @@ Partial Module CR77Lib
 		Dim Nome As String
 	End Structure
 
+	''' <summary>An address found by its postal code (CEP).</summary>
+	Public Structure TD_LogrCep
+		Dim TpLogr As String
+		Dim NoLogr As String
+		Dim Bairro As String
+		Dim Cidade As String
+		Dim UnidFed As String
+		Dim CodMun As String
+	End Structure
+
 	Public oModObj As CRLib80.CRModObj
 	Public oLib As CRLib80.CRBiblioteca
 	Public oSQL As CRSql80.CRSql
@@ -13,12 +23,23 @@ Partial Module CR77Lib
 	Public oFAD As CRLib80.CRFAD
 	Public oSegMgr As CRSegMgr80.CRGerenciadorSeguranca
 	Public CR_oRegConexao As CRCnxMgr80.CRRegConexao
+	Public I_LogrCep As TD_LogrCep
+
+	' The company whose registers the session company uses, per subject: lotações, cost centres,
+	' occupational medicine, service providers and positions. Set when a company is started.
+	Public P_EmpLotac As String = ""
+	Public P_EmpCCusto As String = ""
+	Public P_EmpExMed As String = ""
+	Public P_EmpPrest As String = ""
+	Public P_EmpCargo As String = ""
+
+	Private mMsgEspera As System.Windows.Forms.Form
 
 	''' <summary>
 	''' True when the privilege string pPriv grants pTipo (the flag at that position is "1"), or the
 	''' user's level is 0. A refusal is shown unless pSilencio is 1.
 	''' </summary>
-	Public Function CR_f76ChecaUsrPriv(ByVal pPriv As String, ByVal pTipo As Integer, ByVal pSilencio As Short) As Boolean
+	Public Function CR_f76ChecaUsrPriv(ByVal pPriv As String, ByVal pTipo As Integer, Optional ByVal pSilencio As Short = 0) As Boolean
 		If CR77LibLogin.HSIS.UsrNivel = 0 Then Return True
 		If Mid(pPriv & "", pTipo, 1) = "1" Then Return True
 		If pSilencio <> 1 Then VBLibrary.VB6Methods.MsgBox6("Usuário sem privilégio para esta operação!", MsgBoxStyle.Exclamation, "Privilégio")
@@ -33,6 +54,85 @@ Partial Module CR77Lib
 		lCmd.Parameters.Append(lCmd.CreateParameter("m", ADODB.DataTypeEnum.adInteger, , , CInt(pNroModulo)))
 		Dim lRs As ADODB.Recordset = lCmd.Execute()
 		CR_vModulo.Nome = If(lRs.EOF, "", CStr(lRs.Fields(0).Value))
+	End Function
+
+	''' <summary>The path of a report file in the module's report folder; pComExtensao says pArquivo already ends in ".rpt".</summary>
+	Public Function CR_f76MontaNomeExterno(ByVal pArquivo As String, ByVal pComExtensao As Boolean, ByVal pTipo As Short) As String
+		Return System.IO.Path.Combine(CR77LibLogin.HSIS.DiretorioRoot, "Relatorios", pArquivo & If(pComExtensao, "", ".rpt"))
+	End Function
+
+	''' <summary>Shows the error held in pErr, with where it happened.</summary>
+	Public Sub CR_s77ExibeMsg(ByVal pErr As ErrObject, ByVal pOnde As String)
+		oErr.CR_ExibeErros(pErr.Number, pErr.Description, 16, pOnde)
+	End Sub
+
+	''' <summary>pModo 0 shows a waiting message with pTexto; 1 hides it.</summary>
+	Public Function CR_sExibeMsg(ByVal pModo As Short, ByVal pTexto As String) As Short
+		If mMsgEspera IsNot Nothing Then
+			mMsgEspera.Dispose()
+			mMsgEspera = Nothing
+		End If
+		If pModo = 0 Then
+			mMsgEspera = New System.Windows.Forms.Form With {.Text = pTexto, .Width = 360, .Height = 60, .ControlBox = False,
+				.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen, .ShowInTaskbar = False}
+			mMsgEspera.Show()
+			mMsgEspera.Refresh()
+		End If
+		Return 0
+	End Function
+
+	''' <summary>pModo 0 places the form at the top left corner of the main window's client area.</summary>
+	Public Sub CR_s77SetLeftPos(ByVal pForm As VBLibrary.VB6Form, ByVal pModo As Short)
+		If pModo = 0 Then
+			pForm.Left = 0
+			pForm.Top = 0
+		End If
+	End Sub
+
+	''' <summary>Finds the address of a postal code (table LOGRADOURO_CEP) into pLogr; True when found.</summary>
+	Public Function CR_f77BuscaLogradouro(ByVal pRua As String, ByVal pCep As String, ByRef pLogr As TD_LogrCep) As Boolean
+		Dim lCmd As New ADODB.Command
+		lCmd.ActiveConnection = CR77LibLogin.HSIS.BDConexao
+		lCmd.CommandText = "SELECT TpLogr, NoLogr, Bairro, Cidade, UnidFed, CodMun FROM LOGRADOURO_CEP WHERE Cep = ?"
+		lCmd.Parameters.Append(lCmd.CreateParameter("c", ADODB.DataTypeEnum.adVarChar, , , Replace(Replace(pCep & "", "-", ""), ".", "")))
+		Dim lRs As ADODB.Recordset = lCmd.Execute()
+		If lRs.EOF Then Return False
+		pLogr.TpLogr = Trim(lRs.Fields("TpLogr").Value & "")
+		pLogr.NoLogr = Trim(lRs.Fields("NoLogr").Value & "")
+		pLogr.Bairro = Trim(lRs.Fields("Bairro").Value & "")
+		pLogr.Cidade = Trim(lRs.Fields("Cidade").Value & "")
+		pLogr.UnidFed = Trim(lRs.Fields("UnidFed").Value & "")
+		pLogr.CodMun = Trim(lRs.Fields("CodMun").Value & "")
+		Return True
+	End Function
+
+	''' <summary>Warns when the session company has no encryption key (EMPRESA.empChave); True when it has one.</summary>
+	Public Function fVerificaChaveCripto() As Boolean
+		If Not f77ExisteColunaTabela("EMPRESA", "empChave") Then Return True
+		Dim lCmd As New ADODB.Command
+		lCmd.ActiveConnection = CR77LibLogin.HSIS.BDConexao
+		lCmd.CommandText = "SELECT empChave FROM EMPRESA WHERE empCodEmpresa = ?"
+		lCmd.Parameters.Append(lCmd.CreateParameter("e", ADODB.DataTypeEnum.adVarChar, , , CR77LibLogin.HSIS.CodEmpresa))
+		Dim lRs As ADODB.Recordset = lCmd.Execute()
+		If Not lRs.EOF AndAlso Trim(lRs.Fields(0).Value & "") <> "" Then Return True
+		VBLibrary.VB6Methods.MsgBox6("A empresa não tem chave de criptografia cadastrada.", MsgBoxStyle.Exclamation, "Chave Cripto")
+		Return False
+	End Function
+
+	''' <summary>The description of an approval routine (table APROVACAO_ROTINA).</summary>
+	Public Function fGetDescRotina(ByVal pRotina As Integer) As String
+		Dim lCmd As New ADODB.Command
+		lCmd.ActiveConnection = CR77LibLogin.HSIS.BDConexao
+		lCmd.CommandText = "SELECT Descricao FROM APROVACAO_ROTINA WHERE Rotina = ?"
+		lCmd.Parameters.Append(lCmd.CreateParameter("r", ADODB.DataTypeEnum.adInteger, , , pRotina))
+		Dim lRs As ADODB.Recordset = lCmd.Execute()
+		Return If(lRs.EOF, "", Trim(lRs.Fields(0).Value & ""))
+	End Function
+
+	''' <summary>The value as a Double, 0 for NULL.</summary>
+	Public Function IsDBNullToDouble(ByVal pValor As Object) As Double
+		If IsDBNull(pValor) OrElse pValor Is Nothing Then Return 0
+		Return CDbl(pValor)
 	End Function
 
 	''' <summary>True when the table exists and, unless pColuna is "*", has that column.</summary>

@@ -188,6 +188,11 @@ Module CR77LibLogin
 	Public Function CR_f77IniciaEmpresa() As Boolean
 		If HSIS.CodEmpresa = "" Then Return False
 		CR77Lib.oAudit.CR_aCodEmpresa = HSIS.CodEmpresa
+		CR77Lib.P_EmpLotac = HSIS.CodEmpresa
+		CR77Lib.P_EmpCCusto = HSIS.CodEmpresa
+		CR77Lib.P_EmpExMed = HSIS.CodEmpresa
+		CR77Lib.P_EmpPrest = HSIS.CodEmpresa
+		CR77Lib.P_EmpCargo = HSIS.CodEmpresa
 		Return True
 	End Function
 

@@ -24,6 +24,11 @@ Namespace CRLgnMgr80
             Return mPerfil
         End Function
 
+        ''' <summary>Signs in again after the idle lock: the user of the session.</summary>
+        Public Function CR_LoginInternoFlexivel(ByVal pUsuario As String) As CRPerfil
+            Return mPerfil
+        End Function
+
         ''' <summary>With no password store there is nothing to change: the request is taken.</summary>
         Public Function CR_TrocaSenha(ByVal pUsuario As String) As Boolean
             Return String.Equals(pUsuario, mPerfil.CR_UserID, StringComparison.OrdinalIgnoreCase)

@@ -1,18 +1,39 @@
-' Stand-in for CR_ERRO80 (and CRErro80), the maker's error and message service: shows the
-' program's errors and numbered messages in a message box and answers with the user's choice.
+' Stand-in for CR_ERRO80 and CRErro80, the maker's error and message service: shows the program's
+' errors and numbered messages in a message box (the number, the caller's text and title; the
+' maker's message catalogue is not to be had) and answers with the button pressed.
 Namespace CR_ERRO80
 
     Public Class crError
-        ''' <summary>Shows an error; returns the message-box answer (4 retry, 5 ignore ...).</summary>
+        ''' <summary>Shows an error; returns the button pressed (vbRetry 4, vbIgnore 5 ...).</summary>
         Public Function CR_ExibeErros(ByVal pCodErro As Integer, ByVal pDescricao As String, Optional ByVal pEstilo As Integer = 16,
                                       Optional ByVal pOnde As String = "", Optional ByVal pTipo As Integer = 0) As Short
-            Return CShort(MsgBox("Erro " & pCodErro & ": " & pDescricao, CType(pEstilo, MsgBoxStyle), pOnde))
+            Return CShort(MsgBox("Erro " & pCodErro & If(pDescricao <> "", ": " & pDescricao, ""), CType(pEstilo, MsgBoxStyle), pOnde))
         End Function
 
         Public Function CR_TrataErros(ByVal pCodErro As Integer, ByVal pDescricao As String, Optional ByVal pEstilo As Integer = 0,
                                       Optional ByVal pOnde As String = "") As Short
             Return CR_ExibeErros(pCodErro, pDescricao, If(pEstilo = 0, 16, pEstilo), pOnde)
         End Function
+
+        ''' <summary>Shows message number pNroMsg with the given style and title; returns the button pressed (vbYes 6 ...).</summary>
+        Public Function CR_Msg(ByVal pNroMsg As Integer, Optional ByVal pEstilo As Integer = 0, Optional ByVal pTitulo As String = "") As Short
+            Return CShort(MsgBox("Mensagem " & pNroMsg, CType(pEstilo, MsgBoxStyle), pTitulo))
+        End Function
+
+        ''' <summary>Hides the waiting message shown by the program (none is kept open here).</summary>
+        Public Sub CR_HideStaticMsg(ByVal pTexto As String)
+        End Sub
+    End Class
+
+End Namespace
+
+Namespace CRErro80
+
+    Public Enum crEnumTipoErro
+        crErro = 16
+    End Enum
+
+    Public Class CRGerenciadorDeErros
     End Class
 
 End Namespace
