@@ -174,6 +174,7 @@ Module CR77LibLogin
 		With CR77LibView.FMDI
 			.cbEmpresa.Clear()
 			oEmp.CR_BDConexao = HSIS.BDConexao
+			oEmp.CR_TotalSet = True
 			oEmp.CR_BuscaEmpresas()
 			Do While oEmp.CR_Retorno = 0
 				.cbEmpresa.AddItem(oEmp.CR_CodEmpresa & " - " & oEmp.CR_RazaoSocial)
