@@ -57,7 +57,7 @@ Partial Module CR77Lib
 	End Function
 
 	''' <summary>The path of a report file in the module's report folder; pComExtensao says pArquivo already ends in ".rpt".</summary>
-	Public Function CR_f76MontaNomeExterno(ByVal pArquivo As String, ByVal pComExtensao As Boolean, ByVal pTipo As Short) As String
+	Public Function CR_f76MontaNomeExterno(ByVal pArquivo As String, ByVal pComExtensao As Boolean, Optional ByVal pTipo As Short = 0) As String
 		Return System.IO.Path.Combine(CR77LibLogin.HSIS.DiretorioRoot, "Relatorios", pArquivo & If(pComExtensao, "", ".rpt"))
 	End Function
 
@@ -82,7 +82,7 @@ Partial Module CR77Lib
 	End Function
 
 	''' <summary>pModo 0 places the form at the top left corner of the main window's client area.</summary>
-	Public Sub CR_s77SetLeftPos(ByVal pForm As VBLibrary.VB6Form, ByVal pModo As Short)
+	Public Sub CR_s77SetLeftPos(ByVal pForm As VBLibrary.VB6Form, Optional ByVal pModo As Short = 0)
 		If pModo = 0 Then
 			pForm.Left = 0
 			pForm.Top = 0

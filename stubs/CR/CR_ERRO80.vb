@@ -37,3 +37,33 @@ Namespace CRErro80
     End Class
 
 End Namespace
+
+''' <summary>The error library's codes, styles and titles that the program uses unqualified.</summary>
+Public Module CRErroConstantes
+    Public Const CR1002_MsgConex As Integer = 1002
+    Public Const CR1019_MsgTraduz As Integer = 1019
+    Public Const CR1020_MsgTipoClasse As Integer = 1020
+    Public Const CR0_VB As Integer = 0
+    Public Const CR0_RDO As Integer = 0
+    Public Const CR1_Sistema As Integer = 1
+    Public Const ErrCrit As String = "Crítica"
+    Public Const ErrExc As String = "Exclusão"
+
+    Public Enum crEnumMsgs
+        crMSG_ERRO = 16
+    End Enum
+
+    Public Enum VbTipErr76
+        vbTipErrSalva = 16
+    End Enum
+
+    ''' <summary>Enabled (0) or disabled (1), as the registers store it.</summary>
+    Public Enum CR_STATUS As Short
+        HABILITADO = 0
+        DESABILITADO = 1
+    End Enum
+
+    Public Class Mensagens
+        Public Const msgOperacao As String = "Operação"
+    End Class
+End Module
