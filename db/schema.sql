@@ -87,3 +87,29 @@ CREATE TABLE APROVACAO_ROTINA (
     Rotina     INTEGER PRIMARY KEY,
     Descricao  VARCHAR(60)
 );
+
+-- States (auxiliary code table: code and name).
+CREATE TABLE ESTADO (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(60)
+);
+
+-- Municipalities (Cadastros > Municípios).
+CREATE TABLE CAD_MUNICIPIO (
+    Codigo       INTEGER PRIMARY KEY,
+    Denominacao  VARCHAR(60),
+    Estado       VARCHAR(2),
+    CodMunIBGE   VARCHAR(10)
+);
+
+-- Edit masks of formatted fields (Cadastros > Máscara de Edição).
+CREATE TABLE MASCARA_EDICAO (
+    masNroCampo          INTEGER,
+    masCampoDesemp       VARCHAR(20),
+    masDenominacaoCampo  VARCHAR(60),
+    masEdicao            VARCHAR(40),
+    masEdicaoFormat      VARCHAR(40),
+    masEdicaoMask        VARCHAR(40),
+    masReserva           VARCHAR(40),
+    PRIMARY KEY (masNroCampo, masCampoDesemp)
+);
