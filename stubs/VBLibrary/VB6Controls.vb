@@ -228,6 +228,11 @@ Namespace VBLibrary
         Public Property Name6 As String
         Public Property ParentForm As Form
 
+        ''' <summary>Where a WinForms control takes an image list (a tree view), the wrapped list serves.</summary>
+        Public Shared Widening Operator CType(ByVal pList As VB6ImageList) As ImageList
+            Return If(pList Is Nothing, Nothing, pList.ImageList)
+        End Operator
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
@@ -259,9 +264,12 @@ Namespace VBLibrary
     Public Class VB6PictureBox
         Inherits PictureBox
 
+        Public Property Appearance As VB6AppearanceConstants
+        Public Property AutoRedraw As Boolean
+
         Public Shadows Property BorderStyle As VB6BorderStyleConstants
             Get
-                Return CType(MyBase.BorderStyle, VB6BorderStyleConstants)
+                Return CType(If(MyBase.BorderStyle = System.Windows.Forms.BorderStyle.None, 0, 1), VB6BorderStyleConstants)
             End Get
             Set(value As VB6BorderStyleConstants)
                 MyBase.BorderStyle = If(value = 0, System.Windows.Forms.BorderStyle.None, System.Windows.Forms.BorderStyle.FixedSingle)
@@ -278,8 +286,17 @@ Namespace VBLibrary
         End Property
     End Class
 
+    ''' <summary>
+    ''' A VB6 label: Caption is Text; a transparent BackStyle shows the container through the label
+    ''' whatever BackColor is set; Alignment 0 left, 1 right, 2 centre; geometry set by code in twips.
+    ''' </summary>
     Public Class VB6Label
         Inherits Label
+
+        Private mBackStyle As VB6BackStyleConstants = VB6BackStyleConstants.vbOpaque
+        Private mBackColor As System.Drawing.Color = System.Drawing.SystemColors.Control
+
+        Public Property Appearance As VB6AppearanceConstants
 
         Public Property Caption As String
             Get
@@ -291,15 +308,95 @@ Namespace VBLibrary
         End Property
 
         Public Property BackStyle As VB6BackStyleConstants
-        Public Property Appearance As VB6AppearanceConstants
+            Get
+                Return mBackStyle
+            End Get
+            Set(value As VB6BackStyleConstants)
+                mBackStyle = value
+                MyBase.BackColor = If(value = VB6BackStyleConstants.vbTransparent, System.Drawing.Color.Transparent, mBackColor)
+            End Set
+        End Property
+
+        Public Property Alignment As VBRUN.AlignmentConstants
+            Get
+                Select Case TextAlign
+                    Case System.Drawing.ContentAlignment.TopRight, System.Drawing.ContentAlignment.MiddleRight, System.Drawing.ContentAlignment.BottomRight
+                        Return VBRUN.AlignmentConstants.vbRightJustify
+                    Case System.Drawing.ContentAlignment.TopCenter, System.Drawing.ContentAlignment.MiddleCenter, System.Drawing.ContentAlignment.BottomCenter
+                        Return VBRUN.AlignmentConstants.vbCenter
+                End Select
+                Return VBRUN.AlignmentConstants.vbLeftJustify
+            End Get
+            Set(value As VBRUN.AlignmentConstants)
+                Select Case value
+                    Case VBRUN.AlignmentConstants.vbRightJustify
+                        TextAlign = System.Drawing.ContentAlignment.TopRight
+                    Case VBRUN.AlignmentConstants.vbCenter
+                        TextAlign = System.Drawing.ContentAlignment.TopCenter
+                    Case Else
+                        TextAlign = System.Drawing.ContentAlignment.TopLeft
+                End Select
+            End Set
+        End Property
+
+        Public Shadows Property Left As Integer
+            Get
+                Return ToTwips(MyBase.Left)
+            End Get
+            Set(value As Integer)
+                MyBase.Left = ToPixels(value)
+            End Set
+        End Property
+
+        Public Shadows Property Top As Integer
+            Get
+                Return ToTwips(MyBase.Top)
+            End Get
+            Set(value As Integer)
+                MyBase.Top = ToPixels(value)
+            End Set
+        End Property
+
+        Public Shadows Property Width As Integer
+            Get
+                Return ToTwips(MyBase.Width)
+            End Get
+            Set(value As Integer)
+                MyBase.Width = ToPixels(value)
+            End Set
+        End Property
+
+        Public Shadows Property Height As Integer
+            Get
+                Return ToTwips(MyBase.Height)
+            End Get
+            Set(value As Integer)
+                MyBase.Height = ToPixels(value)
+            End Set
+        End Property
+
+        ''' <summary>Keeps the colour set for when the label is opaque; while transparent it stays transparent.</summary>
+        Protected Overrides Sub OnBackColorChanged(e As EventArgs)
+            If MyBase.BackColor <> System.Drawing.Color.Transparent Then mBackColor = MyBase.BackColor
+            If mBackStyle = VB6BackStyleConstants.vbTransparent AndAlso MyBase.BackColor <> System.Drawing.Color.Transparent Then
+                MyBase.BackColor = System.Drawing.Color.Transparent
+                Return
+            End If
+            MyBase.OnBackColorChanged(e)
+        End Sub
     End Class
 
+    ''' <summary>A VB6 command button: Caption is Text, Picture the image; while disabled it shows DisabledPicture when one is set.</summary>
     Public Class VB6CommandButton
         Inherits Button
 
+        Public Shadows Event Click()
+
+        Private mPicture As System.Drawing.Image
+        Private mDisabledPicture As System.Drawing.Image
+
         Public Property HelpContextID As Integer
-        Public Property Style As Integer
-        Public Property DisabledPicture As System.Drawing.Image
+        Public Property Style As VBRUN.ButtonConstants
 
         Public Property Caption As String
             Get
@@ -312,16 +409,59 @@ Namespace VBLibrary
 
         Public Property Picture As System.Drawing.Image
             Get
-                Return Image
+                Return mPicture
             End Get
             Set(value As System.Drawing.Image)
-                Image = value
+                mPicture = value
+                ShowPicture()
             End Set
         End Property
+
+        Public Property DisabledPicture As System.Drawing.Image
+            Get
+                Return mDisabledPicture
+            End Get
+            Set(value As System.Drawing.Image)
+                mDisabledPicture = value
+                ShowPicture()
+            End Set
+        End Property
+
+        Private Sub ShowPicture()
+            Image = If(Not Enabled AndAlso mDisabledPicture IsNot Nothing, mDisabledPicture, mPicture)
+        End Sub
 
         Public Sub SetFocus()
             Focus()
         End Sub
+
+        Protected Overrides Sub OnEnabledChanged(e As EventArgs)
+            MyBase.OnEnabledChanged(e)
+            ShowPicture()
+        End Sub
+
+        Protected Overrides Sub OnClick(e As EventArgs)
+            MyBase.OnClick(e)
+            RaiseEvent Click()
+        End Sub
+    End Class
+
+    ''' <summary>The ItemData of a combo box's entries, by position from 0.</summary>
+    Public Class VB6ItemData
+        Private ReadOnly mItems As IList
+
+        Friend Sub New(ByVal pItems As IList)
+            mItems = pItems
+        End Sub
+
+        Default Public Property Item(ByVal Index As Integer) As Integer
+            Get
+                Return ListItemData(mItems, Index)
+            End Get
+            Set(value As Integer)
+                SetListItemData(mItems, Index, value)
+            End Set
+        End Property
     End Class
 
     ''' <summary>An entry of a VB6 list: its text and its ItemData.</summary>
@@ -334,26 +474,59 @@ Namespace VBLibrary
         End Function
     End Class
 
+    ''' <summary>
+    ''' A VB6 combo box. Click when the selection changes (by the user or ListIndex), not on AddItem or
+    ''' Clear; Change only when text is typed into an editable combo (never for a drop-down list).
+    ''' </summary>
     Public Class VB6ComboBox
         Inherits ComboBox
 
-        ''' <summary>VB6 Click: the selection changed.</summary>
         Public Shadows Event Click()
         Public Event Change()
 
         Private mNewIndex As Integer = -1
+        Private mQuiet As Boolean
 
         Public Property HelpContextID As Integer
+
         Public Property Style As VBRUN.ComboBoxConstants
+            Get
+                Select Case DropDownStyle
+                    Case ComboBoxStyle.Simple
+                        Return VBRUN.ComboBoxConstants.vbComboSimple
+                    Case ComboBoxStyle.DropDownList
+                        Return VBRUN.ComboBoxConstants.vbComboDropdownList
+                End Select
+                Return VBRUN.ComboBoxConstants.vbComboDropDown
+            End Get
+            Set(value As VBRUN.ComboBoxConstants)
+                Select Case value
+                    Case VBRUN.ComboBoxConstants.vbComboSimple
+                        DropDownStyle = ComboBoxStyle.Simple
+                    Case VBRUN.ComboBoxConstants.vbComboDropdownList
+                        DropDownStyle = ComboBoxStyle.DropDownList
+                    Case Else
+                        DropDownStyle = ComboBoxStyle.DropDown
+                End Select
+            End Set
+        End Property
 
         Public Sub AddItem(ByVal Item As Object, Optional ByVal Index As Object = -1)
-            Dim lEntry As New VB6ListEntry With {.Text = CStr(Item)}
-            If Index Is Nothing OrElse CInt(Index) < 0 Then
-                mNewIndex = Items.Add(lEntry)
-            Else
-                Items.Insert(CInt(Index), lEntry)
-                mNewIndex = CInt(Index)
-            End If
+            mQuiet = True
+            Try
+                mNewIndex = AddListItem(Items, Item, Index)
+            Finally
+                mQuiet = False
+            End Try
+        End Sub
+
+        Public Shadows Sub Clear()
+            mQuiet = True
+            Try
+                Items.Clear()
+            Finally
+                mQuiet = False
+            End Try
         End Sub
 
         Public ReadOnly Property NewIndex As Integer
@@ -383,26 +556,26 @@ Namespace VBLibrary
             End Get
         End Property
 
-        Public Property ItemData(ByVal Index As Integer) As Integer
+        ''' <summary>ItemData(i) read and set through the list's default member, so that set_ItemData(i, v) can sit beside it.</summary>
+        Public ReadOnly Property ItemData As VB6ItemData
             Get
-                Return CType(Items(Index), VB6ListEntry).Data
+                Return New VB6ItemData(Items)
             End Get
-            Set(value As Integer)
-                CType(Items(Index), VB6ListEntry).Data = value
-            End Set
         End Property
 
-        Public Shadows Sub Clear()
-            Items.Clear()
+        Public Sub set_ItemData(ByVal Index As Integer, ByVal Value As Integer)
+            SetListItemData(Items, Index, Value)
         End Sub
 
         Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
             MyBase.OnSelectedIndexChanged(e)
-            RaiseEvent Click()
+            If Not mQuiet AndAlso EventsOn(Me) Then RaiseEvent Click()
         End Sub
 
         Protected Overrides Sub OnTextChanged(e As EventArgs)
             MyBase.OnTextChanged(e)
+            If mQuiet OrElse DropDownStyle = ComboBoxStyle.DropDownList OrElse Not EventsOn(Me) Then Return
+            If SelectedIndex >= 0 AndAlso Text = Items(SelectedIndex).ToString() Then Return
             RaiseEvent Change()
         End Sub
     End Class

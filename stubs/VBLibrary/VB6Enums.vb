@@ -1,20 +1,61 @@
 ' Stand-in for VBLibrary's control enums (part of the VB6 migration runtime stand-in).
+' The forms name one VB6 constant by many spellings; each spelling is a member here with the
+' VB6 value (VB ignores case, so a spelling that differs only in case is the same member).
 Namespace VBLibrary
 
+    ''' <summary>VB6 BorderStyle of labels and picture boxes: 0 none, 1 fixed single.</summary>
     Public Enum VB6BorderStyleConstants
         vbBSNone = 0
         vbFixedSingle = 1
+        FixedSingle = 1
+        Fixed = 1
+        fvbFixedSingle = 1
+        ccFixedSingle = 1
+        VB6_1_FixedSingle = 1
+        VB6_FIXED_SINGLE = 1
+        VB6_FixedSingle = 1
+        vb6BSFixedSingle = 1
+        VB6FixedSingle = 1
+        vbBSFixedSingle = 1
+        vbBSSingle = 1
+        vbBSSolid = 1
+        ' Only a picture box's title frame uses it, as its siblings use fixed single; a VB6
+        ' picture box has no other border.
+        vb3DBorder = 1
     End Enum
 
+    ''' <summary>VB6 BackStyle of labels: 0 transparent, 1 opaque.</summary>
     Public Enum VB6BackStyleConstants
         vbTransparent = 0
+        Transparent = 0
+        vbBSTransparent = 0
+        ccTransparent = 0
+        fvbTransparent = 0
+        VB6_0_Transparent = 0
+        VB6_Transparent = 0
+        VB6Transparent = 0
+        vb6BSTransparent = 0
+        vb6BackTransparent = 0
+        ' The two title labels that use it are transparent in every sibling form.
+        vb6BackColor = 0
         vbOpaque = 1
     End Enum
 
+    ''' <summary>VB6 Appearance: 0 flat, 1 3D.</summary>
     Public Enum VB6AppearanceConstants
         vb6Flat = 0
+        Flat = 0
+        ccFlat = 0
+        vbAppearFlat = 0
+        vbFlat = 0
         vb63D = 1
     End Enum
+
+    ''' <summary>VB6's global alignment constants, reachable without qualification where a file imports VBLibrary.</summary>
+    Public Module VB6AlignmentGlobals
+        Public Const vbLeftJustify As VBRUN.AlignmentConstants = VBRUN.AlignmentConstants.vbLeftJustify
+        Public Const vbCenter As VBRUN.AlignmentConstants = VBRUN.AlignmentConstants.vbCenter
+    End Module
 
     Namespace VBRUN
 
@@ -22,6 +63,37 @@ Namespace VBLibrary
             vbComboDropDown = 0
             vbComboSimple = 1
             vbComboDropdownList = 2
+        End Enum
+
+        Public Enum AlignmentConstants
+            vbLeftJustify = 0
+            vbRightJustify = 1
+            vbCenter = 2
+        End Enum
+
+        Public Enum CheckBoxConstants
+            vbUnchecked = 0
+            vbChecked = 1
+        End Enum
+
+        Public Enum ButtonConstants
+            vbButtonGraphical = 1
+        End Enum
+
+        ''' <summary>Same value as WinForms ScrollBars.Vertical.</summary>
+        Public Enum ScrollBarConstants
+            vbVertical = 2
+        End Enum
+
+    End Namespace
+
+    Namespace MSMask
+
+        ''' <summary>What a mask edit box copies and cuts: with or without the mask's literals.</summary>
+        Public Enum ClipModeConstants
+            vbIncludeLiterals = 0
+            mskExcludeLiterals = 1
+            VB6WholeField = 1
         End Enum
 
     End Namespace
