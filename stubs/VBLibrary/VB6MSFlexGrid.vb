@@ -1,4 +1,4 @@
-' Stand-in for VBLibrary's VB6Control and VB6MSFlexGrid (part of the VB6 migration runtime stand-in),
+' Stand-in for VBLibrary's VB6MSFlexGrid (part of the VB6 migration runtime stand-in),
 ' with the MSFlexGridLib enums: an owner-drawn grid of text cells worked through a current cell
 ' (Row/Col then Text), row 0 the fixed header, widths in twips, a click moving Row/Col first.
 Imports System.Drawing
@@ -6,47 +6,6 @@ Imports System.Windows.Forms
 Imports System.ComponentModel
 
 Namespace VBLibrary
-
-    ''' <summary>A VB6 control: Left/Top/Width/Height in twips (15 to the pixel).</summary>
-    Public Class VB6Control
-        Inherits Control
-
-        Public Shadows Property Left As Integer
-            Get
-                Return MyBase.Left * 15
-            End Get
-            Set(value As Integer)
-                MyBase.Left = value \ 15
-            End Set
-        End Property
-
-        Public Shadows Property Top As Integer
-            Get
-                Return MyBase.Top * 15
-            End Get
-            Set(value As Integer)
-                MyBase.Top = value \ 15
-            End Set
-        End Property
-
-        Public Shadows Property Width As Integer
-            Get
-                Return MyBase.Width * 15
-            End Get
-            Set(value As Integer)
-                MyBase.Width = value \ 15
-            End Set
-        End Property
-
-        Public Shadows Property Height As Integer
-            Get
-                Return MyBase.Height * 15
-            End Get
-            Set(value As Integer)
-                MyBase.Height = value \ 15
-            End Set
-        End Property
-    End Class
 
     ''' <summary>The cells and per-column settings of a VB6MSFlexGrid. The indexed properties live here so that
     ''' VB6MSFlexGrid can add the set_ColWidth-style subs that the migrated code also calls.</summary>
