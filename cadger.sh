@@ -4,7 +4,7 @@
 # PostgreSQL on 127.0.0.1 with the databases made from db/schema.sql.
 set -euo pipefail
 cd "$(dirname "$0")"
-export MONO_IOMAP=all DOTNET_CLI_TELEMETRY_OPTOUT=1 DOTNET_NOLOGO=1
+export LANG=pt_BR.UTF-8 MONO_IOMAP=all DOTNET_CLI_TELEMETRY_OPTOUT=1 DOTNET_NOLOGO=1
 
 install_missing() {
   local need=()

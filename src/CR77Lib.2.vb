@@ -23,6 +23,8 @@ Partial Module CR77Lib
 	Public oFAD As CRLib80.CRFAD
 	Public oSegMgr As CRSegMgr80.CRGerenciadorSeguranca
 	Public CR_oRegConexao As CRCnxMgr80.CRRegConexao
+	Public oProgresso As CRLib80.CRProgresso
+	Public oCalend As CRLib80.CRCalendario
 	Public I_LogrCep As TD_LogrCep
 
 	' The company whose registers the session company uses, per subject: lotações, cost centres,

@@ -151,6 +151,9 @@ Module CR77LibLogin
 		CR77Lib.oSegMgr = New CRSegMgr80.CRGerenciadorSeguranca With {.CR_Conexao = HSIS.BDConexao}
 		CR77Lib.oAudit = New CRAudit80.CRAuditoria With {.CR_aConexao = HSIS.BDConexao, .CR_aNroModulo = HSIS.NroModulo,
 			.CR_aUserID = HSIS.UsrNome, .CR_aAtiva = HSIS.GeraTrilha}
+		CR77Lib.oProgresso = New CRLib80.CRProgresso
+		CR77Lib.oCalend = New CRLib80.CRCalendario
+		CRSelMat80.CRMATR.Conexao = HSIS.BDConexao
 		CR77Lib.CR_oRegConexao = New CRCnxMgr80.CRRegConexao With {.FonteDados = HConexLoginAtivo.FonteDados, .UserID = HSIS.UsrNome}
 		oRegistry = New CRRegMgr80.CRGerenciadorRegistro
 		If oLogin Is Nothing Then oLogin = New CRLgnMgr80.CRGerenciadorLogin
