@@ -9,6 +9,13 @@ Module CR77LibView
 		FMDI = pMDI
 	End Sub
 
+	''' <summary>Centres a screen in the main window's client area.</summary>
+	Public Sub CR_s76CenterForm(ByVal pForm As System.Windows.Forms.Form)
+		If FMDI Is Nothing Then Return
+		Dim lArea As System.Drawing.Size = FMDI.ClientSize
+		pForm.Location = New System.Drawing.Point(Math.Max(0, (lArea.Width - pForm.Width) \ 2), Math.Max(0, (lArea.Height - pForm.Height) \ 2))
+	End Sub
+
 	''' <summary>Loads the customizations of the client in HSIS.CustomID; none ship with this module: 0.</summary>
 	Public Function CR_f77CarregaCustomizacoes() As Short
 		Return 0
