@@ -76,4 +76,40 @@ Friend Module Sessao
         Return CR77LibView.FMDI
     End Function
 
+    ''' <summary>Behind the gate, the main window with company 1 picked, as a user starts a job.</summary>
+    Public Function AbreEmpresa() As MDICadastros
+        Dim lMDI As MDICadastros = AbreMDI()
+        lMDI.cbEmpresa.ListIndex = 0
+        Return lMDI
+    End Function
+
+    Private ReadOnly mPosicoes As New Dictionary(Of String, Integer)(StringComparer.OrdinalIgnoreCase) From {
+        {"SAI", 1}, {"INCLUI", 3}, {"EDITA", 4}, {"EXCLUI", 5}, {"SALVA", 6}, {"CANCELA", 7}, {"SELECT", 8}, {"IMPRIME", 9}}
+
+    ''' <summary>Clicks the toolbar button with that key (a disabled or hidden button does nothing).</summary>
+    Public Sub Clica(ByVal pBarra As CRToolBar80.CRTBAR, ByVal pChave As String)
+        pBarra.CR_ClicaBotao(mPosicoes(pChave))
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The next pick list that opens picks row pLinha (0-based, in the order shown).</summary>
+    Public Sub EscolheNaLista(ByVal pLinha As Integer)
+        Dim lHandler As CRPLst80.PLLista.AbertaEventHandler = Nothing
+        lHandler = Sub(l)
+                       RemoveHandler CRPLst80.PLLista.Aberta, lHandler
+                       l.Escolhe(pLinha)
+                   End Sub
+        AddHandler CRPLst80.PLLista.Aberta, lHandler
+    End Sub
+
+    ''' <summary>The text of the last report request the report engine recorded.</summary>
+    Public Function UltimoRelatorio() As String
+        Return IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoPedido)
+    End Function
+
+    ''' <summary>The single value a query returns.</summary>
+    Public Function Valor(ByVal pSql As String) As Object
+        Return Sql(pSql).Fields(0).Value
+    End Function
+
 End Module
