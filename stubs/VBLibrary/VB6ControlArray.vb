@@ -1,7 +1,12 @@
 ' Stand-in for VBLibrary's control arrays (part of the VB6 migration runtime stand-in).
 ' An array is indexed by the VB6 Index in each control's name suffix (mnuCadOpc_045 is
-' mnuCadOpc(45)); its elements' events reach the form's method <arrayName>_<Event>(Index).
+' mnuCadOpc(45)); its elements' events reach the form's method <arrayName>_<Event>(Index, the
+' event's own arguments): a VB6-style event passes them (ByRef ones come back), a WinForms
+' (sender, e) event passes the Index only. An element with an Index property gets its Index.
+Imports System.Linq.Expressions
 Imports System.Reflection
+Imports System.Runtime.ExceptionServices
+Imports Microsoft.VisualBasic.CompilerServices
 Imports System.Windows.Forms
 
 Namespace VBLibrary
@@ -13,7 +18,21 @@ Namespace VBLibrary
 
         Public Sub New(ByVal Controls As T())
             For Each lCtl As T In Controls
-                If lCtl IsNot Nothing Then mItems(IndexOf(lCtl)) = lCtl
+                If lCtl Is Nothing Then Continue For
+                Dim lIndex As Integer = IndexOf(lCtl)
+                mItems(lIndex) = lCtl
+                SetIndex(lCtl, lIndex)
+            Next
+        End Sub
+
+        ''' <summary>An element with a writable Index property (a VB6 control's Index) gets its VB6 Index.</summary>
+        Private Shared Sub SetIndex(ByVal pCtl As Object, ByVal pIndex As Integer)
+            For Each lProp As PropertyInfo In pCtl.GetType().GetProperties(BindingFlags.Instance Or BindingFlags.Public)
+                If String.Equals(lProp.Name, "Index", StringComparison.OrdinalIgnoreCase) AndAlso lProp.CanWrite AndAlso
+                   lProp.GetIndexParameters().Length = 0 Then
+                    lProp.SetValue(pCtl, Conversions.ChangeType(pIndex, lProp.PropertyType), Nothing)
+                    Return
+                End If
             Next
         End Sub
 
@@ -96,11 +115,17 @@ Namespace VBLibrary
 
     End Module
 
-    ''' <summary>Receives one element's event and calls the form's handler with the Index first, then the event's own arguments.</summary>
+    ''' <summary>
+    ''' Receives one element's event and calls the form's handler with the Index first; a VB6-style event
+    ''' (e.g. KeyPress(ByRef KeyAscii)) also passes its own arguments after the Index, and what the handler
+    ''' writes to a ByRef one goes back to the event. A WinForms (sender, e) event passes the Index only.
+    ''' </summary>
     Friend Class VB6EventSink
         Private ReadOnly mForm As Object
         Private ReadOnly mHandler As MethodInfo
         Private ReadOnly mIndex As Short
+        Private mPassArgs As Boolean
+        Private mArgTypes As Type()
 
         Friend Sub New(ByVal pForm As Object, ByVal pHandler As MethodInfo, ByVal pIndex As Short)
             mForm = pForm
@@ -108,31 +133,52 @@ Namespace VBLibrary
             mIndex = pIndex
         End Sub
 
+        ''' <summary>A delegate of the event's type that packs its arguments, calls Raise and writes ByRef ones back.</summary>
         Friend Function CreateDelegate(ByVal pType As Type) As [Delegate]
             Dim lParams As ParameterInfo() = pType.GetMethod("Invoke").GetParameters()
-            Dim lExprParams As New List(Of System.Linq.Expressions.ParameterExpression)
+            mPassArgs = Not (lParams.Length = 2 AndAlso lParams(0).ParameterType Is GetType(Object) AndAlso
+                             GetType(EventArgs).IsAssignableFrom(lParams(1).ParameterType))
+            mArgTypes = Array.ConvertAll(lParams, AddressOf ElementType)
+            Dim lExprParams As New List(Of ParameterExpression)
             For Each lP As ParameterInfo In lParams
-                lExprParams.Add(System.Linq.Expressions.Expression.Parameter(lP.ParameterType, lP.Name))
+                lExprParams.Add(Expression.Parameter(lP.ParameterType, lP.Name))
             Next
-            Dim lArgs As System.Linq.Expressions.Expression = System.Linq.Expressions.Expression.NewArrayInit(GetType(Object),
-                lExprParams.ConvertAll(Function(x) CType(System.Linq.Expressions.Expression.Convert(x, GetType(Object)), System.Linq.Expressions.Expression)))
-            Dim lCall As System.Linq.Expressions.Expression = System.Linq.Expressions.Expression.Call(
-                System.Linq.Expressions.Expression.Constant(Me), GetType(VB6EventSink).GetMethod("Raise", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public), lArgs)
-            Return System.Linq.Expressions.Expression.Lambda(pType, lCall, lExprParams).Compile()
+            Dim lArgs As ParameterExpression = Expression.Variable(GetType(Object()), "args")
+            Dim lBody As New List(Of Expression)
+            lBody.Add(Expression.Assign(lArgs, Expression.NewArrayInit(GetType(Object),
+                lExprParams.ConvertAll(Function(x) CType(Expression.Convert(x, GetType(Object)), Expression)))))
+            lBody.Add(Expression.Call(Expression.Constant(Me), GetType(VB6EventSink).GetMethod("Raise"), lArgs))
+            For i As Integer = 0 To lParams.Length - 1
+                If lParams(i).ParameterType.IsByRef Then
+                    lBody.Add(Expression.Assign(lExprParams(i),
+                        Expression.Convert(Expression.ArrayIndex(lArgs, Expression.Constant(i)), lExprParams(i).Type)))
+                End If
+            Next
+            lBody.Add(Expression.Empty())
+            Return Expression.Lambda(pType, Expression.Block({lArgs}, lBody), lExprParams).Compile()
         End Function
 
         Public Sub Raise(ByVal pArgs As Object())
             Dim lParams As ParameterInfo() = mHandler.GetParameters()
             Dim lCall(lParams.Length - 1) As Object
-            If lCall.Length > 0 Then lCall(0) = mIndex
-            ' VB6 handlers take (Index, own arguments); WinForms (sender, e) arguments are not passed on.
-            Dim lOwn As Integer = 0
-            If pArgs.Length = 2 AndAlso TypeOf pArgs(1) Is EventArgs Then lOwn = -1
-            For i As Integer = 1 To lCall.Length - 1
-                If lOwn >= 0 AndAlso i - 1 < pArgs.Length Then lCall(i) = pArgs(i - 1)
+            Dim lOwn As Integer = If(mPassArgs, Math.Min(pArgs.Length, lCall.Length - 1), 0)
+            If lCall.Length > 0 Then lCall(0) = Conversions.ChangeType(mIndex, ElementType(lParams(0)))
+            For i As Integer = 1 To lOwn
+                lCall(i) = Conversions.ChangeType(pArgs(i - 1), ElementType(lParams(i)))
             Next
-            mHandler.Invoke(mForm, lCall)
+            Try
+                mHandler.Invoke(mForm, lCall)
+            Catch ex As TargetInvocationException
+                ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
+            End Try
+            For i As Integer = 1 To lOwn
+                If lParams(i).ParameterType.IsByRef Then pArgs(i - 1) = Conversions.ChangeType(lCall(i), mArgTypes(i - 1))
+            Next
         End Sub
+
+        Private Shared Function ElementType(ByVal pParam As ParameterInfo) As Type
+            Return If(pParam.ParameterType.IsByRef, pParam.ParameterType.GetElementType(), pParam.ParameterType)
+        End Function
     End Class
 
 End Namespace
