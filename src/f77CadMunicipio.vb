@@ -21,7 +21,7 @@ Friend Class f77CadMunicipio
         CRTBAR1.CR_MostraTitulo(Mostra)
     End Sub
     'Exibe ============================================================
-    Public Sub Exibe(ByVal ModoSelecao As Boolean, ByVal pCodigo As Short)
+    Public Sub Exibe(Optional ByVal ModoSelecao As Boolean = False, Optional ByVal pCodigo As Short = 0)
         '------------------------------------------------------------
 
         CRTBAR1.CR_MostraTitulo(CR77LibLogin.HSIS.MostraTituloTBar)

@@ -107,6 +107,15 @@ Friend Module Sessao
         Return IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoPedido)
     End Function
 
+    ''' <summary>A click (or double click) on row pLinha of a grid, as the user's click selects it.</summary>
+    Public Sub ClicaGrade(ByVal pGrade As VBLibrary.VB6MSFlexGrid, ByVal pLinha As Integer, Optional ByVal pDuplo As Boolean = False)
+        pGrade.Row = pLinha
+        pGrade.Col = 0
+        Dim lMetodo = GetType(Control).GetMethod(If(pDuplo, "OnDoubleClick", "OnClick"), Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        lMetodo.Invoke(pGrade, New Object() {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>The single value a query returns.</summary>
     Public Function Valor(ByVal pSql As String) As Object
         Return Sql(pSql).Fields(0).Value

@@ -42,6 +42,25 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub About_IsModal_ShowingTheSession_AndBlocksUntilClosed()
+        Dim lMDI As MDICadastros = Sessao.AbreEmpresa()
+        Dim lVisto As String = Nothing
+        Dim lTimer As New Timer With {.Interval = 100}
+        AddHandler lTimer.Tick, Sub()
+                                    Dim lSobre = Application.OpenForms.OfType(Of f77InfoSessao)().FirstOrDefault()
+                                    If lSobre Is Nothing OrElse Not lSobre.Visible Then Return
+                                    lTimer.Stop()
+                                    lVisto = lSobre.lblEmpresa.Text
+                                    lSobre.cmdOK.PerformClick()
+                                End Sub
+        lTimer.Start()
+        lMDI.mnuAjuOpc_002.PerformClick()
+        ' The menu's Show(1) returned only after the window was seen open and closed.
+        Assert.Equal("1 - Matriz Teste", lVisto)
+        Assert.Empty(Application.OpenForms.OfType(Of f77InfoSessao)())
+    End Sub
+
+    <Fact>
     Public Sub Exit_AsksConfirmation_AndNoKeepsTheWindow()
         Dim lMDI As MDICadastros = Sessao.AbreMDI()
         lMDI.cbEmpresa.ListIndex = 0
