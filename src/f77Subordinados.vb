@@ -41,13 +41,11 @@ Partial Friend Class f77Subordinados
         Dim lbHouveAlteracao As Boolean
 
         ' checa privilégio, pois muda base de dados
-        With CR77Lib
-            ' Stops before any database change when the user lacks the privilege read in
-            ' Form_Load.
-            If Not .CR_f76ChecaUsrPriv(lsUsrPrivInd, 2, 0) Then
-                Exit Sub
-            End If
-        End With
+        ' Stops before any database change when the user lacks the privilege read in
+        ' Form_Load.
+        If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, 2, 0) Then
+            Exit Sub
+        End If
 
         Me.MousePointer = vbHourglass
 
@@ -135,11 +133,9 @@ Partial Friend Class f77Subordinados
     Private Sub cmdSubstitui_Click() Handles cmdSubstitui.Click ' VB6 OK!!!
 
         ' checa privilégio, pois modifica base de dados
-        With CR77Lib
-            If Not .CR_f76ChecaUsrPriv(lsUsrPrivInd, 2, 0) Then
-                Exit Sub
-            End If
-        End With
+        If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, 2, 0) Then
+            Exit Sub
+        End If
 
         Me.MousePointer = vbHourglass
 

@@ -673,6 +673,13 @@ Namespace VBLibrary
     ''' <summary>A VB6 line: X1/Y1 to X2/Y2 in twips within its Container, drawn in ForeColor.</summary>
     Public Class VB6Line
         Inherits Control
+        Implements System.ComponentModel.ISupportInitialize
+
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
 
         Private mX1, mY1, mX2, mY2 As Single
 
