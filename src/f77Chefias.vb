@@ -97,6 +97,96 @@ Friend Class f77Chefias
 
 	End Sub
 
+	''' <summary>
+	''' Loads the chiefs of the company (LOTACAO_RESPONSAVEL) into the tree. By collaborator (ordered by
+	''' matrícula or, with chkOrdem, by name): each chief (key PES, Tag his person code, text
+	''' "matrícula-name"), under him each of his filiais (FIL, Tag the filial) and under it each of his
+	''' lotações (LOT, Tag the lotação code, text "code-name"). By lotação: each filial and lotação with
+	''' its chiefs.
+	''' </summary>
+	Private Sub sCarregaChefias()
+		Dim No As VBLibrary.VB6Node
+		Dim sChavePes As String
+		Dim sChaveFil As String
+		Dim sChaveLot As String
+
+		On Error GoTo TrataErro
+
+		MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+
+		With TVChefias
+			.Nodes.Clear()
+			.Style = VBLibrary.MSComctlLib.TreeStyleConstants.tvwTreelinesPlusMinusPictureText
+			.Indentation = 2
+			.LabelEdit = VBLibrary.MSComctlLib.LabelEditConstants.tvwManual
+			.ImageList = MDICadastros.ImageList1
+			No = .Nodes.Add(Nothing, VBLibrary.MSComctlLib.TreeRelationshipConstants.tvwNext, "Root", "Chefias", 0, 0)
+			No.Image = 6
+			No.Expanded = True
+		End With
+
+		With oChefias
+			.CodEmpresa = HSIS.CodEmpresa
+			.TotalSet = True
+			If lfOptVisualiza = 1 Then
+				.OrdemSet = 2
+			ElseIf chkOrdem.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked Then
+				.OrdemSet = 1
+			Else
+				.OrdemSet = 0
+			End If
+			.MontaSet(P_EmpLotac, HSIS.CustomID)
+			Do While .Retorno = 0
+				If lfOptVisualiza = 0 Then
+					sChavePes = "PES" & .CodPessoa
+					sChaveFil = "FIL" & .CodPessoa & "_" & .NroFilial
+					sChaveLot = "LOT" & .CodPessoa & "_" & .NroFilial & "_" & .CodLotacao
+					If fAchaNo(sChavePes) Is Nothing Then
+						No = TVChefias.Nodes.Add("Root", VBLibrary.MSComctlLib.TreeRelationshipConstants.tvwChild, sChavePes, .Matricula & "-" & .NomePessoa, 0, 0)
+						No.Tag = .CodPessoa
+						No.Image = If(Trim(.UltSituacao) <> "3", 7, 15)
+					End If
+					If fAchaNo(sChaveFil) Is Nothing Then
+						No = TVChefias.Nodes.Add(sChavePes, VBLibrary.MSComctlLib.TreeRelationshipConstants.tvwChild, sChaveFil, "Filial " & VBLibrary.VB6Methods.Format6(.NroFilial, "0000", 0, 0), 0, 0)
+						No.Tag = .NroFilial
+					End If
+					No = TVChefias.Nodes.Add(sChaveFil, VBLibrary.MSComctlLib.TreeRelationshipConstants.tvwChild, sChaveLot, .CodLotacao & "-" & .DenomLotacao, 0, 0)
+					No.Tag = .CodLotacao
+				Else
+					sChaveFil = "FIL" & .NroFilial
+					sChaveLot = "LOT" & .NroFilial & "_" & .CodLotacao
+					If fAchaNo(sChaveFil) Is Nothing Then
+						No = TVChefias.Nodes.Add("Root", VBLibrary.MSComctlLib.TreeRelationshipConstants.tvwChild, sChaveFil, "Filial " & VBLibrary.VB6Methods.Format6(.NroFilial, "0000", 0, 0), 0, 0)
+						No.Tag = .NroFilial
+					End If
+					If fAchaNo(sChaveLot) Is Nothing Then
+						No = TVChefias.Nodes.Add(sChaveFil, VBLibrary.MSComctlLib.TreeRelationshipConstants.tvwChild, sChaveLot, .CodLotacao & "-" & .DenomLotacao, 0, 0)
+						No.Tag = .CodLotacao
+					End If
+					No = TVChefias.Nodes.Add(sChaveLot, VBLibrary.MSComctlLib.TreeRelationshipConstants.tvwChild, "PES" & .CodPessoa & "_" & sChaveLot, .Matricula & "-" & .NomePessoa, 0, 0)
+					No.Tag = .CodPessoa
+					No.Image = If(Trim(.UltSituacao) <> "3", 7, 15)
+				End If
+				.LeProximo(HSIS.CustomID, P_EmpLotac)
+			Loop
+		End With
+
+TrataSaida:
+		MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+		Exit Sub
+
+TrataErro:
+		oErr.CR_TrataErros(Err.Number, ErrorToString, 0, "Carga das Chefias")
+		Resume TrataSaida
+	End Sub
+
+	''' <summary>The tree's node with key pChave; Nothing when there is none.</summary>
+	Private Function fAchaNo(ByVal pChave As String) As VBLibrary.VB6Node
+		On Error Resume Next
+		fAchaNo = Nothing
+		fAchaNo = TVChefias.Nodes(pChave)
+	End Function
+
     Private Sub cbEmpresa_Click() Handles cbEmpresa.Click
         Dim sTexto As String
         Dim iPos As Short

@@ -149,6 +149,141 @@ TrataErro:
 		opStatusChefia(1).Value = False
 	End Sub
 
+	''' <summary>
+	''' Loads the chiefs of the company (LOTACAO_RESPONSAVEL) into the tree. By collaborator (ordered by
+	''' matrícula or, with chkOrdem, by name): each chief (key PES, Tag his person code, text
+	''' "matrícula-name"), under him each of his filiais (FIL, Tag the filial) and under it each of his
+	''' lotações (LOT, Tag the lotação code, text "code-name"). By lotação: each filial and lotação with
+	''' its chiefs.
+	''' </summary>
+	Private Sub sCarregaChefias()
+		Dim No As VBLibrary.VB6Node
+		Dim sChavePes As String
+		Dim sChaveFil As String
+		Dim sChaveLot As String
+
+		On Error GoTo TrataErro
+
+		MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+
+		With TVChefias
+			.Nodes.Clear()
+			.Style = VBLibrary.MSComctlLib.TreeStyleConstants.tvwTreelinesPlusMinusPictureText
+			.Indentation = 2
+			.LabelEdit = VBLibrary.MSComctlLib.LabelEditConstants.tvwManual
+			.ImageList = MDICadastros.ImageList1
+			No = .Nodes.Add(Nothing, VBLibrary.MSComctlLib.TreeRelationshipConstants.tvwNext, "Root", "Chefias", 0, 0)
+			No.Image = 6
+			No.Expanded = True
+		End With
+
+		With oChefias
+			.CodEmpresa = HSIS.CodEmpresa
+			.TotalSet = True
+			If lfOptVisualiza = 1 Then
+				.OrdemSet = 2
+			ElseIf chkOrdem.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked Then
+				.OrdemSet = 1
+			Else
+				.OrdemSet = 0
+			End If
+			.MontaSet(P_EmpLotac, HSIS.CustomID)
+			Do While .Retorno = 0
+				If lfOptVisualiza = 0 Then
+					sChavePes = "PES" & .CodPessoa
+					sChaveFil = "FIL" & .CodPessoa & "_" & .NroFilial
+					sChaveLot = "LOT" & .CodPessoa & "_" & .NroFilial & "_" & .CodLotacao
+					If fAchaNo(sChavePes) Is Nothing Then
+						No = TVChefias.Nodes.Add("Root", VBLibrary.MSComctlLib.TreeRelationshipConstants.tvwChild, sChavePes, .Matricula & "-" & .NomePessoa, 0, 0)
+						No.Tag = .CodPessoa
+						No.Image = If(Trim(.UltSituacao) <> "3", 7, 15)
+					End If
+					If fAchaNo(sChaveFil) Is Nothing Then
+						No = TVChefias.Nodes.Add(sChavePes, VBLibrary.MSComctlLib.TreeRelationshipConstants.tvwChild, sChaveFil, "Filial " & VBLibrary.VB6Methods.Format6(.NroFilial, "0000", 0, 0), 0, 0)
+						No.Tag = .NroFilial
+					End If
+					No = TVChefias.Nodes.Add(sChaveFil, VBLibrary.MSComctlLib.TreeRelationshipConstants.tvwChild, sChaveLot, .CodLotacao & "-" & .DenomLotacao, 0, 0)
+					No.Tag = .CodLotacao
+				Else
+					sChaveFil = "FIL" & .NroFilial
+					sChaveLot = "LOT" & .NroFilial & "_" & .CodLotacao
+					If fAchaNo(sChaveFil) Is Nothing Then
+						No = TVChefias.Nodes.Add("Root", VBLibrary.MSComctlLib.TreeRelationshipConstants.tvwChild, sChaveFil, "Filial " & VBLibrary.VB6Methods.Format6(.NroFilial, "0000", 0, 0), 0, 0)
+						No.Tag = .NroFilial
+					End If
+					If fAchaNo(sChaveLot) Is Nothing Then
+						No = TVChefias.Nodes.Add(sChaveFil, VBLibrary.MSComctlLib.TreeRelationshipConstants.tvwChild, sChaveLot, .CodLotacao & "-" & .DenomLotacao, 0, 0)
+						No.Tag = .CodLotacao
+					End If
+					No = TVChefias.Nodes.Add(sChaveLot, VBLibrary.MSComctlLib.TreeRelationshipConstants.tvwChild, "PES" & .CodPessoa & "_" & sChaveLot, .Matricula & "-" & .NomePessoa, 0, 0)
+					No.Tag = .CodPessoa
+					No.Image = If(Trim(.UltSituacao) <> "3", 7, 15)
+				End If
+				.LeProximo(HSIS.CustomID, P_EmpLotac)
+			Loop
+		End With
+
+TrataSaida:
+		MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+		Exit Sub
+
+TrataErro:
+		oErr.CR_TrataErros(Err.Number, ErrorToString, 0, "Carga das Chefias")
+		Resume TrataSaida
+	End Sub
+
+	''' <summary>The tree's node with key pChave; Nothing when there is none.</summary>
+	Private Function fAchaNo(ByVal pChave As String) As VBLibrary.VB6Node
+		On Error Resume Next
+		fAchaNo = Nothing
+		fAchaNo = TVChefias.Nodes(pChave)
+	End Function
+
+	''' <summary>
+	''' Estruturação Hierárquica: rebuilds the structure row of each collaborator of the company (of
+	''' every company when "Estrutura Toda Base" is checked) from the supervisors in PESSOA_FUNC. The
+	''' form may then be closed without the warning.
+	''' </summary>
+	Private Sub cmdEstrutHierarq_Click()
+		Dim oCmd As New ADODB.Command
+		Dim rst As ADODB.Recordset
+
+		On Error GoTo TrataErro
+
+		If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crAlteracao, 0) Then
+			Exit Sub
+		End If
+
+		MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+
+		oCmd.ActiveConnection = HSIS.BDConexao
+		oCmd.CommandText = "SELECT DISTINCT pfuCodPessoa FROM PESSOA_FUNC INNER JOIN MATRICULA_EXTERNA ON mteCodPessoa = pfuCodPessoa WHERE mteCandidato = 0"
+		If chkEstrutBase.Value = VBLibrary.VBRUN.CheckBoxConstants.vbUnchecked Then
+			oCmd.CommandText = oCmd.CommandText & " AND mteCodEmpresa = ?"
+			oCmd.Parameters.Append(oCmd.CreateParameter("e", ADODB.DataTypeEnum.adVarChar, , , HSIS.CodEmpresa))
+		End If
+		oCmd.CommandText = oCmd.CommandText & " ORDER BY pfuCodPessoa"
+		rst = oCmd.Execute()
+
+		Do Until rst.EOF
+			If Not fAjustaEstruChefia(CInt(rst.Fields("pfuCodPessoa").Value)) Then GoTo TrataSaida
+			rst.MoveNext()
+		Loop
+		rst.Close()
+
+		oAudit.CR_Registra("Cad. Chefias/Estruturação Hierárquica")
+		Modific = False
+		VBLibrary.VB6Methods.MsgBox6("Estruturação Hierárquica concluída!", MsgBoxStyle.Information, "Aviso")
+
+TrataSaida:
+		MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+		Exit Sub
+
+TrataErro:
+		oErr.CR_ExibeErros(Err.Number, Err.Description, 0, "Estruturação Hierárquica", 0)
+		Resume TrataSaida
+	End Sub
+
 	Private Sub cbEmpresa_Click() Handles cbEmpresa.Click
 		Dim lPos As Short
 		Dim sInfoEmp As String

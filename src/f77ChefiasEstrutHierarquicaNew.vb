@@ -229,6 +229,7 @@ ErrorHandler:
         iNivelAnt = 0
         iSupAnt = 0
 
+Proximo:
         With oEstrChefia
 
             Do While .Retorno = 0
@@ -304,7 +305,6 @@ ErrorHandler:
                     lCodPessoa = .CodPessoa
                 End If
 
-Proximo:
                 .LeProximo()
             Loop
 
@@ -316,7 +316,7 @@ Proximo:
 LocalError:
         ' Error 35603 raised while handling a record skips to the next record instead of aborting
         ' the whole load.
-        If Err.Number = 35603 Then Resume Proximo
+        If Err.Number = 35603 Then oEstrChefia.LeProximo() : Resume Proximo
 
         oErr.CR_TrataErros(Err.Number, ErrorToString, 0, "Exibição da Tela")
         Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
@@ -378,14 +378,14 @@ LocalError:
 
             ' The report is shown only if at least one row was found.
             If lExisteChefiaInativa Then
-                MessageBox.Show("Existem chefias inativas vinculadas no cadastro! Por favor, revisar a estrutura e Estruturar novamente.", "Aviso", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                System.Windows.Forms.MessageBox.Show("Existem chefias inativas vinculadas no cadastro! Por favor, revisar a estrutura e Estruturar novamente.", "Aviso", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
                 gerRes.CR_ExibeResumo(True)
             End If
 
         Catch ex As Exception
             ' Errors are shown to the user and not rethrown. The recordset and report manager are
             ' released in Finally either way.
-            MessageBox.Show(ex.Message & vbCrLf & vbCrLf & ex.StackTrace, "fVerificaChefiasInativas", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            System.Windows.Forms.MessageBox.Show(ex.Message & vbCrLf & vbCrLf & ex.StackTrace, "fVerificaChefiasInativas", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
         Finally
 
             If rst Is Nothing = False Then
@@ -559,6 +559,52 @@ LocalError:
             Call sCarregaChefias()
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Estruturação Hierárquica: rebuilds the structure row of each collaborator of the company (of
+    ''' every company when "Estrutura Todas Empresas" is checked) from the supervisors in PESSOA_FUNC
+    ''' and reloads the tree. The form may then be closed again.
+    ''' </summary>
+    Private Sub cmdEstrutHierarq_Click()
+        Dim oCmd As New ADODB.Command
+        Dim rst As Recordset = Nothing
+
+        On Error GoTo LocalError
+
+        If CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crAlteracao, 0) = False Then
+            Exit Sub
+        End If
+
+        Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
+
+        oCmd.ActiveConnection = HSIS.BDConexao
+        oCmd.CommandText = "SELECT DISTINCT pfuCodPessoa FROM PESSOA_FUNC INNER JOIN MATRICULA_EXTERNA ON mteCodPessoa = pfuCodPessoa WHERE mteCandidato = 0"
+        If chkEstrutBase.Value = VBRUN.CheckBoxConstants.vbUnchecked Then
+            oCmd.CommandText = oCmd.CommandText & " AND mteCodEmpresa = ?"
+            oCmd.Parameters.Append(oCmd.CreateParameter("e", ADODB.DataTypeEnum.adVarChar, , , HSIS.CodEmpresa))
+        End If
+        oCmd.CommandText = oCmd.CommandText & " ORDER BY pfuCodPessoa"
+        rst = oCmd.Execute()
+
+        Do Until rst.EOF
+            If Not fAjustaEstruChefia(CInt(rst.Fields("pfuCodPessoa").Value)) Then GoTo Saida
+            rst.MoveNext()
+        Loop
+        rst.Close()
+
+        oAudit.CR_Registra("Cad. Chefias/Estruturação Hierárquica")
+        bModific = False
+        sCarregaChefias()
+        VB6Methods.MsgBox6("Estruturação Hierárquica concluída!", MsgBoxStyle.Information, "Aviso")
+
+Saida:
+        Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
+        Exit Sub
+
+LocalError:
+        oErr.CR_ExibeErros(Err.Number, Err.Description, 0, "Estruturação Hierárquica", 0)
+        Resume Saida
     End Sub
 
     Private Sub Form_Activate() Handles MyBase.Activate

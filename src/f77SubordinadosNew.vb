@@ -213,7 +213,7 @@ Partial Class f77SubordinadosNew
             ' A dismissed person (situação "3") is refused only outside loading. Clearing Status
             ' sends the flow into the reset branch below.
             If CRMATR1.CR_oUltimaSituacao = "3" Then
-                MessageBox.Show("Um colaborador demitido não pode ser utilizado nesse cadastro!", "Aviso", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                System.Windows.Forms.MessageBox.Show("Um colaborador demitido não pode ser utilizado nesse cadastro!", "Aviso", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
                 Status = False
             End If
         End If
@@ -990,7 +990,7 @@ Erro_ListaT:
         Catch ex As Exception
             ' After an exception the function result is left unset, so the caller receives Nothing
             ' as the chain.
-            MessageBox.Show(ex.Message, "fBuscaChefiasRecursiva", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            System.Windows.Forms.MessageBox.Show(ex.Message, "fBuscaChefiasRecursiva", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
         Finally
             If Not lrs Is Nothing Then
                 lrs.Close()
