@@ -113,3 +113,94 @@ CREATE TABLE MASCARA_EDICAO (
     masReserva           VARCHAR(40),
     PRIMARY KEY (masNroCampo, masCampoDesemp)
 );
+
+-- Chefias (Cadastros > Chefias, Chefias para WEB). The people, filiais, person types and lotações
+-- are shared with other registers: created here only when absent, with the columns these jobs use.
+CREATE TABLE IF NOT EXISTS FILIAL (
+    filCodEmpresa  VARCHAR(10),
+    filNroFilial   INTEGER,
+    filNomeFilial  VARCHAR(60),
+    filHabilitado  INTEGER,
+    PRIMARY KEY (filCodEmpresa, filNroFilial)
+);
+ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filHabilitado INTEGER;
+CREATE TABLE IF NOT EXISTS TIPO_PESSOA (
+    tppCodTipoPessoa  VARCHAR(2) PRIMARY KEY,
+    tppDenominacao    VARCHAR(60),
+    tppCodAgrupMatr   VARCHAR(10)
+);
+ALTER TABLE TIPO_PESSOA ADD COLUMN IF NOT EXISTS tppCodAgrupMatr VARCHAR(10);
+CREATE TABLE IF NOT EXISTS PESSOA_PESS (
+    pesCodPessoa   INTEGER PRIMARY KEY,
+    pesTipoPessoa  VARCHAR(2)
+);
+CREATE TABLE IF NOT EXISTS MATRICULA_EXTERNA (
+    mteCodPessoa       INTEGER PRIMARY KEY,
+    mteNroMatrExterno  VARCHAR(20),
+    mteNomeExtenso     VARCHAR(100),
+    mteCodEmpresa      VARCHAR(10),
+    mteNroFilial       INTEGER,
+    mteCodAgrupMatr    VARCHAR(10),
+    mteUltSituacao     VARCHAR(2),
+    mteCandidato       INTEGER DEFAULT 0
+);
+CREATE TABLE IF NOT EXISTS PESSOA_FUNC (
+    pfuCodPessoa        INTEGER PRIMARY KEY,
+    pfuCodLotacao       VARCHAR(30),
+    pfuNroRegistro      VARCHAR(20),
+    pfuCodPessoaSuperv  INTEGER
+);
+ALTER TABLE PESSOA_FUNC ADD COLUMN IF NOT EXISTS pfuCodPessoaSuperv INTEGER;
+CREATE TABLE IF NOT EXISTS LOTACAO (
+    lotCodEmpresa   VARCHAR(10),
+    lotCodLotacao   VARCHAR(30),
+    lotDenominacao  VARCHAR(60),
+    lotHabilitado   INTEGER DEFAULT 0,
+    PRIMARY KEY (lotCodEmpresa, lotCodLotacao)
+);
+ALTER TABLE LOTACAO ADD COLUMN IF NOT EXISTS lotHabilitado INTEGER DEFAULT 0;
+-- The chiefs of each lotação (grade and status T titular / I interino kept for CST0042).
+CREATE TABLE LOTACAO_RESPONSAVEL (
+    ltrCodPessoa     INTEGER,
+    ltrCodEmpresa    VARCHAR(10),
+    ltrNroFilial     INTEGER,
+    ltrCodLotacao    VARCHAR(30),
+    ltrGrauChefia    VARCHAR(10),
+    ltrStatusChefia  VARCHAR(1),
+    PRIMARY KEY (ltrCodPessoa, ltrCodEmpresa, ltrNroFilial, ltrCodLotacao)
+);
+-- Grades of chief (auxiliary code table: code and name).
+CREATE TABLE GRCHEFIA (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(60)
+);
+-- The hierarchical structure: one row per collaborator, his chain of supervisors in 20 slots of 12 digits.
+CREATE TABLE ESTRUTURA_CHEFIAS (
+    echCodPessoa         INTEGER PRIMARY KEY,
+    echCodEmpresa        VARCHAR(10),
+    echNroFilial         INTEGER,
+    echCodEmpLotac       VARCHAR(10),
+    echCodLotacao        VARCHAR(30),
+    echNivelChefia       INTEGER,
+    echEstrutEspecifica  VARCHAR(240),
+    echEstrutNavegacao   VARCHAR(240),
+    echCodGPS            INTEGER,
+    echGestor            INTEGER
+);
+-- The supervisors of each collaborator over time.
+CREATE TABLE HIST_CHEFIAS (
+    hchCodPessoa         INTEGER,
+    hchDataAlteracao     DATE,
+    hchCodPessoaSuperv   INTEGER,
+    hchCodEmpresaSuperv  VARCHAR(10),
+    hchNroFilialSuperv   INTEGER,
+    PRIMARY KEY (hchCodPessoa, hchDataAlteracao, hchCodPessoaSuperv)
+);
+-- The chief tree of the web portal (columns in this order: the tree is regenerated with positional INSERTs).
+CREATE TABLE WEB_CHEFIA (
+    Nivel           INTEGER,
+    CodChefe        INTEGER,
+    CodSubordinado  INTEGER,
+    CodEmpresa      VARCHAR(10),
+    PRIMARY KEY (Nivel, CodChefe, CodSubordinado)
+);
