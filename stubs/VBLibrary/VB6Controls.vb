@@ -276,9 +276,10 @@ Namespace VBLibrary
             End Set
         End Property
 
+        ''' <summary>The VB6 Picture: the picture set by code, else the one the designer set (as BackgroundImage).</summary>
         Public Property Picture As System.Drawing.Image
             Get
-                Return Image
+                Return If(Image, BackgroundImage)
             End Get
             Set(value As System.Drawing.Image)
                 Image = value
