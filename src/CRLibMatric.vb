@@ -27,11 +27,11 @@ Module CRLibMatric
 	''' <summary>The settings the next CR_fStartMATRIC applies.</summary>
 	Public MATRIC As New TD_MATRIC
 
-	''' <summary>Starts a selector with the settings in MATRIC; 0 when started.</summary>
-	Public Function CR_fStartMATRIC(ByVal pMATR As CRSelMat80.CRMATR) As Short
-		If pMATR Is Nothing Then Return 1
+	''' <summary>Starts a selector with the settings in MATRIC; True when started.</summary>
+	Public Function CR_fStartMATRIC(ByVal pMATR As CRSelMat80.CRMATR) As Boolean
+		If pMATR Is Nothing Then Return False
 		pMATR.CR_iPermiteSelecao = MATRIC.PermiteSelecao
-		Return 0
+		Return True
 	End Function
 
 End Module
