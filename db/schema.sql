@@ -113,3 +113,46 @@ CREATE TABLE MASCARA_EDICAO (
     masReserva           VARCHAR(40),
     PRIMARY KEY (masNroCampo, masCampoDesemp)
 );
+
+-- Estágio: eSocial teaching institutions and integration agents.
+CREATE TABLE ESO_INST_ENSINO (
+    Codigo          VARCHAR(14) PRIMARY KEY,
+    Nome            VARCHAR(100),
+    TpLogradouro    VARCHAR(10),
+    DescLogradouro  VARCHAR(100),
+    NrLogradouro    VARCHAR(10),
+    Complemento     VARCHAR(60),
+    Bairro          VARCHAR(60),
+    Cidade          VARCHAR(60),
+    UF              VARCHAR(2),
+    CEP             VARCHAR(8),
+    CNPJ            VARCHAR(14),
+    CodMunicipio    VARCHAR(7)
+);
+CREATE TABLE ESO_AGENTE_INTEGRACAO (
+    Codigo          VARCHAR(14) PRIMARY KEY,
+    Nome            VARCHAR(100),
+    TpLogradouro    VARCHAR(10),
+    DescLogradouro  VARCHAR(100),
+    NrLogradouro    VARCHAR(10),
+    Complemento     VARCHAR(60),
+    Bairro          VARCHAR(60),
+    Cidade          VARCHAR(60),
+    UF              VARCHAR(2),
+    CEP             VARCHAR(8),
+    CNPJ            VARCHAR(14),
+    CodMunicipio    VARCHAR(7)
+);
+
+-- Street types (auxiliary code table).
+CREATE TABLE TPLOGRAD (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(60)
+);
+
+-- Collaborators' internship data (read by the Estágio registers' delete checks).
+CREATE TABLE PESSOA_FIS_FUNC (
+    pffCodPessoa                INTEGER PRIMARY KEY,
+    pffESESCodInstEnsino        VARCHAR(14),
+    pffESESCodAgenteIntegracao  VARCHAR(14)
+);

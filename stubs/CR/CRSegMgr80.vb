@@ -178,3 +178,10 @@ Namespace CRSegMgr80
     End Class
 
 End Namespace
+
+''' <summary>The security library's privilege positions that the program uses unqualified.</summary>
+Public Module CRPrivilegiosConstantes
+    Public Const PRIV_INCLUI As Integer = CRSegMgr80.crEnumPrivilegios.crIncluir
+    Public Const PRIV_EXCLUI As Integer = CRSegMgr80.crEnumPrivilegios.crExcluir
+    Public Const PRIV_IMPRIME As Integer = CRSegMgr80.crEnumPrivilegios.crImprimir
+End Module
