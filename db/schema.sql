@@ -156,3 +156,24 @@ CREATE TABLE PESSOA_FIS_FUNC (
     pffESESCodInstEnsino        VARCHAR(14),
     pffESESCodAgenteIntegracao  VARCHAR(14)
 );
+
+-- Branch register (Cadastros > Branch).
+CREATE TABLE CAD_BRANCH (
+    brhCodEmpresa         VARCHAR(10),
+    brhCodBranch          SMALLINT,
+    brhDescricao          VARCHAR(60),
+    brhEndRua             VARCHAR(100),
+    brhEndNumero          VARCHAR(10),
+    brhEndComplem         VARCHAR(60),
+    brhEndBairro          VARCHAR(60),
+    brhEndCidade          VARCHAR(60),
+    brhEndEstado          VARCHAR(2),
+    brhEndCEP             VARCHAR(8),
+    brhTelefone           VARCHAR(20),
+    brhRamal              VARCHAR(10),
+    brhFax                VARCHAR(20),
+    brhHabilitado         SMALLINT,
+    brhCodTipoLogradouro  VARCHAR(10),
+    brhTipoLogradouro     VARCHAR(60),
+    PRIMARY KEY (brhCodEmpresa, brhCodBranch)
+);

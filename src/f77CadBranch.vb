@@ -223,6 +223,110 @@ error_Renamed:
 	End Sub
 
 	'=========================================================
+	'Trata os botões da barra de ferramentas
+	'=========================================================
+	Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button)
+		On Error GoTo SysErro
+
+		Select Case button.Key
+			Case "SAI"
+				VBLibrary.VB6Methods.Unload6(Me)
+				Exit Sub
+			Case "INCLUI"
+				If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crIncluir, 0) Then Exit Sub
+				Call sLimpaTela()
+				lfModoEdicao = 1
+				txCodBranch.Text = ""
+				txCodBranch.Enabled = True
+				Call CRTBAR1.CR_SetBarra("2222102")
+				txCodBranch.SetFocus()
+			Case "EDITA"
+				If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crEditar, 0) Then Exit Sub
+				lfModoEdicao = 0
+				Call CRTBAR1.CR_SetBarra("2222102")
+				txDescricao.SetFocus()
+			Case "EXCLUI"
+				If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crExcluir, 0) Then Exit Sub
+				If CR77Lib.oErr.CR_Msg(12, 292, "Exclusão") = MsgBoxResult.Yes Then
+					With oCadBranch
+						.CodEmpresa = "000"
+						.CodBranch = CShort(txCodBranch.Text)
+						.Exclui()
+						If .Retorno = 0 Then CR77Lib.oAudit.CR_Registra("Cad. Branch/Exclui: " & txCodBranch.Text & "-" & txDescricao.Text)
+					End With
+				End If
+				Call CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crCancela)
+			Case "SALVA"
+				If Not VBLibrary.VB6Methods.IsNumeric6(txCodBranch.Text) Then
+					CR77Lib.oErr.CR_Msg(13, 64, "Crítica")
+					txCodBranch.SetFocus()
+					Exit Sub
+				End If
+				If Trim(txDescricao.Text) = "" Then
+					CR77Lib.oErr.CR_Msg(14, 64, "Crítica")
+					txDescricao.SetFocus()
+					Exit Sub
+				End If
+				' A state, when given, must be in the ESTADO list.
+				If Trim(txEndEstado.Text) <> "" Then
+					txEndEstado.Text = UCase(Trim(txEndEstado.Text))
+					If CR77Lib.oModObj.CR_fGetDescrCarac("ESTADO", txEndEstado.Text) = "" Then
+						CR77Lib.oErr.CR_Msg(24, 64, "Crítica")
+						txEndEstado.SetFocus()
+						Exit Sub
+					End If
+				End If
+				MousePointer = VBRUN.MousePointerConstants.vbHourglass
+				With oCadBranch
+					.CodEmpresa = "000"
+					.CodBranch = CShort(txCodBranch.Text)
+					.Descricao = Trim(txDescricao.Text)
+					.EndRua = Trim(txEndRua.Text)
+					.EndNumero = Trim(txEndNumero.Text)
+					.EndComplem = Trim(txEndComplem.Text)
+					.EndBairro = Trim(txEndBairro.Text)
+					.EndCidade = Trim(txEndCidade.Text)
+					.EndEstado = Trim(txEndEstado.Text)
+					.EndCEP = CStr(CRLib80.CRBiblioteca.GetTextBoxValue(txeEndCep))
+					.Telefone = Trim(txTelefone.Text)
+					.Ramal = Trim(txRamal.Text)
+					.Fax = Trim(txFax.Text)
+					.Habilitado = chkHabilitado.Value
+					.CodTipoLogradouro = Trim(txESCodTpLograd.Text)
+					.TipoLogradouro = Trim(txESDenTpLograd.Text)
+					.BuscaChave()
+					.Salva(lfModoEdicao)
+					If .Retorno = 0 Then
+						CR77Lib.oAudit.CR_Registra("Cad. Branch/" & If(lfModoEdicao = 1, "Inclui: ", "Edita: ") & txCodBranch.Text & "-" & txDescricao.Text)
+						Call CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crCancela)
+					End If
+				End With
+			Case "CANCELA"
+				Call sLimpaTela()
+				txCodBranch.Text = ""
+				txCodBranch.Enabled = True
+				Call sBuscaBranch()
+				Call CRTBAR1.CR_SetBarra("1222201")
+			Case "IMPRIME"
+				If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crImprimir, 0) Then Exit Sub
+				MousePointer = VBRUN.MousePointerConstants.vbHourglass
+				Report1.LogOnServer(CR77Lib.CR_oRegConexao.FonteDados, CR77Lib.CR_oRegConexao.UserID, CR77Lib.CR_oRegConexao.UserPWD)
+				Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+				Report1.SelectionFormula = "{CAD_BRANCH.brhCodEmpresa} = '000'"
+				Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rpbranch", False, 0)
+				If Not Report1.Action(1) Then Call CR77Lib.oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, 16, "Impressão", 0)
+		End Select
+
+SysSai:
+		MousePointer = VBRUN.MousePointerConstants.vbDefault
+		Exit Sub
+
+SysErro:
+		Call CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, System.Windows.Forms.MessageBoxIcon.Error, "Operação", 0)
+		Resume SysSai
+	End Sub
+
+	'=========================================================
 	'Mostra os dados da Branch selecionado
 	'=========================================================
 	Private Sub sMostraBranch()
