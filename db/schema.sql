@@ -177,3 +177,20 @@ CREATE TABLE CAD_BRANCH (
     brhTipoLogradouro     VARCHAR(60),
     PRIMARY KEY (brhCodEmpresa, brhCodBranch)
 );
+
+-- Contracts (LP values) and the GPS codes they link to (Cadastros > Contratos).
+CREATE TABLE CONTRATO_GPS (
+    cttCodEmpresa   VARCHAR(10),
+    cttCodContrato  VARCHAR(20),
+    cttDenominacao  VARCHAR(60),
+    cttHabilitado   SMALLINT,
+    cttCodEmpGPS    VARCHAR(10),
+    cttCodGPSVinc   INTEGER,
+    PRIMARY KEY (cttCodEmpresa, cttCodContrato)
+);
+CREATE TABLE GPRS (
+    grpCodEmpresa   VARCHAR(10),
+    grpCodGRPS      INTEGER,
+    grpDenominacao  VARCHAR(60),
+    PRIMARY KEY (grpCodEmpresa, grpCodGRPS)
+);

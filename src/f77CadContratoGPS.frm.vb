@@ -44,6 +44,80 @@ TrataErro:
 		
 	End Function
 	
+	Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button)
+		On Error GoTo TrataErro
+
+		Select Case button.Key
+			Case "SAI"
+				VBLibrary.VB6Methods.Unload6(Me)
+				Exit Sub
+			Case "INCLUI"
+				If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crIncluir, 0) Then Exit Sub
+				iModoEdicao = 1
+				sCodContrato = ""
+				sSetTelaOperacao("OFF", "")
+				sSetTelaOperacao("ON", "Inclusão")
+				txCodContrato.Enabled = True
+				CRTBAR1.CR_SetBarra("2222102")
+				txCodContrato.SetFocus()
+			Case "EDITA"
+				If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crEditar, 0) Then Exit Sub
+				iModoEdicao = 0
+				sBuscaContrato()
+				sSetTelaOperacao("ON", "Alteração")
+				CRTBAR1.CR_SetBarra("2222102")
+			Case "EXCLUI"
+				If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crExcluir, 0) Then Exit Sub
+				fExcluiContrato()
+				sSetTelaOperacao("OFF", "")
+			Case "SALVA"
+				If Trim(txCodContrato.Text) = "" Then
+					CR77Lib.oErr.CR_Msg(13, 64, "Crítica")
+					txCodContrato.SetFocus()
+					Exit Sub
+				End If
+				If Trim(txDenominacao.Text) = "" Then
+					CR77Lib.oErr.CR_Msg(14, 64, "Crítica")
+					txDenominacao.SetFocus()
+					Exit Sub
+				End If
+				MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+				With oContratoGPS
+					.CodContrato = Trim(txCodContrato.Text)
+					.Denominacao = Trim(txDenominacao.Text)
+					.Habilitado = chkDesabilitada.Value
+					.CodEmpGPS = CR77LibLogin.HSIS.CodEmpresa
+					.CodGPSVinc = CInt(Val(txCodGPS.Text))
+					.Salva(iModoEdicao)
+					If .Retorno > 2 Then
+						CR77Lib.oErr.CR_Msg(.Retorno, 16, "Salva")
+					ElseIf .Retorno = 0 Then
+						CR77Lib.oAudit.CR_Registra("Cad. Contratos/" & If(iModoEdicao = 1, "Inclui: ", "Edita: ") & .CodContrato & "-" & .Denominacao)
+						CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crTBDesfazer)
+					End If
+				End With
+			Case "CANCELA"
+				iModoEdicao = 0
+				sCodContrato = ""
+				sSetTelaOperacao("OFF", "")
+				smostragrid()
+			Case "IMPRIME"
+				If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crImprimir, 0) Then Exit Sub
+				MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+				Report1.LogOnServer(CR77Lib.CR_oRegConexao.FonteDados, CR77Lib.CR_oRegConexao.UserID, CR77Lib.CR_oRegConexao.UserPWD)
+				Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+				Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rpcontrato", False, 0)
+				If Not Report1.Action(1) Then CR77Lib.oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, 16, "Impressão", 0)
+		End Select
+
+Saida:
+		MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+		Exit Sub
+TrataErro:
+		CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+		Resume Saida
+	End Sub
+
 	Private Sub chkDesabilitada_Click() Handles chkDesabilitada.Click
 		If fLoading Then Exit Sub
 		CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.crTBSalvar, CRToolBar80.crEnumTBBotaoStatus.crTBbtEnabled)
