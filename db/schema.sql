@@ -194,3 +194,15 @@ CREATE TABLE GPRS (
     grpDenominacao  VARCHAR(60),
     PRIMARY KEY (grpCodEmpresa, grpCodGRPS)
 );
+
+-- Code mapping De/Para (Cadastros > De/Para): key "TYPE.code" to the destination code.
+CREATE TABLE MGA_DEPARA (
+    mgaChaveComposta  VARCHAR(80) PRIMARY KEY,
+    mgaPara           VARCHAR(20)
+);
+
+-- Payment types (auxiliary code table).
+CREATE TABLE CODRECEB (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(60)
+);

@@ -383,4 +383,10 @@ Trata_erro:
         mCnx = Nothing
     End Sub
 
+    ''' <summary>The modes of Salva: 1 inserts, 2 updates.</summary>
+    Public Enum eModoDeSalvar As Short
+        Incluir = 1
+        Alterar = 2
+    End Enum
+
 End Class
