@@ -206,3 +206,29 @@ CREATE TABLE CODRECEB (
     cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
     cadDenominacao    VARCHAR(60)
 );
+
+-- Hours in which a user may not use the modules (1 = Sunday; 'HH:MM').
+CREATE TABLE SEG_RESTRICAO_HORARIO (
+    CodUsuario   VARCHAR(30),
+    DiaSemana    SMALLINT,
+    HoraInicial  VARCHAR(5),
+    HoraFinal    VARCHAR(5)
+);
+
+-- Customizations of each client in a module (Customização menu).
+CREATE TABLE SIS_CUSTOMIZACAO (
+    NroModulo  INTEGER,
+    CustomID   VARCHAR(10),
+    Tag        VARCHAR(20),
+    Descricao  VARCHAR(60),
+    Programa   VARCHAR(255),
+    PRIMARY KEY (NroModulo, CustomID, Tag)
+);
+
+-- Special reports of each module (Relatórios > Especiais).
+CREATE TABLE SIS_RELATORIO_ESPECIAL (
+    NroModulo  INTEGER,
+    Descricao  VARCHAR(60),
+    Arquivo    VARCHAR(60),
+    PRIMARY KEY (NroModulo, Arquivo)
+);

@@ -53,6 +53,16 @@ Module CR77LibLogin
 	Public gVersaoLicenca As String = ""
 	''' <summary>Minutes of inactivity after which the module locks; 0, never.</summary>
 	Public I_TempoMaxInatividade As Integer
+	''' <summary>1 when the user's access is restricted to certain hours (SEG_RESTRICAO_HORARIO).</summary>
+	Public I_RestricaoHorario As Short
+	''' <summary>True while the module is locked by the idle or time-restriction lock.</summary>
+	Public I_ModBloqInatRestAcesso As Boolean
+	''' <summary>The idle seconds seen on the last unlocked tick of the lock timer.</summary>
+	Public I_TempoAnterior As Integer
+	''' <summary>Above 0 while a generation process runs, which defers the unlock login.</summary>
+	Public I_ProcGeracaoAtivo As Integer
+	''' <summary>The date last picked in the calendar of the main toolbar.</summary>
+	Public I_dArgRet As Object
 
 	Public oLogin As CRLgnMgr80.CRGerenciadorLogin
 	Public oRegistry As CRRegMgr80.CRGerenciadorRegistro
@@ -160,9 +170,22 @@ Module CR77LibLogin
 		Return True
 	End Function
 
-	''' <summary>Starts the module's session: the user and station are recorded in the audit trail.</summary>
+	''' <summary>
+	''' Starts the module's session: recorded in the audit trail; the lock timer of the main window
+	''' runs when the module has an inactivity limit or the user an hour restriction.
+	''' </summary>
 	Public Function CR_f77Inicializa(ByVal pPrevInstance As Short, ByVal pCommand As String, ByVal pNroModulo As Short) As Boolean
 		CR77Lib.oAudit.CR_Registra("Início da sessão " & pCommand)
+		Dim lCmd As New ADODB.Command
+		lCmd.ActiveConnection = HSIS.BDConexao
+		lCmd.CommandText = "SELECT COUNT(*) FROM SEG_RESTRICAO_HORARIO WHERE CodUsuario = ?"
+		lCmd.Parameters.Append(lCmd.CreateParameter("u", ADODB.DataTypeEnum.adVarChar, , , HSIS.UsrNome))
+		I_RestricaoHorario = CShort(If(CInt(lCmd.Execute().Fields(0).Value) > 0, 1, 0))
+		I_ModBloqInatRestAcesso = False
+		If I_TempoMaxInatividade > 0 Or I_RestricaoHorario = 1 Then
+			CR77LibView.FMDI.Timer1.Interval = 1000
+			CR77LibView.FMDI.Timer1.Enabled = True
+		End If
 		Return True
 	End Function
 

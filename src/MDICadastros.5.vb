@@ -16,4 +16,14 @@ Partial Friend Class MDICadastros
 		End With
 	End Sub
 
+	''' <summary>Toolbar GRAVATELA: records a picture of the main window in the temporary folder.</summary>
+	Private Sub sAbreGravador()
+		Dim lImagem As New System.Drawing.Bitmap(MyBase.Width \ 15, MyBase.Height \ 15)
+		Me.DrawToBitmap(lImagem, New System.Drawing.Rectangle(0, 0, lImagem.Width, lImagem.Height))
+		Dim lArquivo As String = System.IO.Path.Combine(HSIS.DiretorioTemp, "Tela_" & Format(Now, "yyyyMMdd_HHmmss") & ".png")
+		lImagem.Save(lArquivo, System.Drawing.Imaging.ImageFormat.Png)
+		oAudit.CR_Registra("Gravação da tela: " & lArquivo)
+		VBLibrary.VB6Methods.MsgBox6("Tela gravada em " & lArquivo, MsgBoxStyle.Information, "Grava Tela")
+	End Sub
+
 End Class
