@@ -114,6 +114,125 @@ CREATE TABLE MASCARA_EDICAO (
     PRIMARY KEY (masNroCampo, masCampoDesemp)
 );
 
+-- Estágio: eSocial teaching institutions and integration agents.
+CREATE TABLE ESO_INST_ENSINO (
+    Codigo          VARCHAR(14) PRIMARY KEY,
+    Nome            VARCHAR(100),
+    TpLogradouro    VARCHAR(10),
+    DescLogradouro  VARCHAR(100),
+    NrLogradouro    VARCHAR(10),
+    Complemento     VARCHAR(60),
+    Bairro          VARCHAR(60),
+    Cidade          VARCHAR(60),
+    UF              VARCHAR(2),
+    CEP             VARCHAR(8),
+    CNPJ            VARCHAR(14),
+    CodMunicipio    VARCHAR(7)
+);
+CREATE TABLE ESO_AGENTE_INTEGRACAO (
+    Codigo          VARCHAR(14) PRIMARY KEY,
+    Nome            VARCHAR(100),
+    TpLogradouro    VARCHAR(10),
+    DescLogradouro  VARCHAR(100),
+    NrLogradouro    VARCHAR(10),
+    Complemento     VARCHAR(60),
+    Bairro          VARCHAR(60),
+    Cidade          VARCHAR(60),
+    UF              VARCHAR(2),
+    CEP             VARCHAR(8),
+    CNPJ            VARCHAR(14),
+    CodMunicipio    VARCHAR(7)
+);
+
+-- Street types (auxiliary code table).
+CREATE TABLE TPLOGRAD (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(60)
+);
+
+-- Collaborators' internship data (read by the Estágio registers' delete checks).
+CREATE TABLE PESSOA_FIS_FUNC (
+    pffCodPessoa                INTEGER PRIMARY KEY,
+    pffESESCodInstEnsino        VARCHAR(14),
+    pffESESCodAgenteIntegracao  VARCHAR(14)
+);
+
+-- Branch register (Cadastros > Branch).
+CREATE TABLE CAD_BRANCH (
+    brhCodEmpresa         VARCHAR(10),
+    brhCodBranch          SMALLINT,
+    brhDescricao          VARCHAR(60),
+    brhEndRua             VARCHAR(100),
+    brhEndNumero          VARCHAR(10),
+    brhEndComplem         VARCHAR(60),
+    brhEndBairro          VARCHAR(60),
+    brhEndCidade          VARCHAR(60),
+    brhEndEstado          VARCHAR(2),
+    brhEndCEP             VARCHAR(8),
+    brhTelefone           VARCHAR(20),
+    brhRamal              VARCHAR(10),
+    brhFax                VARCHAR(20),
+    brhHabilitado         SMALLINT,
+    brhCodTipoLogradouro  VARCHAR(10),
+    brhTipoLogradouro     VARCHAR(60),
+    PRIMARY KEY (brhCodEmpresa, brhCodBranch)
+);
+
+-- Contracts (LP values) and the GPS codes they link to (Cadastros > Contratos).
+CREATE TABLE CONTRATO_GPS (
+    cttCodEmpresa   VARCHAR(10),
+    cttCodContrato  VARCHAR(20),
+    cttDenominacao  VARCHAR(60),
+    cttHabilitado   SMALLINT,
+    cttCodEmpGPS    VARCHAR(10),
+    cttCodGPSVinc   INTEGER,
+    PRIMARY KEY (cttCodEmpresa, cttCodContrato)
+);
+CREATE TABLE GPRS (
+    grpCodEmpresa   VARCHAR(10),
+    grpCodGRPS      INTEGER,
+    grpDenominacao  VARCHAR(60),
+    PRIMARY KEY (grpCodEmpresa, grpCodGRPS)
+);
+
+-- Code mapping De/Para (Cadastros > De/Para): key "TYPE.code" to the destination code.
+CREATE TABLE MGA_DEPARA (
+    mgaChaveComposta  VARCHAR(80) PRIMARY KEY,
+    mgaPara           VARCHAR(20)
+);
+
+-- Payment types (auxiliary code table).
+CREATE TABLE CODRECEB (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(60)
+);
+
+-- Hours in which a user may not use the modules (1 = Sunday; 'HH:MM').
+CREATE TABLE SEG_RESTRICAO_HORARIO (
+    CodUsuario   VARCHAR(30),
+    DiaSemana    SMALLINT,
+    HoraInicial  VARCHAR(5),
+    HoraFinal    VARCHAR(5)
+);
+
+-- Customizations of each client in a module (Customização menu).
+CREATE TABLE SIS_CUSTOMIZACAO (
+    NroModulo  INTEGER,
+    CustomID   VARCHAR(10),
+    Tag        VARCHAR(20),
+    Descricao  VARCHAR(60),
+    Programa   VARCHAR(255),
+    PRIMARY KEY (NroModulo, CustomID, Tag)
+);
+
+-- Special reports of each module (Relatórios > Especiais).
+CREATE TABLE SIS_RELATORIO_ESPECIAL (
+    NroModulo  INTEGER,
+    Descricao  VARCHAR(60),
+    Arquivo    VARCHAR(60),
+    PRIMARY KEY (NroModulo, Arquivo)
+);
+
 -- Chefias (Cadastros > Chefias, Chefias para WEB). The people, filiais, person types and lotações
 -- are shared with other registers: created here only when absent, with the columns these jobs use.
 CREATE TABLE IF NOT EXISTS FILIAL (

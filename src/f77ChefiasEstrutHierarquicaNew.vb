@@ -378,14 +378,14 @@ LocalError:
 
             ' The report is shown only if at least one row was found.
             If lExisteChefiaInativa Then
-                System.Windows.Forms.MessageBox.Show("Existem chefias inativas vinculadas no cadastro! Por favor, revisar a estrutura e Estruturar novamente.", "Aviso", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
+                MessageBox.Show("Existem chefias inativas vinculadas no cadastro! Por favor, revisar a estrutura e Estruturar novamente.", "Aviso", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 gerRes.CR_ExibeResumo(True)
             End If
 
         Catch ex As Exception
             ' Errors are shown to the user and not rethrown. The recordset and report manager are
             ' released in Finally either way.
-            System.Windows.Forms.MessageBox.Show(ex.Message & vbCrLf & vbCrLf & ex.StackTrace, "fVerificaChefiasInativas", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
+            MessageBox.Show(ex.Message & vbCrLf & vbCrLf & ex.StackTrace, "fVerificaChefiasInativas", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
 
             If rst Is Nothing = False Then
