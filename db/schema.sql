@@ -323,3 +323,30 @@ CREATE TABLE WEB_CHEFIA (
     CodEmpresa      VARCHAR(10),
     PRIMARY KEY (Nivel, CodChefe, CodSubordinado)
 );
+
+-- Parâmetros (Globais, Empresa, Filial): the parameters of each level, by number. The branches
+-- the Filial level picks from are in FILIAL; the global parameter 2 picks an economic indicator.
+CREATE TABLE PARAMETRO_GLOBAL (
+    parGloNroSequencial  INTEGER PRIMARY KEY,
+    parGloNomeParametro  VARCHAR(70),
+    parGloConteudoParam  VARCHAR(255)
+);
+CREATE TABLE PARAMETRO_EMPRESA (
+    parEmpCodEmpresa     VARCHAR(10),
+    parEmpNroSequencial  INTEGER,
+    parEmpNomeParametro  VARCHAR(70),
+    parEmpConteudoParam  VARCHAR(255),
+    PRIMARY KEY (parEmpCodEmpresa, parEmpNroSequencial)
+);
+CREATE TABLE PARAMETRO_FILIAL (
+    parFilCodEmpresa     VARCHAR(10),
+    parFilNroFilial      INTEGER,
+    parFilNroSequencial  INTEGER,
+    parFilNomeParametro  VARCHAR(70),
+    parFilConteudoParam  VARCHAR(255),
+    PRIMARY KEY (parFilCodEmpresa, parFilNroFilial, parFilNroSequencial)
+);
+CREATE TABLE IF NOT EXISTS INDIC_ECONOMICO (
+    iecCodIndicEconomico  VARCHAR(10) PRIMARY KEY,
+    iecDenominacao        VARCHAR(60)
+);

@@ -28,6 +28,8 @@ Friend Class f77ParametroEmpresa
 
             Case "INCLUI"
                 If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.Atualizar, 0) Then Exit Sub
+                ' CANCELA enabled, so that the reload after the save below runs.
+                CRTBAR1.CR_SetBarra("2222101")
                 P_ModoOperacao = 1
                 MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
                 ' The dialog is shown modally, so the code below runs only after it closes.

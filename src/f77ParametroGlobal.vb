@@ -17,6 +17,8 @@ Partial Friend Class f77ParametroGlobal
                 Exit Sub
             Case Is = "INCLUI"
                 If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPriv_Inclui, 0) Then Exit Sub
+                ' CANCELA enabled, so that the reload after the save below runs.
+                CRTBAR1.CR_SetBarra("2222101")
                 P_CAD.P_ModoOperacao = 1
                 Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
                 ' The edit form is modal, so the P_CAD values read below are the ones it left on
