@@ -11,6 +11,7 @@ Namespace ADODB
 
     Public Enum DataTypeEnum
         adInteger = 3
+        adDate = 7
         adVarChar = 200
         adVarWChar = 202
         adLongVarBinary = 205
