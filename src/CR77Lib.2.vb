@@ -68,8 +68,11 @@ Partial Module CR77Lib
 		oErr.CR_ExibeErros(pErr.Number, pErr.Description, 16, pOnde)
 	End Sub
 
-	''' <summary>pModo 0 shows a waiting message with pTexto; 1 hides it.</summary>
-	Public Function CR_sExibeMsg(ByVal pModo As Short, ByVal pTexto As String) As Short
+	''' <summary>
+	''' pModo 0 shows a waiting message with pTexto and returns the thread that keeps it: the message
+	''' closes when the caller ends that thread (Abort) or calls again; 1 hides it.
+	''' </summary>
+	Public Function CR_sExibeMsg(ByVal pModo As Short, ByVal pTexto As String) As System.Threading.Thread
 		If mMsgEspera IsNot Nothing Then
 			mMsgEspera.Dispose()
 			mMsgEspera = Nothing
@@ -79,8 +82,24 @@ Partial Module CR77Lib
 				.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen, .ShowInTaskbar = False}
 			mMsgEspera.Show()
 			mMsgEspera.Refresh()
+			Dim lMsg As System.Windows.Forms.Form = mMsgEspera
+			Dim lVigia As New System.Threading.Thread(
+				Sub()
+					Try
+						Do While Not lMsg.IsDisposed
+							System.Threading.Thread.Sleep(100)
+						Loop
+					Finally
+						Try
+							If Not lMsg.IsDisposed Then lMsg.BeginInvoke(New Action(AddressOf lMsg.Dispose))
+						Catch
+						End Try
+					End Try
+				End Sub) With {.IsBackground = True}
+			lVigia.Start()
+			Return lVigia
 		End If
-		Return 0
+		Return Nothing
 	End Function
 
 	''' <summary>pModo 0 places the form at the top left corner of the main window's client area.</summary>
