@@ -194,16 +194,25 @@ Module CR77LibLogin
 		Return 0
 	End Function
 
-	''' <summary>Lists the companies of the register in the picker and shows it.</summary>
+	''' <summary>
+	''' Lists the companies of the register in the picker and shows it; a company whose flag
+	''' "Suprimir Exibição da Empresa nas Seleções" is set (EMPRESA.empReserva "1") is left out.
+	''' </summary>
 	Public Function CR_f76CarregaEmpresasUsuario() As Boolean
 		Dim oEmp As New CREmpMgr80.CRGerenciadorEmpresas
+		Dim lOcultas As New List(Of String)
+		Dim lRs As ADODB.Recordset = HSIS.BDConexao.Execute("SELECT empCodEmpresa FROM EMPRESA WHERE TRIM(empReserva) = '1'")
+		Do While Not lRs.EOF
+			lOcultas.Add(Trim(CStr(lRs.Fields(0).Value)))
+			lRs.MoveNext()
+		Loop
 		With CR77LibView.FMDI
 			.cbEmpresa.Clear()
 			oEmp.CR_BDConexao = HSIS.BDConexao
 			oEmp.CR_TotalSet = True
 			oEmp.CR_BuscaEmpresas()
 			Do While oEmp.CR_Retorno = 0
-				.cbEmpresa.AddItem(oEmp.CR_CodEmpresa & " - " & oEmp.CR_RazaoSocial)
+				If Not lOcultas.Contains(oEmp.CR_CodEmpresa) Then .cbEmpresa.AddItem(oEmp.CR_CodEmpresa & " - " & oEmp.CR_RazaoSocial)
 				oEmp.CR_LeProximo()
 			Loop
 			.picSelEmp.Visible = True
