@@ -350,3 +350,38 @@ CREATE TABLE IF NOT EXISTS INDIC_ECONOMICO (
     iecCodIndicEconomico  VARCHAR(10) PRIMARY KEY,
     iecDenominacao        VARCHAR(60)
 );
+
+-- Empresas (Cadastros > Empresas > Filiais > Calendário): the branch register (FILIAL, created above
+-- with its key, name and disabled flag), its regions (auxiliary code table) and each branch's marked
+-- days (2 feriado, 3 ponto facultativo).
+ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filCGCCompleto        VARCHAR(20);
+ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filCEINumero          VARCHAR(20);
+ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filCPFNumero          VARCHAR(20);
+ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filCAEPFNumero        VARCHAR(20);
+ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filInscrEstadual      VARCHAR(20);
+ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filInscrMunicipal     VARCHAR(20);
+ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filEndRua             VARCHAR(100);
+ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filEndNumero          VARCHAR(10);
+ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filEndComplem         VARCHAR(60);
+ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filEndBairro          VARCHAR(60);
+ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filEndCidade          VARCHAR(60);
+ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filEndEstado          VARCHAR(2);
+ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filEndCEP             VARCHAR(10);
+ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filTelefone           VARCHAR(20);
+ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filRamal              VARCHAR(10);
+ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filFax                VARCHAR(20);
+ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filCodMunIBGE         VARCHAR(10);
+ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filRegional           VARCHAR(10);
+ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filCodTipoLogradouro  VARCHAR(10);
+ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filTipoLogradouro     VARCHAR(60);
+CREATE TABLE IF NOT EXISTS REGIONAL (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(60)
+);
+CREATE TABLE FILIAL_CALENDARIO (
+    fcaCodEmpresa      VARCHAR(10),
+    fcaNroFilial       INTEGER,
+    fcaData            DATE,
+    fcaTipoOcorrencia  INTEGER,
+    PRIMARY KEY (fcaCodEmpresa, fcaNroFilial, fcaData)
+);

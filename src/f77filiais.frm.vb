@@ -213,6 +213,133 @@ L0:
    Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
 End Sub
 
+Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button)
+   On Error GoTo L1
+
+   Select Case button.Key
+      Case "SAI"
+         VBLibrary.VB6Methods.Unload6(Me)
+         Exit Sub
+
+      Case "INCLUI"
+         If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crIncluir, 0) Then Exit Sub
+         Call sLimpaTela()
+         ' The number is typed for a new branch; it is locked again once the branch is saved.
+         Me.lfModoEdicao = 1
+         Me.txNroFilial.Text = ""
+         Me.txNroFilial.Enabled = True
+         Me.SSTab1.Enabled = True
+         Me.SSTab1.Tab = 0
+         Me.cmdCalendario.Enabled = False
+         Call CRTBAR1.CR_SetBarra("2222102")
+         Me.txNroFilial.SetFocus()
+
+      Case "EDITA"
+         If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crEditar, 0) Then Exit Sub
+         Me.lfModoEdicao = 0
+         ' Filling the fields from the branch picked in the grid does not mark it as edited.
+         Me.lfLoading = True
+         Call sMostraFilial()
+         Me.lfLoading = False
+         Me.SSTab1.Tab = 0
+         Call CRTBAR1.CR_SetBarra("2222102")
+
+      Case "EXCLUI"
+         If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crExcluir, 0) Then Exit Sub
+         If oErr.CR_Msg(12, 292, "Exclusão") = MsgBoxResult.Yes Then
+            With Me.oFilial
+               .CodEmpresa = mCodEmpresa
+               .NroFilial = CShort(Me.txNroFilial.Text)
+               Call .Exclui()
+               If .Retorno = 0 Then Call oAudit.CR_Registra("Cad. Filial/Exclui: " & mCodEmpresa & "-" & Me.txNroFilial.Text & "-" & Me.txNomeFilial.Text)
+            End With
+         End If
+         Call CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crCancela)
+
+      Case "SALVA"
+         If Not VBLibrary.VB6Methods.IsNumeric6(Me.txNroFilial.Text) Then
+            Call oErr.CR_Msg(13, vbInformation, "Crítica")
+            Me.SSTab1.Tab = 0
+            Me.txNroFilial.SetFocus()
+            Exit Sub
+         End If
+         If Trim(Me.txNomeFilial.Text) = "" Then
+            Call oErr.CR_Msg(14, vbInformation, "Crítica")
+            Me.SSTab1.Tab = 0
+            Me.txNomeFilial.SetFocus()
+            Exit Sub
+         End If
+         ' A state, when given, must be in the ESTADO list.
+         If Trim(Me.txEndEstado.Text) <> "" Then
+            Me.txEndEstado.Text = UCase(Trim(Me.txEndEstado.Text))
+            If oModObj.CR_fGetDescrCarac("ESTADO", Me.txEndEstado.Text) = "" Then
+               Call oErr.CR_Msg(24, vbInformation, "Crítica")
+               Me.SSTab1.Tab = 1
+               Me.txEndEstado.SetFocus()
+               Exit Sub
+            End If
+         End If
+         Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
+         With Me.oFilial
+            .CodEmpresa = mCodEmpresa
+            .NroFilial = CShort(Me.txNroFilial.Text)
+            .NomeFilial = Trim(Me.txNomeFilial.Text)
+            .CGCCompleto = CRLib80.CRBiblioteca.GetTextBoxValue(Me.txeCGC)
+            .CEINumero = CRLib80.CRBiblioteca.GetTextBoxValue(Me.txeCEI)
+            .CPFNumero = CRLib80.CRBiblioteca.GetTextBoxValue(Me.txeCPF)
+            .CAEPFNumero = CRLib80.CRBiblioteca.GetTextBoxValue(Me.txeCAEPF)
+            .InscrEstadual = CRLib80.CRBiblioteca.GetTextBoxValue(Me.txeInscrEst)
+            .InscrMunicipal = CRLib80.CRBiblioteca.GetTextBoxValue(Me.txeInscrMun)
+            .EndRua = Trim(Me.txEndRua.Text)
+            .EndNumero = Trim(Me.txEndNumero.Text)
+            .EndComplem = Trim(Me.txEndComplem.Text)
+            .EndBairro = Trim(Me.txEndBairro.Text)
+            .EndCidade = Trim(Me.txEndCidade.Text)
+            .EndEstado = Trim(Me.txEndEstado.Text)
+            .EndCEP = CRLib80.CRBiblioteca.GetTextBoxValue(Me.txeEndCep)
+            .Telefone = Trim(Me.txTelefone.Text)
+            .Ramal = Trim(Me.txRamal.Text)
+            .Fax = Trim(Me.txFax.Text)
+            .CodMunIBGE = CRLib80.CRBiblioteca.GetTextBoxValue(Me.txeCodMunIBGE)
+            .Regional = Trim(Me.txRegional.Text)
+            .Habilitado = Me.chkHabilitado.Value
+            .CodTipoLogradouro = Trim(Me.txESCodTpLograd.Text)
+            .TipoLogradouro = Trim(Me.txESDenTpLograd.Text)
+            Call .BuscaChave()
+            Call .Salva(Me.lfModoEdicao)
+            If .Retorno = 0 Then
+               Call oAudit.CR_Registra("Cad. Filial/" & If(Me.lfModoEdicao = 1, "Inclui: ", "Edita: ") & mCodEmpresa & "-" & Me.txNroFilial.Text & "-" & Me.txNomeFilial.Text)
+               Call CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crCancela)
+            End If
+         End With
+
+      Case "CANCELA"
+         Call sLimpaTela()
+         Me.txNroFilial.Text = ""
+         Me.txNroFilial.Enabled = True
+         Me.SSTab1.Tab = 0
+         Me.SSTab1.Enabled = False
+         Call sBuscaFiliais()
+         Call CRTBAR1.CR_SetBarra("1222201")
+
+      Case "IMPRIME"
+         If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crImprimir, 0) Then Exit Sub
+         Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
+         Call Report1.LogOnServer(CR_oRegConexao.FonteDados, CR_oRegConexao.UserID, CR_oRegConexao.UserPWD)
+         Call Report1.SetFormula("NomEmpr= '" & Me.stBar.Panels.Item(2).Text & "'", 0)
+         Report1.SelectionFormula = "{FILIAL.filCodEmpresa} = '" & mCodEmpresa & "'"
+         Report1.ReportFileName = CR_f76MontaNomeExterno("rpfili", False, 0)
+         If Not Report1.Action(1) Then Call oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, vbCritical, "Impressão", 0)
+   End Select
+
+L0:
+   Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
+   Exit Sub
+L1:
+   Call oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, "Operação", 0)
+   Resume L0
+End Sub
+
 Private Sub Form_Load() Handles MyBase.Load
    Call setaHelpContextID(Me)
    On Error GoTo L0
