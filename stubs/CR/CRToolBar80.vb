@@ -202,3 +202,9 @@ Namespace CRToolBar80
     End Class
 
 End Namespace
+
+''' <summary>The toolbar library's button places that the program uses unqualified.</summary>
+Public Module CRToolBarConstantes
+    Public Const TB_Cancelar As Integer = CRToolBar80.crEnumTBBotoes.tbCancelar
+    Public Const TB_Pesquisar As Integer = CRToolBar80.crEnumTBBotoes.tbPesquisar
+End Module
