@@ -74,7 +74,7 @@ Friend Class f77CadNiveisAprovacaoImp
 
     End Sub
 
-    Private Sub CRMATR_Erro(ByVal CodErro As Integer, ByVal Descricao As String, ByVal Onde As String, ByVal Tipo As Short)
+    Private Sub CRMATR_Erro(ByVal CodErro As Integer, ByVal Descricao As String, ByVal Onde As String, ByVal Tipo As Short) Handles CRMATR.Erro
         Dim iRet As Short
         iRet = CR77Lib.oErr.CR_ExibeErros(CodErro, Descricao, vbCritical, Onde, Tipo)
     End Sub

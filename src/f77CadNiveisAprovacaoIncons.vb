@@ -224,7 +224,7 @@ ErrP:
                             ' This delete must run before the orphan delete below; while the
                             ' selected approval row exists, its request still has a match and is
                             ' kept.
-                            lsSql = " DELETE W1 FROM WEB_APROVACAO_STATUS W1 "
+                            lsSql = " DELETE FROM WEB_APROVACAO_STATUS W1 "
                             lsSql &= String.Format(" WHERE W1.ROTINA = {0} AND W1.CODPESSOAREQUIS = {1} ", oWebAprovStatus.Rotina, oWebAprovStatus.CodPessoaRequis)
                             lsSql &= String.Format(" AND W1.CODPESSOAREQUISITADO = {0} AND W1.NROREQ = {1}", oWebAprovStatus.CodPessoaRequisitado, oWebAprovStatus.NroReq)
 
@@ -232,11 +232,10 @@ ErrP:
 
                             'Verifica se a pendencia apontava para uma solicitação ja concluida pelo pessoal
                             If lsTabelaExclusao.Trim <> "" Then
-                                lsSql = String.Format(" DELETE WTAUX FROM {0} WTAUX ", lsTabelaExclusao)
+                                lsSql = String.Format(" DELETE FROM {0} WTAUX ", lsTabelaExclusao)
                                 ' Removes every row of this table whose key field has no approval
                                 ' row left for this routine, not only the selected request's row.
-                                lsSql &= String.Format(" LEFT JOIN WEB_APROVACAO_STATUS W1 ON (W1.CODPESSOAREQUISITADO = WTAUX.{0} AND W1.Rotina = {1}) ", lsNomeCampoChaveTabelaExclusao, oWebAprovStatus.Rotina)
-                                lsSql &= " WHERE W1.ROTINA IS NULL"
+                                lsSql &= String.Format(" WHERE NOT EXISTS (SELECT 1 FROM WEB_APROVACAO_STATUS W1 WHERE W1.CODPESSOAREQUISITADO = WTAUX.{0} AND W1.Rotina = {1}) ", lsNomeCampoChaveTabelaExclusao, oWebAprovStatus.Rotina)
 
                                 CR77LibLogin.HSIS.BDConexao.Execute(lsSql)
                             End If

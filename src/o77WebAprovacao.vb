@@ -381,6 +381,7 @@ TrataErro:
 		sCmd = sCmd & " WHERE Rotina = " & mRotina
 		' Every row with this Rotina is removed; if none exists the command still succeeds.
 		mvarCn.Execute(sCmd, , -1)
+		mvarRetorno = 0
 		
 		Exit Sub
 TrataErro: 
