@@ -323,3 +323,75 @@ CREATE TABLE WEB_CHEFIA (
     CodEmpresa      VARCHAR(10),
     PRIMARY KEY (Nivel, CodChefe, CodSubordinado)
 );
+
+-- Níveis de Aprovação (Portal) (Cadastros > Níveis de Aprovação): the approval levels of each portal routine
+-- (per level SNn 0 immediate supervisor, 1 upper chief level - CodPessoan holds how many levels up -,
+-- 2 the collaborator CodPessoan; Habilitado 0 active, 1 deactivated).
+CREATE TABLE WEB_APROVACAO (
+    Rotina         INTEGER PRIMARY KEY,
+    Niveis         INTEGER,
+    CodPessoa1     INTEGER, SN1  INTEGER,
+    CodPessoa2     INTEGER, SN2  INTEGER,
+    CodPessoa3     INTEGER, SN3  INTEGER,
+    CodPessoa4     INTEGER, SN4  INTEGER,
+    CodPessoa5     INTEGER, SN5  INTEGER,
+    CodPessoa6     INTEGER, SN6  INTEGER,
+    CodPessoa7     INTEGER, SN7  INTEGER,
+    CodPessoa8     INTEGER, SN8  INTEGER,
+    CodPessoa9     INTEGER, SN9  INTEGER,
+    CodPessoa10    INTEGER, SN10 INTEGER,
+    CodPessoaResp  INTEGER,
+    Habilitado     INTEGER
+);
+-- The approvals of each portal request, one row per level; DataAprov NULL is a pending approval.
+CREATE TABLE WEB_APROVACAO_STATUS (
+    Rotina                INTEGER,
+    Nivel                 INTEGER,
+    DataEnvio             DATE,
+    CodPessoaAprov        INTEGER,
+    DataAprov             DATE,
+    Notificacao           INTEGER,
+    CodPessoaRequis       INTEGER,
+    CodPessoaRequisitado  INTEGER,
+    NroReq                INTEGER
+);
+-- The portal's request tables, by the key column whose requests lose their pendencies (Inconsistências).
+CREATE TABLE WEB_PESSOA_DADO (CodPessoa INTEGER);
+CREATE TABLE WEB_PESSOA_ENDERECO (CodPessoa INTEGER);
+CREATE TABLE WEB_PESSOA_FOTO1 (CodPessoa INTEGER);
+CREATE TABLE WEB_CRL_CURSO (CodPessoa INTEGER);
+CREATE TABLE WEB_CRL_FORMACAO_ESCOLAR (CodPessoa INTEGER);
+CREATE TABLE WEB_CRL_EXPERIENCIA (CodPessoa INTEGER);
+CREATE TABLE WEB_CST_CRL_HIST_PROFISSIONAL (CodPessoa INTEGER);
+CREATE TABLE WEB_CST_DIVULGACOES_TEC (CodPessoa INTEGER);
+CREATE TABLE WEB_CRL_OUTRA_EXPERIENCIA (CodPessoa INTEGER);
+CREATE TABLE WEB_CST_IDIOMAS (CodPessoa INTEGER);
+CREATE TABLE WEB_PROGRAMACAO_FERIAS (prfCodPessoa INTEGER);
+CREATE TABLE WEB_CES_QL_REQUISICAO_PESSOAL (CodRequisitante INTEGER);
+CREATE TABLE WEB_PES_SOLICITACAO_MOVIMENTO (CodSolicitante INTEGER);
+CREATE TABLE WEB_REM_SOLICITACAO_RESCISAO (CodSolicitante INTEGER);
+CREATE TABLE WEB_CES_QL_VAGA (CodRequisitante INTEGER);
+CREATE TABLE WEB_SOLIC_ALTERACAO_SALARIO (sasCodRequisitante INTEGER);
+CREATE TABLE WEB_SOLIC_ALTERACAO_HORARIO (sahCodPes INTEGER);
+CREATE TABLE WEB_ADC_COMPETENCIA_ITEM (CodRequisitante INTEGER);
+CREATE TABLE WEB_REM_SOLICITACAO_ADTO13 (CodSolicitante INTEGER);
+CREATE TABLE WEB_SOLICITACAO_DEPEND (CodSolicitante INTEGER);
+CREATE TABLE WEB_SOLICITACAO_BENEF (CodSolicitante INTEGER);
+CREATE TABLE WEB_PESSOA_ESTCIVIL (CodPessoa INTEGER);
+CREATE TABLE WEB_CPA_IMAGEM_PONTO (CodPessoa INTEGER);
+-- Training requests' history (the people picked, comma-separated codes) and its per-station copy by person
+-- that the history report of routine 22 reads.
+CREATE TABLE HIST_WEB_TRN_SOLIC_TREIN (
+    CodEmpresa      VARCHAR(10),
+    NroSolic        INTEGER,
+    CodPessoasSel1  VARCHAR(500),
+    CodPessoasSel2  VARCHAR(500),
+    CodPessoasSel3  VARCHAR(500),
+    CodPessoasSel4  VARCHAR(500)
+);
+CREATE TABLE TEMP_HIST_WEB_TRN_SOLIC_TREIN (
+    CodEmpresa  VARCHAR(10),
+    NroSolic    INTEGER,
+    NroEstacao  INTEGER,
+    CodPessoa   INTEGER
+);
