@@ -124,9 +124,9 @@ Friend Class f77CadNiveisAprovacaoImp
                 ' chosen.
                 Report1.LogOnServer(CR77Lib.CR_oRegConexao.FonteDados, CR77Lib.CR_oRegConexao.UserID, CR77Lib.CR_oRegConexao.UserPWD)
 
-                ' optRel is built from {optRel_001, optRel_000}, so optRel(1) is the "Analítico"
-                ' button, checked by default. This branch reports on the approval-status table for
-                ' any routine. The Else branch is reached only in history mode with "Sintético"
+                ' optRel indexes by the name suffix, so optRel(1) is optRel_001, the "Sintético"
+                ' button. This branch reports on the approval-status table for any routine. The Else
+                ' branch is reached only in history mode with "Analítico" (checked by default)
                 ' chosen, and it reports on the routine's own history table.
                 If optRel(1).Value = True Then
                     If mExibeHistorico Then
@@ -641,7 +641,7 @@ LOCAL_Erro:
 
         If Not mExibeHistorico Then
             Me.Label20.Caption = "Acompanhamento dos Níveis do Fluxo de Aprovação"
-            ' Follow-up mode forces the "Analítico" option and hides the report-type frame, so
+            ' Follow-up mode forces the "Sintético" option and hides the report-type frame, so
             ' printing always takes the status branch.
             Me.optRel(1).Value = True
             frmOpcao.Visible = False
