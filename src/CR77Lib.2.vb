@@ -34,6 +34,8 @@ Partial Module CR77Lib
 	Public P_EmpExMed As String = ""
 	Public P_EmpPrest As String = ""
 	Public P_EmpCargo As String = ""
+	' The company whose chart of accounts the session company uses.
+	Public P_EmpPlnContbl As String = ""
 
 	Private mMsgEspera As System.Windows.Forms.Form
 
@@ -147,5 +149,12 @@ Partial Module CR77Lib
 		lCmd.Parameters.Append(lCmd.CreateParameter("c2", ADODB.DataTypeEnum.adVarChar, , , pColuna))
 		Return CInt(lCmd.Execute().Fields(0).Value) > 0
 	End Function
+
+	''' <summary>Empties the data rows of a grid; the header row and the number of rows stay.</summary>
+	Public Sub CR_sLimpaGrid(ByVal pGrid As VBLibrary.VB6MSFlexGrid)
+		Dim lLinhas As Integer = pGrid.Rows
+		pGrid.Rows = 1
+		pGrid.Rows = lLinhas
+	End Sub
 
 End Module
