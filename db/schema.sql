@@ -113,3 +113,54 @@ CREATE TABLE MASCARA_EDICAO (
     masReserva           VARCHAR(40),
     PRIMARY KEY (masNroCampo, masCampoDesemp)
 );
+
+-- Centros de Custo and Centros de Resultados (Cadastros > Centros de Custo / Centros de Resultados).
+CREATE TABLE CENTRO_CUSTO (
+    ccuCodEmpresa          VARCHAR(10),
+    ccuCodCentroCusto      VARCHAR(20),
+    ccuDenominacao         VARCHAR(60),
+    ccuCodCentroCustoMega  VARCHAR(20),
+    ccuCodPatrAfetacao     VARCHAR(20),
+    ccuHabilitado          SMALLINT DEFAULT 0,
+    PRIMARY KEY (ccuCodEmpresa, ccuCodCentroCusto)
+);
+-- The breaks of the cost-centre code (one row per level).
+CREATE TABLE ESTRUTURA_CCUSTO (
+    escNroSeql      SMALLINT PRIMARY KEY,
+    escPosInic      SMALLINT,
+    escQtdePos      SMALLINT,
+    escDenominacao  VARCHAR(60)
+);
+CREATE TABLE CENTRO_RESULTADO (
+    crsCodEmpresa          VARCHAR(10),
+    crsCodCentroResultado  VARCHAR(20),
+    crsDenominacao         VARCHAR(60),
+    PRIMARY KEY (crsCodEmpresa, crsCodCentroResultado)
+);
+CREATE TABLE VINC_CENTRO_RESULTADO (
+    vccCodEmpresa          VARCHAR(10),
+    vccCodCentroResultado  VARCHAR(20),
+    vccCodCentroCusto      VARCHAR(20),
+    PRIMARY KEY (vccCodEmpresa, vccCodCentroResultado, vccCodCentroCusto)
+);
+-- Read by the cost-centre delete check (other registers use these tables too).
+CREATE TABLE IF NOT EXISTS PESSOA_FUNC (
+    pfuCodPessoa       INTEGER PRIMARY KEY
+);
+ALTER TABLE PESSOA_FUNC ADD COLUMN IF NOT EXISTS pfuCodCentroCusto VARCHAR(20);
+CREATE TABLE IF NOT EXISTS CONTA_CONTABIL (
+    ccoCodEmpresa      VARCHAR(10),
+    ccoCodPlanoContas  VARCHAR(30)
+);
+ALTER TABLE CONTA_CONTABIL ADD COLUMN IF NOT EXISTS ccoCaracOrgCentroCusto VARCHAR(20);
+CREATE TABLE IF NOT EXISTS MAPA_CUSTO (
+    mapCodEmpresa      VARCHAR(10),
+    mapCodLotacao      VARCHAR(20),
+    mapCodCentroCusto  VARCHAR(20),
+    mapParticipacao    NUMERIC(7,2),
+    mapReserva         VARCHAR(40),
+    PRIMARY KEY (mapCodEmpresa, mapCodLotacao, mapCodCentroCusto)
+);
+CREATE TABLE IF NOT EXISTS MOVIMENTO (
+    movCodCentroCusto  VARCHAR(20)
+);

@@ -68,6 +68,163 @@ Friend Class f77CentroCustoCadastro
     End Sub
 
     ''' <summary>
+    ''' The toolbar acts on the tab in use: the cost centres (liTabAtiva = CT_TABCC) or the breaks
+    ''' of the code structure (CT_TABEST). iModoEdicao 1 is an inclusion, 0 an edit.
+    ''' </summary>
+    Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button)
+        On Error GoTo Trata_Erros
+        Dim i As Short
+
+        Select Case button.Key
+            Case "SAI"
+                VB6Methods.Unload6(Me)
+                Exit Sub
+
+            Case "INCLUI"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivAtualiza, 0) Then Exit Sub
+                iModoEdicao = 1
+                sSetTelaOperacao("OFF", "")
+                sSetTelaOperacao("ON", "Inclusão")
+                If liTabAtiva = CT_TABCC Then
+                    sCodCCusto = ""
+                    txCodCentroCusto.Enabled = True
+                    txCodCentroCusto.SetFocus()
+                Else
+                    liNroPosicao = -1
+                    txNroParam.Enabled = True
+                    txNroParam.SetFocus()
+                End If
+                CRTBAR1.CR_SetBarra("2222101")
+
+            Case "EDITA"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivAtualiza, 0) Then Exit Sub
+                iModoEdicao = 0
+                If liTabAtiva = CT_TABCC Then
+                    If sCodCCusto = "" Then Exit Sub
+                    sSetTelaOperacao("ON", "Edição")
+                    sBuscaCCusto()
+                Else
+                    If liNroPosicao <= 0 Then Exit Sub
+                    sSetTelaOperacao("ON", "Edição")
+                    sBuscaEstrutura()
+                End If
+                CRTBAR1.CR_SetBarra("2222101")
+
+            Case "EXCLUI"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivExclui, 0) Then Exit Sub
+                If liTabAtiva = CT_TABCC Then
+                    If sCodCCusto = "" Then Exit Sub
+                    fExcluiCCusto()
+                Else
+                    If liNroPosicao <= 0 Then Exit Sub
+                    If CR77Lib.oErr.CR_Msg(12, 292, "Exclusão") = 6 Then
+                        With oCCusto
+                            .EstCCNroSequencial = liNroPosicao
+                            .Exclui(crEnumCCustoSelectSet.cr1Estrutura)
+                            If .Retorno = 0 Then
+                                oAudit.CR_Registra("Cad. Centros de Custos/Estrutura/Exclui/Nro.:" & liNroPosicao)
+                                sMostraGridEstrut()
+                            End If
+                        End With
+                    End If
+                End If
+                ' A refused or declined delete leaves the selection: Cancelar closes it and reloads.
+                CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.COD_CANCELAR)
+
+            Case "SALVA"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivAtualiza, 0) Then Exit Sub
+                If liTabAtiva = CT_TABCC Then
+                    ' The code is checked before the denomination; spaces alone count as empty.
+                    If VB.Trim(txCodCentroCusto.Text) = "" Then
+                        CR77Lib.oErr.CR_Msg(13, 64, "Crítica")
+                        txCodCentroCusto.SetFocus()
+                        Exit Sub
+                    ElseIf VB.Trim(txDenomCentroCusto.Text) = "" Then
+                        CR77Lib.oErr.CR_Msg(14, 64, "Crítica")
+                        txDenomCentroCusto.SetFocus()
+                        Exit Sub
+                    End If
+                    With oCCusto
+                        .CodEmpresa = P_EmpCCusto
+                        .CodCentroCusto = VB.Trim(txCodCentroCusto.Text)
+                        .Denominacao = VB.Trim(txDenomCentroCusto.Text)
+                        .CodCentroCustoMega = VB.Trim(txCodCentroCustoMega.Text)
+                        .CodPatrAfetacao = VB.Trim(TxCodPatrAfetacao.Text)
+                        .Habilitado = chkDesabilitada.Value
+                        .Salva(iModoEdicao)
+                        If .Retorno <> 0 Then Exit Sub
+                        oAudit.CR_Registra("Cad. Centros de Custos/" & If(iModoEdicao = 1, "Inclui", "Edita") & "/Cód.:" & .CodCentroCusto)
+                    End With
+                Else
+                    If Not VB.IsNumeric(txNroParam.Text) Or Not VB.IsNumeric(txPosInic.Text) Or Not VB.IsNumeric(txQtdePos.Text) Then
+                        CR77Lib.oErr.CR_Msg(24, 16, "Crítica")
+                        Exit Sub
+                    ElseIf VB.Trim(txDenom.Text) = "" Then
+                        CR77Lib.oErr.CR_Msg(14, 64, "Crítica")
+                        txDenom.SetFocus()
+                        Exit Sub
+                    End If
+                    With oCCusto
+                        .EstCCNroSequencial = CShort(txNroParam.Text)
+                        .EstCCPosInicial = CShort(txPosInic.Text)
+                        .EstCCQtdePosicoes = CShort(txQtdePos.Text)
+                        .EstCCDenominacao = VB.Trim(txDenom.Text)
+                        .Salva(iModoEdicao, crEnumCCustoSelectSet.cr1Estrutura)
+                        If .Retorno <> 0 Then Exit Sub
+                        oAudit.CR_Registra("Cad. Centros de Custos/Estrutura/" & If(iModoEdicao = 1, "Inclui", "Edita") & "/Nro.:" & .EstCCNroSequencial)
+                    End With
+                End If
+                CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.COD_CANCELAR)
+
+            Case "CANCELA"
+                iModoEdicao = 0
+                sSetTelaOperacao("OFF", "")
+                txCodCentroCusto.Enabled = False
+                txNroParam.Enabled = False
+                If liTabAtiva = CT_TABCC Then
+                    sCodCCusto = ""
+                    smostragrid()
+                Else
+                    liNroPosicao = -1
+                    sMostraGridEstrut()
+                End If
+
+            Case "IMPRIME"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivImprime, 0) Then Exit Sub
+                Me.MousePointer = 11
+                ' The print mask comes from the edit format: "@" becomes "X" and a backslash is
+                ' dropped while the character after it is kept, so "@@\.@@@" gives "XX.XXX".
+                maskImpCCu = ""
+                For i = 1 To 30
+                    Select Case VB.Mid(ccustoformat, i, 1)
+                        Case " "
+                            Exit For
+                        Case "@"
+                            maskImpCCu = maskImpCCu & "X"
+                        Case "\"
+                        Case Else
+                            maskImpCCu = maskImpCCu & VB.Mid(ccustoformat, i, 1)
+                    End Select
+                Next
+                Report1.LogOnServer(CR77Lib.CR_oRegConexao.FonteDados, CR77Lib.CR_oRegConexao.UserID, CR77Lib.CR_oRegConexao.UserPWD)
+                Report1.SelectionFormula = "{CENTRO_CUSTO.ccuCodEmpresa} = '" & P_EmpCCusto & "'"
+                Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+                Report1.SetFormula("maskImpCCu= '" & maskImpCCu & "'", 1)
+                Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rpccus", False, 0)
+                If Not Report1.Action(1) Then CR77Lib.oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, 16, "Impressão", 0)
+
+        End Select
+
+Sai_Rotina:
+        Me.MousePointer = 0
+        Exit Sub
+
+Trata_Erros:
+        CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+        Resume Sai_Rotina
+    End Sub
+
+    ''' <summary>
     ''' Deletes the cost centre in sCodCCusto only when none of the four lookups finds a row using
     ''' it. Each CR_fNaoPodeExcluir check that finds a use leaves the function returning False. The
     ''' result is never set to True, so callers can't tell a delete happened from this value.
@@ -581,7 +738,7 @@ fim_sBuscacCusto:
 
         With grCot
             .Col = 0
-            If Trim(.Text) = "" Then
+            If VB.Trim(.Text) = "" Then
                 sCodCCusto = ""
                 CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.COD_CANCELAR)
             Else
@@ -676,7 +833,7 @@ Erro_smostragrid:
 
         With grCot
             .Col = 0
-            If Trim(.Text) = "" Then
+            If VB.Trim(.Text) = "" Then
                 sCodCCusto = ""
                 CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.COD_CANCELAR)
             Else
@@ -693,7 +850,7 @@ Erro_smostragrid:
 
         With grEstrut
             .Col = 0
-            If Trim(.Text) = "" Then
+            If VB.Trim(.Text) = "" Then
                 liNroPosicao = -1
                 CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.COD_CANCELAR)
             Else
@@ -709,7 +866,7 @@ Erro_smostragrid:
 
         With grEstrut
             .Col = 0
-            If Trim(.Text) = "" Then
+            If VB.Trim(.Text) = "" Then
                 liNroPosicao = -1
                 CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.COD_CANCELAR)
             Else
