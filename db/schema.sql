@@ -164,3 +164,28 @@ CREATE TABLE IF NOT EXISTS MAPA_CUSTO (
 CREATE TABLE IF NOT EXISTS MOVIMENTO (
     movCodCentroCusto  VARCHAR(20)
 );
+
+-- Indicadores Econômicos (Cadastros > Indicadores Econômicos): indicators, quotations, note composition.
+CREATE TABLE INDIC_ECONOMICO (
+    iecCodIndicEconomico   VARCHAR(8) PRIMARY KEY,
+    iecSimboloIndicEconom  VARCHAR(8),
+    iecDenominacao         VARCHAR(30),
+    iecTipoIndicEconom     SMALLINT,
+    iecMoeda               SMALLINT,
+    iecReserva             VARCHAR(40)
+);
+CREATE TABLE INDICE_FATOR (
+    ifaCodIndicEconomico   VARCHAR(8),
+    ifaDtInicVigencia      DATE,
+    ifaValorIndice         NUMERIC(18,7),
+    ifaFatorMultiplicacao  NUMERIC(18,7),
+    ifaFatorDivisao        NUMERIC(18,7),
+    ifaReserva             VARCHAR(40),
+    PRIMARY KEY (ifaCodIndicEconomico, ifaDtInicVigencia)
+);
+CREATE TABLE COMPOSICAO_CEDULAR (
+    cceCodIndicEconomico  VARCHAR(8),
+    cceValorFacial        NUMERIC(15,2),
+    cceReserva            VARCHAR(40),
+    PRIMARY KEY (cceCodIndicEconomico, cceValorFacial)
+);

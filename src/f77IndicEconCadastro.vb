@@ -20,6 +20,19 @@ Friend Class f77IndicEconCadastro
 
   Dim liTabAtiva As Short
 
+  ' Columns of the grids: grIE uses all five; grCot the first four (date, value, multiplier,
+  ' divisor); grComp the first (face value).
+  Private Const cgIndexGridCodigo As Short = 0
+  Private Const cgIndexGridDenominacao As Short = 1
+  Private Const cgIndexGridSimbolo As Short = 2
+  Private Const cgIndexGridTpIndic As Short = 3
+  Private Const cgIndexGridMoeda As Short = 4
+  ' Indicator type codes (TipoIndicEconom), 1-based as opTpInd(code - 1): 3 is Fator.
+  Private Const cgIndiceMensal As Short = 1
+  Private Const cgIndiceAcumulado As Short = 2
+  ' A checked box (ckMoeda.Value).
+  Private Const cgCkMarcado As Short = 1
+
   <System.Diagnostics.DebuggerNonUserCode()> _
   Public Sub New()
     MyBase.New()
@@ -33,6 +46,229 @@ Friend Class f77IndicEconCadastro
     InitializeComponent()
     opTpInd = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6OptionButton)(New VBLibrary.VB6OptionButton() {opTpInd_000, opTpInd_001, opTpInd_002})
     MyBase.ObjectIsInitializing = False
+  End Sub
+
+  ''' <summary>
+  ''' The toolbar acts on the tab in use: 0 the indicators, 1 the face values of the current
+  ''' indicator, 2 its quotations. liModoEdicao 1 is an inclusion, 0 an edit. IMPRIME opens the
+  ''' print screen of the composition on tab 1 and that of the quotations otherwise.
+  ''' </summary>
+  Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button)
+    Dim i As Short
+
+    On Error GoTo PROC_ERR
+
+    Select Case button.Key
+      Case "SAI"
+        VBLibrary.VB6Methods.Unload6(Me)
+        Exit Sub
+
+      Case "INCLUI"
+        If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivAtualiza, 0) Then Exit Sub
+        liModoEdicao = 1
+        Select Case liTabAtiva
+          Case 0
+            sLimpaTelaIC()
+            txCodIndic.Enabled = True
+            frEdIndicador.Caption = "Inclusão"
+            frEdIndicador.Visible = True
+            txCodIndic.SetFocus()
+          Case 1
+            lfLoading = True
+            txValorFacial.Text = ""
+            lfLoading = False
+            txValorFacial.SetFocus()
+          Case 2
+            sLimpaTelaCot()
+            txIndData.Enabled = True
+            frEdCotacao.Caption = "Inclusão"
+            frEdCotacao.Enabled = True
+            txIndData.SetFocus()
+        End Select
+        CRTBAR1.CR_SetBarra("2222102")
+
+      Case "EDITA"
+        If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivAtualiza, 0) Then Exit Sub
+        liModoEdicao = 0
+        lfLoading = True
+        If liTabAtiva = 2 Then
+          sBuscaCotacao()
+          txIndData.Enabled = False
+          frEdCotacao.Caption = "Edição"
+          frEdCotacao.Enabled = True
+        Else
+          sBuscaIndicador()
+          txCodIndic.Enabled = False
+          frEdIndicador.Caption = "Edição"
+          frEdIndicador.Visible = True
+        End If
+        lfLoading = False
+        CRTBAR1.CR_SetBarra("2222102")
+
+      Case "EXCLUI"
+        If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivExclui, 0) Then Exit Sub
+        ' Only a Yes goes on to the delete.
+        If oErr.CR_Msg(12, 292, "Exclusão") <> MsgBoxResult.Yes Then Exit Sub
+        Select Case liTabAtiva
+          Case 0
+            With oIndEco
+              .CodIndicEconomico = txCodIndic.Text
+              .Exclui()
+              If .Retorno <> 0 Then Exit Sub
+            End With
+            oAudit.CR_Registra("Indicadores Econômicos/Exclui/Cód.:" & txCodIndic.Text)
+          Case 1
+            With oCmpCed
+              .CodIndicEconomico = txCodIndic.Text
+              .ValorFacial = CDbl(txValorFacial.Text)
+              .Exclui()
+              If .Retorno <> 0 Then Exit Sub
+            End With
+            oAudit.CR_Registra("Indicadores Econômicos/Composição/Exclui/Cód.:" & txCodIndic.Text & " " & txValorFacial.Text)
+          Case 2
+            With oIndFtr
+              .CodIndicEconomico = txCodIndic.Text
+              .DtInicVigencia = txIndData.FormattedText
+              .Exclui()
+              If .Retorno <> 0 Then Exit Sub
+            End With
+            oAudit.CR_Registra("Indicadores Econômicos/Cotação/Exclui/Cód.:" & txCodIndic.Text & " " & txIndData.FormattedText)
+        End Select
+        CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crTBCancela)
+
+      Case "SALVA"
+        If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivAtualiza, 0) Then Exit Sub
+        Select Case liTabAtiva
+          Case 0
+            ' The code is checked before the denomination; spaces alone count as empty.
+            If Trim(txCodIndic.Text) = "" Then
+              oErr.CR_Msg(13, 64, "Crítica")
+              txCodIndic.SetFocus()
+              Exit Sub
+            ElseIf Trim(txDenom.Text) = "" Then
+              oErr.CR_Msg(14, 64, "Crítica")
+              txDenom.SetFocus()
+              Exit Sub
+            End If
+            With oIndEco
+              .CodIndicEconomico = Trim(txCodIndic.Text)
+              .Denominacao = Trim(txDenom.Text)
+              .SimboloIndicEconom = Trim(txSimbolo.Text)
+              ' The type code is the checked option's index plus one.
+              For i = 0 To 2
+                If opTpInd(i).Value Then .TipoIndicEconom = i + 1
+              Next
+              .Moeda = ckMoeda.Value
+              .Salva(liModoEdicao)
+              ' 15 (code already there) and 45 (code gone) are shown as message numbers.
+              If .Retorno > 2 Then oErr.CR_Msg(.Retorno, 16, "Salva")
+              If .Retorno <> 0 Then Exit Sub
+              oAudit.CR_Registra("Indicadores Econômicos/" & If(liModoEdicao = 1, "Inclui", "Edita") & "/Cód.:" & .CodIndicEconomico)
+            End With
+          Case 1
+            If Not VBLibrary.VB6Methods.IsNumeric6(txValorFacial.Text) Then
+              oErr.CR_Msg(24, 16, "Crítica")
+              txValorFacial.SetFocus()
+              Exit Sub
+            End If
+            ' A face value is its own key: it is only ever included.
+            With oCmpCed
+              .CodIndicEconomico = txCodIndic.Text
+              .ValorFacial = CDbl(txValorFacial.Text)
+              .Salva(1)
+              If .Retorno > 2 Then oErr.CR_Msg(.Retorno, 16, "Salva")
+              If .Retorno <> 0 Then Exit Sub
+            End With
+            oAudit.CR_Registra("Indicadores Econômicos/Composição/Inclui/Cód.:" & txCodIndic.Text & " " & txValorFacial.Text)
+          Case 2
+            If Not VBLibrary.VB6Methods.IsDate6(txIndData.FormattedText) Then
+              VBLibrary.VB6Methods.MsgBox6("Data inválida!", MsgBoxStyle.Information, "Crítica")
+              txIndData.SetFocus()
+              Exit Sub
+            End If
+            ' The value is required; empty factors are saved as 0.
+            If Not VBLibrary.VB6Methods.IsNumeric6(txIndValor.Text) _
+              Or (Trim(txIndFtMult.Text) <> "" And Not VBLibrary.VB6Methods.IsNumeric6(txIndFtMult.Text)) _
+              Or (Trim(txIndFtDiv.Text) <> "" And Not VBLibrary.VB6Methods.IsNumeric6(txIndFtDiv.Text)) Then
+              oErr.CR_Msg(24, 16, "Crítica")
+              txIndValor.SetFocus()
+              Exit Sub
+            End If
+            With oIndFtr
+              .CodIndicEconomico = txCodIndic.Text
+              .DtInicVigencia = txIndData.FormattedText
+              .ValorIndice = CDbl(txIndValor.Text)
+              .FatorMultiplicacao = If(Trim(txIndFtMult.Text) = "", 0, CDbl(txIndFtMult.Text))
+              .FatorDivisao = If(Trim(txIndFtDiv.Text) = "", 0, CDbl(txIndFtDiv.Text))
+              .Salva(liModoEdicao)
+              If .Retorno > 2 Then oErr.CR_Msg(.Retorno, 16, "Salva")
+              If .Retorno <> 0 Then Exit Sub
+            End With
+            oAudit.CR_Registra("Indicadores Econômicos/Cotação/" & If(liModoEdicao = 1, "Inclui", "Edita") & "/Cód.:" & txCodIndic.Text & " " & txIndData.FormattedText)
+        End Select
+        CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crTBCancela)
+
+      Case "CANCELA"
+        liModoEdicao = 0
+        Select Case liTabAtiva
+          Case 0
+            frEdIndicador.Visible = False
+            frEdIndicador.Caption = "<...>"
+            sLimpaTelaIC()
+            ' No indicator is selected any more, so its tabs wait for the next click.
+            SSTab1.TabEnabled(1) = False
+            SSTab1.TabEnabled(2) = False
+            smostragrid()
+            CRTBAR1.CR_SetBarra("1222201")
+          Case 1
+            lfLoading = True
+            txValorFacial.Text = ""
+            lfLoading = False
+            smostragridComp()
+            CRTBAR1.CR_SetBarra("1022201")
+          Case 2
+            sLimpaTelaCot()
+            frEdCotacao.Caption = "<...>"
+            frEdCotacao.Enabled = False
+            sMostraGridCot()
+            CRTBAR1.CR_SetBarra("1222201")
+        End Select
+
+      Case "IMPRIME"
+        If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivImprime, 0) Then Exit Sub
+        If liTabAtiva = 1 Then
+          f77IndicEconCompCedularImprime.CodIndicador = txCodIndic.Text
+          f77IndicEconCompCedularImprime.Show(0, Nothing)
+        Else
+          ' The quotations of the current indicator print over the range shown on tab 2.
+          f77IndicEconCotacaoImprime.CodIndicador = txCodIndic.Text
+          f77IndicEconCotacaoImprime.DataInicio = txeDataInicio.FormattedText
+          f77IndicEconCotacaoImprime.DataFinal = txeDataFinal.FormattedText
+          f77IndicEconCotacaoImprime.Show(0, Nothing)
+        End If
+        VBLibrary.VB6Methods.DoEvents6()
+
+    End Select
+
+PROC_EXIT:
+    Me.MousePointer = 0
+    Exit Sub
+
+PROC_ERR:
+    oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+    Resume PROC_EXIT
+  End Sub
+
+  ''' <summary>
+  ''' Clears the quotation fields without switching the toolbar to its save state.
+  ''' </summary>
+  Private Sub sLimpaTelaCot()
+    lfLoading = True
+    txIndData.Text = ""
+    txIndValor.Text = ""
+    txIndFtMult.Text = ""
+    txIndFtDiv.Text = ""
+    lfLoading = False
   End Sub
 
   Private Sub ckMoeda_Click() Handles ckMoeda.Click

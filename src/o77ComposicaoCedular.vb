@@ -72,9 +72,9 @@ Friend Class o77ComposicaoCedular
         fTextoSql = Replace(pTexto, "'", "''")
     End Function
     ''' <summary>
-    ''' No row count is taken here. False opens all face values of the current indicator in no set
-    ''' order. True opens the whole table, every indicator, ordered by face value ascending when
-    ''' TpClassif is 1 and descending otherwise.
+    ''' No row count is taken here. Opens the face values of the current indicator: in no set order
+    ''' when False, ordered by face value ascending when TpClassif is 1 and descending otherwise when
+    ''' True.
     ''' </summary>
     Public Sub MontaSet()
         Dim mvarSql As String = ""
@@ -91,9 +91,8 @@ Friend Class o77ComposicaoCedular
             mvarDset = Nothing
         End If
         mvarSql = "SELECT * FROM COMPOSICAO_CEDULAR"
-        If Not (mvarTotalSet) Then
-            mvarSql = mvarSql & " WHERE cceCodIndicEconomico = '" & fTextoSql(mcceCodIndicEconomico) & "'"
-        Else
+        mvarSql = mvarSql & " WHERE cceCodIndicEconomico = '" & fTextoSql(mcceCodIndicEconomico) & "'"
+        If mvarTotalSet Then
             If mvarTpClassif = 1 Then
                 mvarSql = mvarSql & "  ORDER BY cceValorFacial ASC"
             Else
