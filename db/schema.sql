@@ -113,3 +113,41 @@ CREATE TABLE MASCARA_EDICAO (
     masReserva           VARCHAR(40),
     PRIMARY KEY (masNroCampo, masCampoDesemp)
 );
+
+-- Projetos, Atividades dos Projetos, Times dos Projetos (Cadastros > Projetos, 13-15).
+CREATE TABLE PROJETO (
+    prjCodProjeto   VARCHAR(20) PRIMARY KEY,
+    prjDenominacao  VARCHAR(100),
+    prjReserva      VARCHAR(100),
+    prjHabilitado   SMALLINT
+);
+CREATE TABLE PROJETO_ATIVIDADE (
+    CodProjeto    VARCHAR(20),
+    CodAtividade  VARCHAR(20),
+    Denominacao   VARCHAR(100),
+    Habilitado    SMALLINT,
+    PRIMARY KEY (CodProjeto, CodAtividade)
+);
+CREATE TABLE PROJETO_TIME (
+    CodTime      VARCHAR(20) PRIMARY KEY,
+    Denominacao  VARCHAR(100),
+    Habilitado   SMALLINT
+);
+-- People apportioned to projects (read by the project's delete check, per apportionment type 0/1/2).
+CREATE TABLE PROJETO_PESSOA (
+    pjpCodPessoa   INTEGER,
+    pjpCodProjeto  VARCHAR(20)
+);
+CREATE TABLE PROJETO_PESSOA_ATIV (
+    pjpCodPessoa   INTEGER,
+    pjpCodProjeto  VARCHAR(20)
+);
+CREATE TABLE PROJETO_PESSOA_ATIV_LOTAC (
+    pjpCodPessoa   INTEGER,
+    pjpCodProjeto  VARCHAR(20)
+);
+-- Employees' data (the team's delete check reads pfuCodTime); other registers add their columns.
+CREATE TABLE IF NOT EXISTS PESSOA_FUNC (
+    pfuCodPessoa  INTEGER
+);
+ALTER TABLE PESSOA_FUNC ADD COLUMN IF NOT EXISTS pfuCodTime VARCHAR(20);

@@ -34,6 +34,140 @@ Partial Friend Class f77CadProjetoAtiv
         MyBase.ObjectIsInitializing = False
     End Sub
 
+    ''' <summary>
+    ''' The toolbar of the activities (hooked in New). INCLUI opens a new activity of the project picked
+    ''' in txProjeto, EDITA the activity clicked in the tree; SALVA writes it through oProjAtv
+    ''' (lfModoEdicao 1 inserts, 2 updates), EXCLUI deletes the activity clicked, CANCELA rebuilds the
+    ''' tree; IMPRIME opens f77CadProjAtivImprime (P_CodProjAtividade holds the project clicked).
+    ''' </summary>
+    Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button)
+
+        On Error GoTo Trata_Erros
+
+        Select Case button.Key
+
+            Case "SAI"
+                VBLibrary.VB6Methods.Unload6(Me)
+                Exit Sub
+
+            Case "INCLUI"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(Me.lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivIncluir, 0) Then Exit Sub
+                ' A new activity belongs to the project picked above the tree.
+                If Trim(Me.txProjeto.Text) = "" Then
+                    CR77Lib.oErr.CR_Msg(13, 64, "Crítica")
+                    Me.cmdPLst.SetFocus()
+                    Exit Sub
+                End If
+                Me.sLimpaTela()
+                Me.lfLoading = True
+                sCodProj = Trim(Me.txProjeto.Text)
+                sCodAtv = ""
+                sNomeProjeto = Me.lblProjeto.Caption
+                Me.txCodProjeto.Text = sCodProj
+                Me.txDenominacao.Text = sNomeProjeto
+                Me.lfLoading = False
+                Me.frUnidade.Enabled = True
+                Me.TxCodAtividade.Enabled = True
+                Me.TxDenominacaoAtv.Enabled = True
+                Me.chkDesabilitada.Enabled = True
+                Me.cmdPLst.Enabled = False
+                Me.lfModoEdicao = 1
+                Me.CRTBAR1.CR_SetBarra("2222101")
+                Me.TxCodAtividade.SetFocus()
+
+            Case "EDITA"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(Me.lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivAlterar, 0) Then Exit Sub
+                If sCodAtv = "" Then Exit Sub
+                ' The activity code is the key of the row being edited.
+                Me.TxCodAtividade.Enabled = False
+                Me.TxDenominacaoAtv.Enabled = True
+                Me.chkDesabilitada.Enabled = True
+                Me.lfModoEdicao = 2
+                Me.sSetBotoesEdit(True)
+                Me.cmdPLst.Enabled = False
+                Me.TxDenominacaoAtv.SetFocus()
+
+            Case "EXCLUI"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(Me.lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivExcluir, 0) Then Exit Sub
+                If sCodAtv = "" Then Exit Sub
+                If CR77Lib.oErr.CR_Msg(12, 292, "Exclusão") = MsgBoxResult.Yes Then
+                    Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+                    With Me.oProjAtv
+                        .CodProjeto = sCodProj
+                        .CodAtividade = sCodAtv
+                        .Exclui()
+                        If .Retorno = 0 Then
+                            CR77Lib.oAudit.CR_Registra("Cad. Atividade de Projetos/Exclui: " & sCodAtv)
+                            Me.sVoltaArvore()
+                        End If
+                    End With
+                End If
+
+            Case "SALVA"
+                If Trim(Me.TxCodAtividade.Text) = "" Then
+                    CR77Lib.oErr.CR_Msg(13, 64, "Crítica")
+                    Me.TxCodAtividade.SetFocus()
+                    Exit Sub
+                End If
+                If Trim(Me.TxDenominacaoAtv.Text) = "" Then
+                    CR77Lib.oErr.CR_Msg(14, 64, "Crítica")
+                    Me.TxDenominacaoAtv.SetFocus()
+                    Exit Sub
+                End If
+
+                Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+                With Me.oProjAtv
+                    .CodProjeto = sCodProj
+                    .CodAtividade = Trim(Me.TxCodAtividade.Text)
+                    .Denominacao = Trim(Me.TxDenominacaoAtv.Text)
+                    If Me.chkDesabilitada.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked Then
+                        .Habilitado = 1
+                    Else
+                        .Habilitado = 0
+                    End If
+                    ' Salva needs the key looked up first; it shows 15 (key there) and 45 (key gone) itself.
+                    .BuscaChave()
+                    .Salva(Me.lfModoEdicao)
+                    If .Retorno = 0 Then
+                        CR77Lib.oAudit.CR_Registra("Cad. Atividade de Projetos/" & If(Me.lfModoEdicao = 1, "Inclui: ", "Edita: ") & .CodAtividade)
+                        Me.sVoltaArvore()
+                    End If
+                End With
+
+            Case "CANCELA"
+                Me.sVoltaArvore()
+
+            Case "IMPRIME"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(Me.lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivImprime, 0) Then Exit Sub
+                f77CadProjAtivImprime.Show(0, Nothing)
+                VBLibrary.VB6Methods.DoEvents6()
+
+        End Select
+
+Sai_Rotina:
+        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+        Exit Sub
+
+Trata_Erros:
+        CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+        Resume Sai_Rotina
+    End Sub
+
+    ''' <summary>
+    ''' Back to browsing: the fields cleared and locked, the tree of the picked project rebuilt.
+    ''' </summary>
+    Private Sub sVoltaArvore()
+        Me.lfModoEdicao = 0
+        sCodAtv = ""
+        Me.sLimpaTela()
+        Me.TxCodAtividade.Enabled = False
+        Me.TxDenominacaoAtv.Enabled = False
+        Me.chkDesabilitada.Enabled = False
+        Me.cmdPLst.Enabled = True
+        Me.sCarregaUnidades()
+        Me.CRTBAR1.CR_SetBarra("1222201")
+    End Sub
+
     Private Sub sCarregaUnidades()
         Dim liNivel As Short 'Nível do nó
         Dim nodx As VBLibrary.VB6Node

@@ -16,6 +16,12 @@ Friend Class f77CadProjetoTime
 
     Private lsUsrPrivInd As String = ""
 
+    ' The toolbar's buttons and the enabled state, as this form names them.
+    Private Const CRTB_EDIT As Short = CRToolBar80.crEnumTBBotoes.crTBEditar
+    Private Const CRTB_SAVE As Short = CRToolBar80.crEnumTBBotoes.crTBGravar
+    Private Const CRTB_UNDO As Short = CRToolBar80.crEnumTBBotoes.crTBCancelar
+    Private Const CRTBST_ENA As Short = CRToolBar80.crEnumTBBotaoStatus.crTBNormal
+
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New()
         MyBase.New()
@@ -80,6 +86,94 @@ L1:
         Resume L0
 
     End Function
+
+    ''' <summary>
+    ''' The toolbar of the teams (hooked in New). INCLUI and EDITA open the edit frame, SALVA writes it
+    ''' through oProjTime (iModoEdicao 1 inserts, 2 updates), EXCLUI goes through fExcluiProjeto,
+    ''' CANCELA clears the frame and lists the teams again.
+    ''' </summary>
+    Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button)
+
+        On Error GoTo Trata_Erros
+
+        Select Case button.Key
+
+            Case "SAI"
+                VBLibrary.VB6Methods.Unload6(Me)
+                Exit Sub
+
+            Case "INCLUI"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivIncluir, 0) Then Exit Sub
+                sSetTelaOperacao("OFF", "")
+                sSetTelaOperacao("ON", "Inclusão")
+                sCodProjetoTime = ""
+                iModoEdicao = 1
+                txCodProjetoTime.Enabled = True
+                txCodProjetoTime.SetFocus()
+                CRTBAR1.CR_SetBarra("2222101")
+
+            Case "EDITA"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivAlterar, 0) Then Exit Sub
+                If sCodProjetoTime = "" Then Exit Sub
+                sSetTelaOperacao("ON", "Edição")
+                iModoEdicao = 2
+                sBuscaProjeto()
+                txDenominacao.SetFocus()
+                CRTBAR1.CR_SetBarra("2222101")
+
+            Case "EXCLUI"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivExcluir, 0) Then Exit Sub
+                If sCodProjetoTime = "" Then Exit Sub
+                fExcluiProjeto()
+
+            Case "SALVA"
+                If Trim(txCodProjetoTime.Text) = "" Then
+                    CR77Lib.oErr.CR_Msg(13, 64, "Crítica")
+                    txCodProjetoTime.SetFocus()
+                    Exit Sub
+                End If
+                If Trim(txDenominacao.Text) = "" Then
+                    CR77Lib.oErr.CR_Msg(14, 64, "Crítica")
+                    txDenominacao.SetFocus()
+                    Exit Sub
+                End If
+
+                MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+                With oProjTime
+                    .CodTime = Trim(txCodProjetoTime.Text)
+                    .Denominacao = Trim(txDenominacao.Text)
+                    .Habilitado = chkDesabilitada.Value
+                    .Salva(iModoEdicao)
+                    ' 15 (code already there) and 45 (code gone) are shown as messages.
+                    If .Retorno > 2 Then
+                        CR77Lib.oErr.CR_Msg(.Retorno, 16, "Salva")
+                    ElseIf .Retorno = 0 Then
+                        CR77Lib.oAudit.CR_Registra("Cad. Times de Projetos/" & If(iModoEdicao = 1, "Inclui: ", "Edita: ") & .CodTime)
+                        CRTBAR1.CR_ClicaBotao(CRTB_UNDO)
+                    End If
+                End With
+
+            Case "CANCELA"
+                iModoEdicao = 0
+                sCodProjetoTime = ""
+                sSetTelaOperacao("OFF", "")
+                txCodProjetoTime.Enabled = True
+                smostragrid()
+
+            Case "IMPRIME"
+                ' No report of the teams is named by the files: only the privilege is checked.
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivImprime, 0) Then Exit Sub
+
+        End Select
+
+Sai_Rotina:
+        MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+        Exit Sub
+
+Trata_Erros:
+        CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+        Resume Sai_Rotina
+    End Sub
 
     Private Sub chkDesabilitada_Click() Handles chkDesabilitada.Click
         'avisa que houve uma modificacao
