@@ -32,8 +32,8 @@ Namespace CRResMgr80
             mLinhas.Add(pTexto)
         End Sub
 
-        ''' <summary>Writes the summary to its file and, when pExibe, shows it.</summary>
-        Public Sub CR_ExibeResumo(ByVal pExibe As Boolean)
+        ''' <summary>Writes the summary to its file and, when pExibe (the default), shows it.</summary>
+        Public Sub CR_ExibeResumo(Optional ByVal pExibe As Boolean = True)
             Dim lDir As String = If(CR_DirTemp <> "", CR_DirTemp, System.IO.Path.GetTempPath())
             Dim lNome As String = If(CR_Formato = crEnumRESNomeArquivo.crResNomeAleatorio Or CR_NomeArquivo = "", System.IO.Path.GetRandomFileName(), CR_NomeArquivo & CR_NroEstacao)
             mUltimo = System.IO.Path.Combine(lDir, lNome & ".txt")

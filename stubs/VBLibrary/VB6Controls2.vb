@@ -483,10 +483,20 @@ Namespace VBLibrary
             End Try
         End Sub
 
+        ''' <summary>Removes an item; the other items keep their selection (Mono's list clears it all).</summary>
         Public Sub RemoveItem(ByVal Index As Integer)
             mQuiet = True
             Try
+                Dim lSelecionados As New List(Of Integer)
+                For Each i As Integer In SelectedIndices
+                    If i <> Index Then lSelecionados.Add(If(i > Index, i - 1, i))
+                Next
                 Items.RemoveAt(Index)
+                If SelectionMode <> SelectionMode.One Then
+                    For Each i As Integer In lSelecionados
+                        SetSelected(i, True)
+                    Next
+                End If
             Finally
                 mQuiet = False
             End Try
@@ -528,12 +538,15 @@ Namespace VBLibrary
             End Set
         End Property
 
+        ''' <summary>The current item; in a multiple-selection list, setting it leaves the selection as it was (VB6).</summary>
         Public Property ListIndex As Integer
             Get
                 Return SelectedIndex
             End Get
             Set(value As Integer)
+                Dim lEra As Boolean = SelectionMode <> SelectionMode.One AndAlso value >= 0 AndAlso GetSelected(value)
                 SelectedIndex = value
+                If SelectionMode <> SelectionMode.One AndAlso value >= 0 AndAlso Not lEra Then SetSelected(value, False)
             End Set
         End Property
 
