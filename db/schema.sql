@@ -151,3 +151,84 @@ CREATE TABLE IF NOT EXISTS PESSOA_FUNC (
     pfuCodPessoa  INTEGER
 );
 ALTER TABLE PESSOA_FUNC ADD COLUMN IF NOT EXISTS pfuCodTime VARCHAR(20);
+
+-- Linhas de Negócio, their projects and allocations, Unidades de Negócio (Cadastros, 35-37 and 41).
+CREATE TABLE LINHA_NEGOCIO (
+    CodEmpresa  VARCHAR(10),
+    CodLinha    VARCHAR(20),
+    Descricao   VARCHAR(100),
+    Habilitado  SMALLINT,
+    PRIMARY KEY (CodEmpresa, CodLinha)
+);
+-- Lotações linked to a business line.
+CREATE TABLE LINHA_NEGOCIO_LOTACAO (
+    CodEmpresa  VARCHAR(10),
+    CodLinha    VARCHAR(20),
+    CodLotacao  VARCHAR(20),
+    PRIMARY KEY (CodEmpresa, CodLinha, CodLotacao)
+);
+CREATE TABLE PROJETO_LINHA_NEGOCIO (
+    CodEmpresa   VARCHAR(10),
+    CodProjeto   VARCHAR(20),
+    Denominacao  VARCHAR(100),
+    Reserva      VARCHAR(100),
+    Habilitado   SMALLINT,
+    PRIMARY KEY (CodEmpresa, CodProjeto)
+);
+-- Lotação x cost centre x business line x project.
+CREATE TABLE LINHA_NEGOCIO_PROJETO (
+    CodEmpLotac     VARCHAR(10),
+    CodLotacao      VARCHAR(20),
+    CodEmpCCusto    VARCHAR(10),
+    CodCentroCusto  VARCHAR(20),
+    CodEmpLinha     VARCHAR(10),
+    CodLinha        VARCHAR(20),
+    CodEmpProjeto   VARCHAR(10),
+    CodProjeto      VARCHAR(20)
+);
+CREATE TABLE UNIDADE_NEGOCIO (
+    CodEmpresaLotacao  VARCHAR(10),
+    CodUnidade         VARCHAR(20),
+    Denominacao        VARCHAR(100),
+    PRIMARY KEY (CodEmpresaLotacao, CodUnidade)
+);
+-- The business unit of each lotação.
+CREATE TABLE UNIDADE_NEGOCIO_X_LOTACAO (
+    CodEmpresaLotacao         VARCHAR(10),
+    CodLotacao                VARCHAR(20),
+    CodEmpresaLotacaoUnidade  VARCHAR(10),
+    CodUnidade                VARCHAR(20),
+    PRIMARY KEY (CodEmpresaLotacao, CodLotacao)
+);
+-- Lotações, the levels of their code, cost centres and the lotação x cost centre map, as these
+-- registers read them (the lotação and cost-centre registers own them).
+CREATE TABLE IF NOT EXISTS LOTACAO (
+    lotCodEmpresa          VARCHAR(10),
+    lotCodLotacao          VARCHAR(20),
+    lotDenominacao         VARCHAR(100),
+    lotHabilitado          SMALLINT,
+    lotNodoPai             VARCHAR(20),
+    lotChaveAcesso         VARCHAR(255),
+    lotTipoLotacao         SMALLINT,
+    lotVincProjeto         SMALLINT,
+    lotCodLotacaoReduzido  VARCHAR(20),
+    lotCodLotacaoMega      VARCHAR(20),
+    PRIMARY KEY (lotCodEmpresa, lotCodLotacao)
+);
+CREATE TABLE IF NOT EXISTS ESTRUTURA_LOTACAO (
+    eslNroSeql      SMALLINT PRIMARY KEY,
+    eslPosInic      SMALLINT,
+    eslQtdePos      SMALLINT,
+    eslDenominacao  VARCHAR(60)
+);
+CREATE TABLE IF NOT EXISTS CENTRO_CUSTO (
+    ccuCodEmpresa      VARCHAR(10),
+    ccuCodCentroCusto  VARCHAR(20),
+    ccuDenominacao     VARCHAR(100),
+    PRIMARY KEY (ccuCodEmpresa, ccuCodCentroCusto)
+);
+CREATE TABLE IF NOT EXISTS MAPA_CUSTO (
+    mapCodEmpresa      VARCHAR(10),
+    mapCodLotacao      VARCHAR(20),
+    mapCodCentroCusto  VARCHAR(20)
+);

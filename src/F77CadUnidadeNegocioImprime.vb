@@ -21,9 +21,9 @@ Partial Friend Class F77CadUnidadeNegocioImprime
     End Sub
 
     ''' <summary>
-    ''' Index i follows the order optRel was built in, not the control names: 1 is optRel_002 and 2
-    ''' is optRel_001. It is sent to the report as OptRel. Only 0 picks the 01 report; 1 and 2 share
-    ''' the 02 report. If no option is checked, IndexOpt stays 0.
+    ''' Index i is the option's VB6 Index, the end of its name: 1 is optRel_001 (units by lotação) and
+    ''' 2 is optRel_002 (lotações without a unit). It is sent to the report as OptRel. Only 0 picks the
+    ''' 01 report; 1 and 2 share the 02 report. If no option is checked, IndexOpt stays 0.
     ''' </summary>
     Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button) Handles CRTBAR1.Clicado
 10000:  On Error GoTo LocalErr

@@ -250,7 +250,7 @@ Partial Class F77LinhaNegocio
         Me.cmdVincLinha.TabIndex = 0
         Me.cmdVincLinha.Text = "&Vinculação Lotações"
         Me.cmdVincLinha.UseVisualStyleBackColor = False
-        Me.cmdVincLinha.Visible = False
+        Me.cmdVincLinha.Visible = True
         '
         'CRTBAR1
         '

@@ -44,6 +44,124 @@ Partial Friend Class F77LinhaNegocio
     End Sub
 #End Region
 
+    ''' <summary>
+    ''' The toolbar of the business lines (hooked in New). INCLUI and EDITA open the edit tab, SALVA
+    ''' writes it through oLinNeg (liModoEdicao 1 inserts, 2 updates), EXCLUI deletes the line clicked,
+    ''' CANCELA goes back to the list; IMPRIME opens f77LinhaNegocioImprime.
+    ''' </summary>
+    Private Sub CRTBAR1_Clicado(ByVal button As VB6Button)
+
+        On Error GoTo Trata_Erros
+
+        Select Case button.Key
+
+            Case "SAI"
+                VB6Methods.Unload6(Me)
+                Exit Sub
+
+            Case "INCLUI"
+                If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivIncluir, 0) Then Exit Sub
+                sLimpaEdicao()
+                SSTab1.Tab = 1
+                SSTab1.TabCaption(1) = "Inclusão"
+                SSTab1.TabEnabled(1) = True
+                liModoEdicao = 1
+                txCodLinha.Enabled = True
+                txCodLinha.SetFocus()
+                CRTBAR1.CR_SetBarra("2222101")
+
+            Case "EDITA"
+                If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivAlterar, 0) Then Exit Sub
+                If Trim(txCodLinha.Text) = "" Then Exit Sub
+                SSTab1.Tab = 1
+                SSTab1.TabCaption(1) = "Edição"
+                SSTab1.TabEnabled(1) = True
+                liModoEdicao = 2
+                ' The code is the key of the line being edited.
+                txCodLinha.Enabled = False
+                sBuscaDados()
+                txDenominacao.SetFocus()
+                CRTBAR1.CR_SetBarra("2222101")
+
+            Case "EXCLUI"
+                If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivExcluir, 0) Then Exit Sub
+                If Trim(txCodLinha.Text) = "" Then Exit Sub
+                If oErr.CR_Msg(12, 292, "Exclusão") = MsgBoxResult.Yes Then
+                    Me.MousePointer = MousePointerConstants.vbHourglass
+                    With oLinNeg
+                        .CodEmpresa = P_EmpCCusto
+                        .CodLinha = txCodLinha.Text
+                        .Exclui()
+                        If .Retorno = 0 Then
+                            oAudit.CR_Registra("Linha Negócio/Exclui/Cód.:" & txCodLinha.Text)
+                            CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crTBCancela)
+                        End If
+                    End With
+                End If
+
+            Case "SALVA"
+                If Trim(txCodLinha.Text) = "" Then
+                    oErr.CR_Msg(13, 64, "Crítica")
+                    txCodLinha.SetFocus()
+                    Exit Sub
+                End If
+                If Trim(txDenominacao.Text) = "" Then
+                    oErr.CR_Msg(14, 64, "Crítica")
+                    txDenominacao.SetFocus()
+                    Exit Sub
+                End If
+
+                Me.MousePointer = MousePointerConstants.vbHourglass
+                With oLinNeg
+                    .CodEmpresa = P_EmpCCusto
+                    .CodLinha = Trim(txCodLinha.Text)
+                    .Denominacao = Trim(txDenominacao.Text)
+                    .Habilitado = chkDesabilitada.Value
+                    .Salva(liModoEdicao)
+                    ' 15 (code already there) and 45 (code gone) are shown as messages.
+                    If .Retorno > 2 Then
+                        oErr.CR_Msg(.Retorno, 16, "Salva")
+                    ElseIf .Retorno = 0 Then
+                        oAudit.CR_Registra("Linha Negócio/" & If(liModoEdicao = 1, "Inclui/", "Edita/") & "Cód.:" & .CodLinha)
+                        CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crTBCancela)
+                    End If
+                End With
+
+            Case "CANCELA"
+                SSTab1.Tab = 0
+                SSTab1.TabCaption(1) = "..."
+                SSTab1.TabEnabled(1) = False
+                liModoEdicao = 0
+                sLimpaEdicao()
+                cmdVincLinha.Enabled = False
+                smostragrid()
+                CRTBAR1.CR_SetBarra("1222201")
+
+            Case "IMPRIME"
+                If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivImprime, 0) Then Exit Sub
+                f77LinhaNegocioImprime.Show(0, Nothing)
+                VB6Methods.DoEvents6()
+
+        End Select
+
+Sai_Rotina:
+        Me.MousePointer = MousePointerConstants.vbDefault
+        Exit Sub
+
+Trata_Erros:
+        oErr.CR_ExibeErros(VB.Err.Number, VB.Err.Description, 16, "Operação", 0)
+        Resume Sai_Rotina
+    End Sub
+
+    ''' <summary>The edit tab emptied, without the Change handlers taking it as typing.</summary>
+    Private Sub sLimpaEdicao()
+        lfLoading = True
+        txCodLinha.Text = ""
+        txDenominacao.Text = ""
+        chkDesabilitada.Value = CheckBoxConstants.vbUnchecked
+        lfLoading = False
+    End Sub
+
 #Region "Evento Load()"
 
     Private Sub Form_Load() Handles MyBase.Load
@@ -206,6 +324,13 @@ Saida:
 erro_Renamed:
         oErr.CR_TrataErros(VB.Err.Number, VB.Err.Description, 0, "Exibição da Tela")
         Resume Saida
+    End Sub
+
+    ' The flag alone is a change to save, as a typed name is.
+    Private Sub chkDesabilitada_Click() Handles chkDesabilitada.Click
+        If lfLoading = 0 Then
+            CRTBAR1.CR_SetBarra("2221101")
+        End If
     End Sub
 
     Private Sub txDenominacao_Change() Handles txDenominacao.Change

@@ -44,6 +44,93 @@ ptph:
         Resume toperror
     End Function
 
+    ''' <summary>
+    ''' The toolbar of the business-line projects (hooked in New). INCLUI and EDITA open the edit frame,
+    ''' SALVA writes it through oProj for the company (iModoEdicao 1 inserts, 2 updates), EXCLUI goes
+    ''' through fExcluiProjeto, CANCELA clears the frame and lists the projects again.
+    ''' </summary>
+    Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button)
+
+        On Error GoTo Trata_Erros
+
+        Select Case button.Key
+
+            Case "SAI"
+                VB6Methods.Unload6(Me)
+                Exit Sub
+
+            Case "INCLUI"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivIncluir, 0) Then Exit Sub
+                sSetTelaOperacao("OFF", "")
+                sSetTelaOperacao("ON", "Inclusão")
+                sCodProjeto = ""
+                iModoEdicao = 1
+                txCodProjeto.Enabled = True
+                txCodProjeto.SetFocus()
+                CRTBAR1.CR_SetBarra("2222100")
+
+            Case "EDITA"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivAlterar, 0) Then Exit Sub
+                If sCodProjeto = "" Then Exit Sub
+                sSetTelaOperacao("ON", "Edição")
+                iModoEdicao = 2
+                sBuscaProjeto()
+                txDenominacao.SetFocus()
+                CRTBAR1.CR_SetBarra("2222100")
+
+            Case "EXCLUI"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivExcluir, 0) Then Exit Sub
+                If sCodProjeto = "" Then Exit Sub
+                fExcluiProjeto()
+
+            Case "SALVA"
+                If Trim(txCodProjeto.Text) = "" Then
+                    CR77Lib.oErr.CR_Msg(13, 64, "Crítica")
+                    txCodProjeto.SetFocus()
+                    Exit Sub
+                End If
+                If Trim(txDenominacao.Text) = "" Then
+                    CR77Lib.oErr.CR_Msg(14, 64, "Crítica")
+                    txDenominacao.SetFocus()
+                    Exit Sub
+                End If
+
+                MousePointer = VBRUN.MousePointerConstants.vbHourglass
+                With oProj
+                    .CodEmpresa = CR77LibLogin.HSIS.CodEmpresa
+                    .CodProjeto = Trim(txCodProjeto.Text)
+                    .Denominacao = Trim(txDenominacao.Text)
+                    .Habilitado = chkDesabilitada.Value
+                    ' A new project starts with no reserve; an edited one keeps what sBuscaProjeto read.
+                    If iModoEdicao = 1 Then .Reserva = ""
+                    .Salva(iModoEdicao)
+                    ' 15 (code already there) and 45 (code gone) are shown as messages.
+                    If .Retorno > 2 Then
+                        CR77Lib.oErr.CR_Msg(.Retorno, 16, "Salva")
+                    ElseIf .Retorno = 0 Then
+                        CR77Lib.oAudit.CR_Registra("Cad. Projetos Linha Negócio/" & If(iModoEdicao = 1, "Inclui: ", "Edita: ") & .CodProjeto)
+                        CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crTBCancela)
+                    End If
+                End With
+
+            Case "CANCELA"
+                iModoEdicao = 0
+                sCodProjeto = ""
+                sSetTelaOperacao("OFF", "")
+                txCodProjeto.Enabled = True
+                smostragrid()
+
+        End Select
+
+Sai_Rotina:
+        MousePointer = VBRUN.MousePointerConstants.vbDefault
+        Exit Sub
+
+Trata_Erros:
+        CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+        Resume Sai_Rotina
+    End Sub
+
     Private Sub chkDesabilitada_Click() Handles chkDesabilitada.Click
         If fLoading = False Then
             CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.crTBSalva, CRToolBar80.crEnumTBBotaoStatus.crTBEnabled)

@@ -26,6 +26,22 @@ Partial Friend Class f77ImpLinhaNegProj
         Me.ObjectIsInitializing = False
     End Sub
 
+    ''' <summary>
+    ''' One line of LinhaNegProj.TXT, its eight fields split at ";" (see f77LayoutLinhNegProj): C001
+    ''' the project company, C002 the lotação, C003 to C005 the current cost centre, business line and
+    ''' project, C006 to C008 the new ones.
+    ''' </summary>
+    Private Structure LinhaNegProj
+        Dim C001 As String
+        Dim C002 As String
+        Dim C003 As String
+        Dim C004 As String
+        Dim C005 As String
+        Dim C006 As String
+        Dim C007 As String
+        Dim C008 As String
+    End Structure
+
     ' Dobra as aspas simples de um valor usado dentro de uma instrução SQL
     Private Function fSqlTexto(ByVal sValor As String) As String
         ' Doubles every single quote so a value can sit inside a quoted SQL literal. For example,

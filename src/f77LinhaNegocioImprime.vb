@@ -65,8 +65,8 @@ Trata_Erro:
 		
         Report1.LogOnServer(CR_oRegConexao.FonteDados, CR_oRegConexao.UserID, CR_oRegConexao.UserPWD)
 
-        ' Which button Item(n) returns follows the order of the array built in
-        ' InitializeComponents, so reordering it swaps both the filters and the report files.
+        ' Item(n) is the option whose name ends in n (its VB6 Index): 1 the link of lotações,
+        ' 2 the lotações without a business line.
         If optOpc.Item(1).Value Then
             Report1.SelectionFormula = "{LINHA_NEGOCIO.CODEMPRESA} = ['" & P_EmpCCusto & "'] and " & _
                                        "{LINHA_NEGOCIO_PROJETO.CODEMPPROJETO} = ['" & HSIS.CodEmpresa & "']"
@@ -81,7 +81,7 @@ Trata_Erro:
             ' Date(year, month, day).
             Report1.SelectionFormula = "(IsNull({LINHA_NEGOCIO_PROJETO.CODEMPLOTAC}) OR {LINHA_NEGOCIO_PROJETO.CODEMPLOTAC} in ['']) and " & _
                                         "{MATRICULA_EXTERNA.MTECODEMPRESA} = ['" & HSIS.CodEmpresa & "'] and " & _
-                                            "{LOTACAO.LOTHABILITADO}=0 and (IsNull({PESSOA_FIS_FUNC.PFFDTRESCISAO}) or {PESSOA_FIS_FUNC.PFFDTRESCISAO} >= Date (" & Right(mskDtResc.Text, 4) & "," & Mid(mskDtResc.Text, 3, 2) & "," & Left(mskDtResc.Text, 2) & "))"
+                                            "{LOTACAO.LOTHABILITADO}=0 and (IsNull({PESSOA_FIS_FUNC.PFFDTRESCISAO}) or {PESSOA_FIS_FUNC.PFFDTRESCISAO} >= Date (" & Strings.Right(mskDtResc.Text, 4) & "," & Mid(mskDtResc.Text, 3, 2) & "," & Strings.Left(mskDtResc.Text, 2) & "))"
         End If
 
         Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)

@@ -223,6 +223,9 @@ Partial Class F77LinhaNegocioxProj
                 End If
 
                 With oLinNeg
+                    ' Every column is part of the key, so an edit writes the new row and then
+                    ' deletes the one sBuscaDados opened (still held by oLinNeg until now).
+                    Dim lsEditada() As String = {.CodLotacao, .CodCentroCusto, .CodLinha, .CodProjeto}
                     .CodEmpCCusto = P_EmpCCusto
                     .CodEmpLotac = P_EmpLotac
                     .CodEmpLinha = P_EmpCCusto
@@ -232,6 +235,10 @@ Partial Class F77LinhaNegocioxProj
                     .CodLinha = txCodLinha.Text
                     .CodProjeto = txProjeto.Text
                     .Salva(liModoEdicao)
+                    If .Retorno = 0 And liModoEdicao = 0 Then
+                        .CodLotacao = lsEditada(0) : .CodCentroCusto = lsEditada(1) : .CodLinha = lsEditada(2) : .CodProjeto = lsEditada(3)
+                        .Exclui()
+                    End If
                     ' Return codes above 2 are shown as a message. The audit entry and the close
                     ' are written only when the code is 0.
                     If .Retorno > 2 Then
