@@ -343,3 +343,8 @@ Namespace CRPLst80
     End Class
 
 End Namespace
+
+''' <summary>The kinds of pick list that some forms name unqualified.</summary>
+Public Module CRPLstTipos
+    Public Const crPLLot As CRPLst80.crEnumTipoPickList = CRPLst80.crEnumTipoPickList.crLOTACAO
+End Module

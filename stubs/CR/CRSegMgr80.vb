@@ -178,3 +178,9 @@ Namespace CRSegMgr80
     End Class
 
 End Namespace
+
+''' <summary>The privilege positions that some forms name unqualified.</summary>
+Public Module CRSegMgrPrivilegios
+    Public Const crPrivEdicao As Short = CRSegMgr80.crEnumPrivilegios.crPrivAlteracao
+    Public Const crPrivExclusao As Short = CRSegMgr80.crEnumPrivilegios.crPrivExclusao
+End Module

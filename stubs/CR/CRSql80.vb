@@ -1,5 +1,6 @@
 ' Stand-in for CRSql80, the maker's SQL translator: turns the program's SQL with markers into the
-' SQL of the database. $[text] becomes a quoted literal with apostrophes doubled; %number a number.
+' SQL of the database. $[text] becomes a quoted literal with apostrophes doubled; %number a number;
+' the outer-join mark @ after a column (col@) is dropped, the LEFT JOIN already saying it.
 Namespace CRSql80
 
     Public Class CRSql
@@ -10,10 +11,18 @@ Namespace CRSql80
         Public Function CR_Traduz(ByVal pSql As String, Optional ByVal pExibeErro As Boolean = False) As Boolean
             Dim lOut As New System.Text.StringBuilder
             Dim i As Integer = 0
+            Dim lLiteral As Boolean = False
             CR_MsgErro = ""
             Do While i < pSql.Length
                 Dim c As Char = pSql(i)
-                If c = "$"c AndAlso i + 1 < pSql.Length AndAlso pSql(i + 1) = "["c Then
+                If c = "'"c Then lLiteral = Not lLiteral
+                If lLiteral Then
+                    lOut.Append(c)
+                    i += 1
+                ElseIf c = "@"c AndAlso i > 0 AndAlso (Char.IsLetterOrDigit(pSql(i - 1)) OrElse pSql(i - 1) = "_"c) Then
+                    ' The outer-join mark after a column of a join (col@): the join itself says it here.
+                    i += 1
+                ElseIf c = "$"c AndAlso i + 1 < pSql.Length AndAlso pSql(i + 1) = "["c Then
                     Dim lEnd As Integer = pSql.IndexOf("]"c, i + 2)
                     If lEnd < 0 Then Return Falha(pSql, "Marcador $[ sem fechamento")
                     lOut.Append("'"c).Append(pSql.Substring(i + 2, lEnd - i - 2).Replace("'", "''")).Append("'"c)
