@@ -148,4 +148,40 @@ Partial Module CR77Lib
 		Return CInt(lCmd.Execute().Fields(0).Value) > 0
 	End Function
 
+	''' <summary>Empties the cells below a grid's header row; the header, the rows and the columns stay.</summary>
+	Public Sub CR_sLimpaGrid(ByVal pGrid As VBLibrary.VB6MSFlexGrid)
+		Dim lRow, lCol As Integer
+		For lRow = 1 To pGrid.Rows - 1
+			pGrid.Row = lRow
+			For lCol = 0 To pGrid.Cols - 1
+				pGrid.Col = lCol
+				pGrid.Text = ""
+			Next
+		Next
+		If pGrid.Rows > 1 Then pGrid.Row = 1
+		pGrid.Col = 0
+	End Sub
+
+	''' <summary>Draws a thin frame around a control on its form (from the form's Paint).</summary>
+	Public Sub CR_sOutline(ByVal pControle As System.Windows.Forms.Control, ByVal pForm As System.Windows.Forms.Form)
+		Dim lRet As System.Drawing.Rectangle = pForm.RectangleToClient(pControle.RectangleToScreen(pControle.ClientRectangle))
+		lRet.Inflate(1, 1)
+		Using lGr As System.Drawing.Graphics = pForm.CreateGraphics()
+			lGr.DrawRectangle(System.Drawing.SystemPens.ControlDark, lRet)
+		End Using
+	End Sub
+
+	''' <summary>
+	''' A lotação code ready for its display format: with a structured code it is filled with spaces
+	''' to the full length of the code, so that the code of a higher level (stored with only its own
+	''' positions) fills the first places of the format; else it stays as it is.
+	''' </summary>
+	Public Function CR_f76FormataCodLotacao(ByVal pCodLotacao As String, ByVal pEstruturado As Boolean) As String
+		Dim lTotal As Integer
+		If Not pEstruturado Then Return pCodLotacao & ""
+		lTotal = oModObj.CR_f76LotacaoTotalPosicoes()
+		If Len(pCodLotacao & "") >= lTotal Then Return pCodLotacao & ""
+		Return pCodLotacao & Space(lTotal - Len(pCodLotacao & ""))
+	End Function
+
 End Module

@@ -62,6 +62,22 @@ Module P_CAD
     Public P_lotMask As String = ""
     Public P_lotUsrPriv As String = ""
     Public P_lotCodLotGemea As String = ""
+
+    ''' <summary>The pick-list buttons of the lotação × labour-type link (cmdPLst index).</summary>
+    Public Enum P_cmdPLst
+        codigo_MDO = 0
+    End Enum
+    ''' <summary>The columns of the lotação × labour-type grid.</summary>
+    Public Const P_COD_LOTACAO As Short = 0
+    Public Const P_DENOM_LOTACAO As Short = 1
+    Public Const P_COD_MDO As Short = 2
+    Public Const P_DENOM_MDO As Short = 3
+    ''' <summary>
+    ''' The toolbar (CR_SetBarra places) of the lotação × labour-type link on opening and after a
+    ''' save or cancel: Salvar and Cancelar.
+    ''' </summary>
+    Public Const P_TBarCadastro As String = "0001100"
+    Public Const P_TBARcadLotacao_itemPadrao As String = "0001100"
     Public P_mapCodCCus As String = ""
     Public P_mapFormat As String = ""
     Public P_rldIdDono As String = ""

@@ -57,3 +57,8 @@ Public Structure TD_Chefia
 	Dim NomeLotacao As String
 	Dim ModoBusca As Short
 End Structure
+
+''' <summary>The code of the lotação shown on a grid row (the grid shows it formatted).</summary>
+Public Structure TD_CodLotac
+	Dim CodLot As String
+End Structure
