@@ -136,6 +136,208 @@ L1:
         Resume L0
     End Sub
     ''' <summary>
+    ''' The toolbar (hooked in New). On the Lotações tab it includes, edits, deletes (fExcluiLotac)
+    ''' and saves a lotação, copying the twin lotação's health data when asked; on the Estrutura do
+    ''' Código tab it does the same with a level of the code. Cancelar leaves the edit and reloads
+    ''' the tab's grid; Imprimir opens the lotação print.
+    ''' </summary>
+    Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button)
+        Dim sCodigo As String = ""
+        Dim sCodGemea As String = ""
+        '
+        On Error GoTo L1
+        '
+        Select Case button.Key
+            Case "SAI"
+                VBLibrary.VB6Methods.Unload6(Me)
+                Exit Sub
+                '
+            Case "INCLUI"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivInclusao, 0) Then
+                    Exit Sub
+                End If
+                sSetTelaOperacao("OFF", "")
+                liModoEdicao = 1
+                sSetTelaOperacao("ON", "Inclusão")
+                lfLoading = True
+                If liTabAtiva = CT_TABLOT Then
+                    txCodLotacao.Enabled = True
+                    txCodLotacaoReduzido.Text = ""
+                    txCodLotacaoMega.Text = ""
+                    lblChave.Caption = ""
+                    chkDesabilitada.Value = VBLibrary.VBRUN.CheckBoxConstants.vbUnchecked
+                    chkVincProjeto.Value = VBLibrary.VBRUN.CheckBoxConstants.vbUnchecked
+                    chkLotGemea.Value = VBLibrary.VBRUN.CheckBoxConstants.vbUnchecked
+                Else
+                    txNroParam.Enabled = True
+                End If
+                lfLoading = False
+                CRTBAR1.CR_SetBarra("222210222")
+                '
+            Case "EDITA"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, crPrivEdicao, 0) Then
+                    Exit Sub
+                End If
+                If liTabAtiva = CT_TABLOT Then
+                    ' Nothing to edit until a row of the grid is picked.
+                    If sCodLotac = "" Then Exit Sub
+                    liModoEdicao = 2
+                    sSetTelaOperacao("ON", "Edição")
+                    lfLoading = True
+                    chkLotGemea.Value = VBLibrary.VBRUN.CheckBoxConstants.vbUnchecked
+                    lfLoading = False
+                    sBuscaLotacao()
+                    CRTBAR1.CR_SetBarra("222210222")
+                Else
+                    If liNroPosicao <= 0 Then Exit Sub
+                    liModoEdicao = 2
+                    sSetTelaOperacao("ON", "Edição")
+                    sBuscaEstrutura()
+                    ' A level being edited can also be deleted.
+                    CRTBAR1.CR_SetBarra("221210222")
+                End If
+                '
+            Case "EXCLUI"
+                If liTabAtiva = CT_TABLOT Then
+                    If sCodLotac = "" Then Exit Sub
+                    ' fExcluiLotac checks the privilege and what uses the lotação; False keeps the
+                    ' row selected.
+                    If fExcluiLotac() Then
+                        CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.crtxUndo)
+                    End If
+                Else
+                    If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, crPrivExclusao, 0) Then
+                        Exit Sub
+                    End If
+                    If liNroPosicao <= 0 Then Exit Sub
+                    If CR77Lib.oErr.CR_Msg(12, 292, "Exclusão") = vbYes Then
+                        With oLot
+                            .LotacaoNroSeql = liNroPosicao
+                            .Exclui(crEnumLotSelectSet.cr3Estrutura)
+                            If .Retorno = 0 Then
+                                CR77Lib.oAudit.CR_Registra("Cad. Lotações/Estrutura/Exclui/" & _
+                                                           "Nível: " & liNroPosicao)
+                                Modific = True
+                                CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.crtxUndo)
+                            End If
+                        End With
+                    End If
+                End If
+                '
+            Case "SALVA"
+                If liModoEdicao = 1 Then
+                    If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivInclusao, 0) Then
+                        Exit Sub
+                    End If
+                ElseIf Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, crPrivEdicao, 0) Then
+                    Exit Sub
+                End If
+                If liTabAtiva = CT_TABLOT Then
+                    ' The code is saved as typed, without the literals of its mask.
+                    sCodigo = Trim(CRLib80.CRBiblioteca.GetTextBoxValue(txCodLotacao))
+                    If sCodigo = "" Then
+                        CR77Lib.oErr.CR_Msg(13, 64, "Crítica")
+                        Exit Sub
+                    End If
+                    If Trim(txDenominacao.Text) = "" Then
+                        CR77Lib.oErr.CR_Msg(14, 64, "Crítica")
+                        txDenominacao.SetFocus()
+                        Exit Sub
+                    End If
+                    If chkLotGemea.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked Then
+                        sCodGemea = Trim(CRLib80.CRBiblioteca.GetTextBoxValue(txCodLotacaoGemea))
+                        If sCodGemea = "" Then
+                            CR77Lib.oErr.CR_Msg(13, 64, "Crítica")
+                            Exit Sub
+                        End If
+                    End If
+                    With oLot
+                        .CodEmpresa = CR77Lib.P_EmpLotac
+                        .CodLotacao = sCodigo
+                        .Denominacao = Trim(txDenominacao.Text)
+                        .Habilitado = chkDesabilitada.Value
+                        .VincProjeto = chkVincProjeto.Value
+                        If optTipo(1).Value Then
+                            .TipoLotacao = 1
+                        Else
+                            .TipoLotacao = 0
+                        End If
+                        .NodoPai = Trim(txLotacaoPai.Text)
+                        .CodLotacaoReduzido = Trim(txCodLotacaoReduzido.Text)
+                        .CodLotacaoMega = Trim(txCodLotacaoMega.Text)
+                        .Salva(liModoEdicao)
+                        ' 15 (code already there) and 45 (code gone) are shown; the edit stays open.
+                        If .Retorno > 2 Then
+                            CR77Lib.oErr.CR_Msg(.Retorno, 16, "Salva")
+                        End If
+                        If .Retorno <> 0 Then GoTo L0
+                    End With
+                    CR77Lib.oAudit.CR_Registra("Cad. Lotações/" & IIf(liModoEdicao = 1, "Inclui/", "Edita/") & _
+                                               "Código: " & sCodigo)
+                    ' The access keys are rebuilt when the form closes, and the hierarchical
+                    ' structuring is offered then.
+                    bAlterou = True
+                    Modific = True
+                    If sCodGemea <> "" Then
+                        P_CAD.P_lotCodLotac = sCodigo
+                        P_CAD.P_lotCodLotGemea = sCodGemea
+                        sCopiaDadosLotGemea()
+                    End If
+                Else
+                    If Val(txNroParam.Text) <= 0 Or Val(txPosInic.Text) <= 0 Or Val(txQtdePos.Text) <= 0 Then
+                        CR77Lib.oErr.CR_Msg(13, 64, "Crítica")
+                        Exit Sub
+                    End If
+                    If Trim(txDenom.Text) = "" Then
+                        CR77Lib.oErr.CR_Msg(14, 64, "Crítica")
+                        txDenom.SetFocus()
+                        Exit Sub
+                    End If
+                    With oLot
+                        .LotacaoNroSeql = Val(txNroParam.Text)
+                        .LotacaoPosInic = Val(txPosInic.Text)
+                        .LotacaoQtdePos = Val(txQtdePos.Text)
+                        .LotacaoDenominacao = Trim(txDenom.Text)
+                        .Salva(liModoEdicao, crEnumLotSelectSet.cr3Estrutura)
+                        If .Retorno > 2 Then
+                            CR77Lib.oErr.CR_Msg(.Retorno, 16, "Salva")
+                        End If
+                        If .Retorno <> 0 Then GoTo L0
+                    End With
+                    CR77Lib.oAudit.CR_Registra("Cad. Lotações/Estrutura/" & IIf(liModoEdicao = 1, "Inclui/", "Edita/") & _
+                                               "Nível: " & Val(txNroParam.Text))
+                    Modific = True
+                End If
+                CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.crtxUndo)
+                '
+            Case "CANCELA"
+                sSetTelaOperacao("OFF", "")
+                liModoEdicao = 0
+                If liTabAtiva = CT_TABEST Then
+                    liNroPosicao = -1
+                    sMostraGridEstrut()
+                Else
+                    sCodLotac = ""
+                    smostragrid()
+                End If
+                CRTBAR1.CR_SetBarra("112220111")
+                '
+            Case "IMPRIME"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivImprime, 0) Then
+                    Exit Sub
+                End If
+                f77LotacaoImprime.Show(0, Nothing)
+                VBLibrary.VB6Methods.DoEvents6()
+        End Select
+L0:
+        MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+        Exit Sub
+L1:
+        CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, _
+                        "Operação", 0)
+        Resume L0
+    End Sub
+    ''' <summary>
     ''' Header for the structure grid. The column order must match sMostraGridEstrut.
     ''' </summary>
     Private Sub sMontaCabecgrEstrut()
@@ -839,6 +1041,106 @@ L0:
                 .Text = "Código Mega"
             End If
         End With
+    End Sub
+    ''' <summary>
+    ''' Fills grCot with the lotações of the company (only the enabled ones, or ordered by the
+    ''' parent node, as the two boxes ask) and vtCodLotac, by grid row, with their codes; lTotReg
+    ''' counts them. While it fills, grCot is hidden behind the header-only grCotAux, which stays
+    ''' when there is none. Outside an edit, the toolbar goes back to the list's.
+    ''' </summary>
+    Private Sub smostragrid()
+        Dim liRows As Integer
+        '
+        On Error GoTo L1
+        '
+        MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+        grCot.Clear()
+        sMontaCabecgrCot()
+        grCot.Visible = False
+        grCotAux.Visible = True
+        lTotReg = 0
+        ReDim vtCodLotac(0)
+        '
+        With oLot
+            .CodEmpresa = CR77Lib.P_EmpLotac
+            .TotalSet = True
+            .OrdemChave = 0
+            If chkOrdenaPeloPai.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked Then
+                .OrdemSet = 1
+            Else
+                .OrdemSet = 0
+            End If
+            If chkLotAtivas.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked Then
+                .LotAtiva = 1
+            Else
+                .LotAtiva = 0
+            End If
+            .MontaSet(crEnumLotSelectSet.cr0Lotacao)
+            If .Retorno <> 0 Then GoTo L0
+            liRows = 1
+            Do While .Retorno = 0
+                With grCot
+                    .Row = liRows
+                    ' Row N of the grid shows the lotação whose code is in vtCodLotac(N); the cell
+                    ' shows it formatted.
+                    ReDim Preserve vtCodLotac(liRows)
+                    vtCodLotac(liRows).CodLot = oLot.CodLotacao
+                    .Col = 0
+                    .Text = VBLibrary.VB6Methods.Format6(CR_f76FormataCodLotacao(oLot.CodLotacao, P_CAD.P_Opcoes.CodLotEstruturado), sFormato, 0, 0)
+                    .Col = 1
+                    .Text = oLot.Denominacao
+                    .Col = 2
+                    If oLot.NodoPai <> "" Then
+                        .Text = VBLibrary.VB6Methods.Format6(CR_f76FormataCodLotacao(oLot.NodoPai, P_CAD.P_Opcoes.CodLotEstruturado), sFormato, 0, 0)
+                    End If
+                    .Col = 3
+                    If oLot.TipoLotacao = 1 Then
+                        .Text = "S"
+                    Else
+                        .Text = "A"
+                    End If
+                    .Col = 4
+                    If oLot.VincProjeto = 1 Then
+                        .Text = "Sim"
+                    Else
+                        .Text = "Não"
+                    End If
+                    .Col = 5
+                    If oLot.Habilitado = 1 Then
+                        .Text = "D"
+                    Else
+                        .Text = "H"
+                    End If
+                    .Col = 6
+                    .Text = oLot.ChaveAcesso
+                    If Val(P_CAD.P_sUsaMega) = 1 Then
+                        .Col = 7
+                        .Text = oLot.CodLotacaoMega
+                    End If
+                    liRows = liRows + 1
+                    If liRows > .Rows - 1 Then
+                        .Rows = liRows + 1
+                    End If
+                End With
+                lTotReg = lTotReg + 1
+                .LeProximo(crEnumLotSelectSet.cr0Lotacao)
+                VBLibrary.VB6Methods.DoEvents6()
+            Loop
+        End With
+        grCot.Row = 1
+        grCot.Col = 0
+        grCotAux.Visible = False
+        grCot.Visible = True
+L0:
+        If liModoEdicao = 0 Then
+            CRTBAR1.CR_SetBarra("112220111")
+        End If
+        MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+        Exit Sub
+L1:
+        CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, _
+                "Exibição da Tela", 0)
+        Resume L0
     End Sub
     Private Sub sBuscaEstrutura()
         'Objetivo: Retorna a estrutura do código de lotação a editar

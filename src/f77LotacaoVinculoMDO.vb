@@ -259,6 +259,61 @@ MsgErro:
 		End With
 	End Sub
 	
+	''' <summary>
+	''' Fills grCot with the lotações of the company (only the enabled ones when the box is checked)
+	''' and the labour type each is linked to, and vtCodLotac, by grid row, with their codes.
+	''' </summary>
+	Private Sub smostragrid()
+		Dim iLinha As Integer
+		
+		On Error GoTo MsgErro
+		
+		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+		grCot.Clear()
+		Call sMontaCabec()
+		lTotReg = 0
+		ReDim vtCodLotac(0)
+		
+		With oLot
+			.CodEmpresa = P_EmpLotac
+			If chkLotAtivas.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked Then
+				.LotAtiva = 1
+			Else
+				.LotAtiva = 0
+			End If
+			.TotalSet = True
+			.MontaSet()
+			iLinha = 1
+			Do While .Retorno = 0
+				grCot.Row = iLinha
+				' Row N shows the lotação whose code is in vtCodLotac(N); the cell shows it formatted.
+				ReDim Preserve vtCodLotac(iLinha)
+				vtCodLotac(iLinha).CodLot = .CodLotacao
+				grCot.Col = P_COD_LOTACAO
+				grCot.Text = VBLibrary.VB6Methods.Format6(CR_f76FormataCodLotacao(.CodLotacao, P_Opcoes.CodLotEstruturado), Lotacformat, 0, 0)
+				grCot.Col = P_DENOM_LOTACAO
+				grCot.Text = .Denominacao
+				grCot.Col = P_COD_MDO
+				grCot.Text = .CodMaoObra
+				grCot.Col = P_DENOM_MDO
+				grCot.Text = .MDODenominacao
+				iLinha = iLinha + 1
+				If iLinha > grCot.Rows - 1 Then grCot.Rows = iLinha + 1
+				lTotReg = lTotReg + 1
+				.LeProximo()
+			Loop
+		End With
+		
+Sair:
+		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+		Exit Sub
+		
+MsgErro:
+		CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Exibição da Tela", 0)
+		Resume Sair
+		
+	End Sub
+	
 	'*********************************************
 	Private Sub sMontaCabec()
 		'*********************************************

@@ -142,6 +142,63 @@ TrataErro:
 
         End If
     End Sub
+    ''' <summary>
+    ''' Fills grCot with the project teams (only the enabled ones when the box is checked), marking
+    ''' with "X" those linked to the lotação P_lotCodLotac.
+    ''' </summary>
+    Private Sub smostragrid()
+        Dim iI As Short
+
+        On Error GoTo TrataErro
+
+        MousePointer = vbHourglass
+        grCot.Clear()
+        sMontaCabec()
+
+        With oLot
+            If chkTimesAtivos.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked Then
+                .Habilitado = CR_STATUS.HABILITADO
+            Else
+                .Habilitado = CR_STATUS.DESABILITADO
+            End If
+            .MontaSetTime()
+            iI = 1
+            Do While .Retorno = 0
+                grCot.Row = iI
+                grCot.Col = 0
+                grCot.Text = .TimeCodigo
+                grCot.Col = 1
+                grCot.Text = .TimeDenominacao
+                grCot.Col = 2
+                If .Habilitado = CR_STATUS.HABILITADO Then
+                    grCot.Text = "Sim"
+                Else
+                    grCot.Text = "Não"
+                End If
+                grCot.Col = 3
+                .CodEmpresa = CR77Lib.P_EmpLotac
+                .CodLotacao = P_CAD.P_lotCodLotac
+                .CodTime = .TimeCodigo
+                If .BuscaChaveTime() Then
+                    grCot.Text = "X"
+                Else
+                    grCot.Text = ""
+                End If
+                iI = iI + 1
+                If iI > grCot.Rows - 1 Then grCot.Rows = iI + 1
+                .LeProximoTime()
+            Loop
+        End With
+
+TrataErro2:
+        MousePointer = vbDefault
+        Exit Sub
+
+TrataErro:
+        CR77Lib.oErr.CR_TrataErros(Err.Number, Err.Description, 0, "Exibição da Tela")
+        Resume TrataErro2
+    End Sub
+
     Private Sub sMontaCabec()
 
 
