@@ -21,6 +21,8 @@ Namespace VBLibrary
         Private mLoaded As Boolean
         Private mInitializing As Boolean
         Private mUnloading As Boolean
+        ' True while this form's QueryUnload/Unload run: an Unload of the form from them adds nothing.
+        Private mAsking As Boolean
         Private mQueried As Boolean
         Private mToolTip As ToolTip
         Private mMousePointer As Short
@@ -252,6 +254,8 @@ Namespace VBLibrary
         ''' <summary>VB6 Unload: QueryUnload, then Unload; a non-zero Cancel keeps the form. Returns True when unloaded.</summary>
         Friend Function DoUnload() As Boolean
             If IsDisposed Then Return True
+            ' Unload Me from the form's own QueryUnload or Unload: the unload under way goes on.
+            If mAsking Then Return True
             ' A form never loaded has no Unload events to run.
             If mLoaded AndAlso Not AskUnload(1) Then Return False
             mUnloading = True
@@ -275,6 +279,7 @@ Namespace VBLibrary
                 If lVB6 IsNot Nothing AndAlso lVB6.mLoaded AndAlso Not lVB6.mUnloading Then lChildren.Add(lVB6)
             Next
             Dim lDone As Boolean = False
+            mAsking = True
             Try
                 Dim lCancel As Short = 0
                 RaiseEvent QueryUnload(lCancel, pMode)
@@ -295,6 +300,7 @@ Namespace VBLibrary
                 lDone = lCancel = 0
                 Return lDone
             Finally
+                mAsking = False
                 For Each lChild As VB6Form In lChildren
                     lChild.mQueried = False
                     If Not lDone Then lChild.mUnloading = False
