@@ -245,7 +245,8 @@ L1:
                         Exit Sub
                     End If
                     If chkLotGemea.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked Then
-                        sCodGemea = Trim(CRLib80.CRBiblioteca.GetTextBoxValue(txCodLotacaoGemea))
+                        ' The box's text leaves out the mask's literals (TextMaskFormat).
+                        sCodGemea = Trim(txCodLotacaoGemea.Text)
                         If sCodGemea = "" Then
                             CR77Lib.oErr.CR_Msg(13, 64, "Crítica")
                             Exit Sub
