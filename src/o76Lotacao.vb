@@ -628,8 +628,8 @@ Verifica_Erro:
     End Function
 
     ''' <summary>
-    ''' The codes from the top of the tree down to pCodigo ("" when going up the parents comes back
-    ''' to a code already passed). A lotação whose parent is empty, is itself or is not registered
+    ''' The codes from the top of the tree down to pCodigo (Nothing when going up the parents comes
+    ''' back to a code already passed). A lotação whose parent is empty, is itself or is not registered
     ''' is at the top.
     ''' </summary>
     Private Function fCaminho(ByVal pNodos As Dictionary(Of String, String), ByVal pCodigo As String) As List(Of String)
@@ -647,8 +647,8 @@ Verifica_Erro:
     End Function
 
     ''' <summary>
-    ''' True, after telling the user which lotação it is, when going up the parent nodes of a
-    ''' lotação of CodEmpresa comes back to it.
+    ''' True, after telling the user where it starts, when going up the parent nodes from a
+    ''' lotação of CodEmpresa runs into a loop.
     ''' </summary>
     Public Function ExisteReferenciaCircular() As Boolean
         Dim vNodos As Dictionary(Of String, String)
