@@ -235,25 +235,23 @@ CREATE TABLE SIS_RELATORIO_ESPECIAL (
 
 -- Chefias (Cadastros > Chefias, Chefias para WEB). The people, filiais, person types and lotações
 -- are shared with other registers: created here only when absent, with the columns these jobs use.
-CREATE TABLE IF NOT EXISTS FILIAL (
+CREATE TABLE FILIAL (
     filCodEmpresa  VARCHAR(10),
     filNroFilial   INTEGER,
     filNomeFilial  VARCHAR(60),
     filHabilitado  INTEGER,
     PRIMARY KEY (filCodEmpresa, filNroFilial)
 );
-ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filHabilitado INTEGER;
-CREATE TABLE IF NOT EXISTS TIPO_PESSOA (
+CREATE TABLE TIPO_PESSOA (
     tppCodTipoPessoa  VARCHAR(2) PRIMARY KEY,
     tppDenominacao    VARCHAR(60),
     tppCodAgrupMatr   VARCHAR(10)
 );
-ALTER TABLE TIPO_PESSOA ADD COLUMN IF NOT EXISTS tppCodAgrupMatr VARCHAR(10);
-CREATE TABLE IF NOT EXISTS PESSOA_PESS (
+CREATE TABLE PESSOA_PESS (
     pesCodPessoa   INTEGER PRIMARY KEY,
     pesTipoPessoa  VARCHAR(2)
 );
-CREATE TABLE IF NOT EXISTS MATRICULA_EXTERNA (
+CREATE TABLE MATRICULA_EXTERNA (
     mteCodPessoa       INTEGER PRIMARY KEY,
     mteNroMatrExterno  VARCHAR(20),
     mteNomeExtenso     VARCHAR(100),
@@ -263,21 +261,47 @@ CREATE TABLE IF NOT EXISTS MATRICULA_EXTERNA (
     mteUltSituacao     VARCHAR(2),
     mteCandidato       INTEGER DEFAULT 0
 );
-CREATE TABLE IF NOT EXISTS PESSOA_FUNC (
+CREATE TABLE PESSOA_FUNC (
     pfuCodPessoa        INTEGER PRIMARY KEY,
     pfuCodLotacao       VARCHAR(30),
     pfuNroRegistro      VARCHAR(20),
-    pfuCodPessoaSuperv  INTEGER
+    pfuCodPessoaSuperv  INTEGER,
+    pfuCodCentroCusto   VARCHAR(20),
+    pfuCodTime          VARCHAR(20)
 );
-ALTER TABLE PESSOA_FUNC ADD COLUMN IF NOT EXISTS pfuCodPessoaSuperv INTEGER;
-CREATE TABLE IF NOT EXISTS LOTACAO (
-    lotCodEmpresa   VARCHAR(10),
-    lotCodLotacao   VARCHAR(30),
-    lotDenominacao  VARCHAR(60),
-    lotHabilitado   INTEGER DEFAULT 0,
+CREATE TABLE LOTACAO (
+    lotCodEmpresa          VARCHAR(10),
+    lotCodLotacao          VARCHAR(30),
+    lotDenominacao         VARCHAR(60),
+    lotHabilitado          INTEGER DEFAULT 0,
+    lotNodoPai             VARCHAR(20),
+    lotChaveAcesso         VARCHAR(255),
+    lotTipoLotacao         SMALLINT,
+    lotVincProjeto         SMALLINT,
+    lotCodLotacaoReduzido  VARCHAR(20),
+    lotCodLotacaoMega      VARCHAR(20),
+    lotNroPosSubDv1        SMALLINT,
+    lotDenomSubDv1         VARCHAR(30),
+    lotNroPosSubDv2        SMALLINT,
+    lotDenomSubDv2         VARCHAR(30),
+    lotNroPosSubDv3        SMALLINT,
+    lotDenomSubDv3         VARCHAR(30),
+    lotNroPosSubDv4        SMALLINT,
+    lotDenomSubDv4         VARCHAR(30),
+    lotNroPosSubDv5        SMALLINT,
+    lotDenomSubDv5         VARCHAR(30),
+    lotNroPosSubDv6        SMALLINT,
+    lotDenomSubDv6         VARCHAR(30),
+    lotNroPosSubDv7        SMALLINT,
+    lotDenomSubDv7         VARCHAR(30),
+    lotNroPosSubDv8        SMALLINT,
+    lotDenomSubDv8         VARCHAR(30),
+    lotNroPosSubDv9        SMALLINT,
+    lotDenomSubDv9         VARCHAR(30),
+    lotNroPosSubDv10       SMALLINT,
+    lotDenomSubDv10        VARCHAR(30),
     PRIMARY KEY (lotCodEmpresa, lotCodLotacao)
 );
-ALTER TABLE LOTACAO ADD COLUMN IF NOT EXISTS lotHabilitado INTEGER DEFAULT 0;
 -- The chiefs of each lotação (grade and status T titular / I interino kept for CST0042).
 CREATE TABLE LOTACAO_RESPONSAVEL (
     ltrCodPessoa     INTEGER,
@@ -354,16 +378,12 @@ CREATE TABLE VINC_CENTRO_RESULTADO (
     PRIMARY KEY (vccCodEmpresa, vccCodCentroResultado, vccCodCentroCusto)
 );
 -- Read by the cost-centre delete check (other registers use these tables too).
-CREATE TABLE IF NOT EXISTS PESSOA_FUNC (
-    pfuCodPessoa       INTEGER PRIMARY KEY
+CREATE TABLE CONTA_CONTABIL (
+    ccoCodEmpresa           VARCHAR(10),
+    ccoCodPlanoContas       VARCHAR(30),
+    ccoCaracOrgCentroCusto  VARCHAR(20)
 );
-ALTER TABLE PESSOA_FUNC ADD COLUMN IF NOT EXISTS pfuCodCentroCusto VARCHAR(20);
-CREATE TABLE IF NOT EXISTS CONTA_CONTABIL (
-    ccoCodEmpresa      VARCHAR(10),
-    ccoCodPlanoContas  VARCHAR(30)
-);
-ALTER TABLE CONTA_CONTABIL ADD COLUMN IF NOT EXISTS ccoCaracOrgCentroCusto VARCHAR(20);
-CREATE TABLE IF NOT EXISTS MAPA_CUSTO (
+CREATE TABLE MAPA_CUSTO (
     mapCodEmpresa      VARCHAR(10),
     mapCodLotacao      VARCHAR(20),
     mapCodCentroCusto  VARCHAR(20),
@@ -371,8 +391,9 @@ CREATE TABLE IF NOT EXISTS MAPA_CUSTO (
     mapReserva         VARCHAR(40),
     PRIMARY KEY (mapCodEmpresa, mapCodLotacao, mapCodCentroCusto)
 );
-CREATE TABLE IF NOT EXISTS MOVIMENTO (
-    movCodCentroCusto  VARCHAR(20)
+CREATE TABLE MOVIMENTO (
+    movCodCentroCusto  VARCHAR(20),
+    movCodLotacao      VARCHAR(20)
 );
 
 -- Indicadores Econômicos (Cadastros > Indicadores Econômicos): indicators, quotations, note composition.
@@ -433,10 +454,6 @@ CREATE TABLE PROJETO_PESSOA_ATIV_LOTAC (
     pjpCodProjeto  VARCHAR(20)
 );
 -- Employees' data (the team's delete check reads pfuCodTime); other registers add their columns.
-CREATE TABLE IF NOT EXISTS PESSOA_FUNC (
-    pfuCodPessoa  INTEGER
-);
-ALTER TABLE PESSOA_FUNC ADD COLUMN IF NOT EXISTS pfuCodTime VARCHAR(20);
 
 -- Linhas de Negócio, their projects and allocations, Unidades de Negócio (Cadastros, 35-37 and 41).
 CREATE TABLE LINHA_NEGOCIO (
@@ -488,33 +505,121 @@ CREATE TABLE UNIDADE_NEGOCIO_X_LOTACAO (
 );
 -- Lotações, the levels of their code, cost centres and the lotação x cost centre map, as these
 -- registers read them (the lotação and cost-centre registers own them).
-CREATE TABLE IF NOT EXISTS LOTACAO (
-    lotCodEmpresa          VARCHAR(10),
-    lotCodLotacao          VARCHAR(20),
-    lotDenominacao         VARCHAR(100),
-    lotHabilitado          SMALLINT,
-    lotNodoPai             VARCHAR(20),
-    lotChaveAcesso         VARCHAR(255),
-    lotTipoLotacao         SMALLINT,
-    lotVincProjeto         SMALLINT,
-    lotCodLotacaoReduzido  VARCHAR(20),
-    lotCodLotacaoMega      VARCHAR(20),
-    PRIMARY KEY (lotCodEmpresa, lotCodLotacao)
-);
-CREATE TABLE IF NOT EXISTS ESTRUTURA_LOTACAO (
+CREATE TABLE ESTRUTURA_LOTACAO (
     eslNroSeql      SMALLINT PRIMARY KEY,
     eslPosInic      SMALLINT,
     eslQtdePos      SMALLINT,
     eslDenominacao  VARCHAR(60)
 );
-CREATE TABLE IF NOT EXISTS CENTRO_CUSTO (
-    ccuCodEmpresa      VARCHAR(10),
-    ccuCodCentroCusto  VARCHAR(20),
-    ccuDenominacao     VARCHAR(100),
-    PRIMARY KEY (ccuCodEmpresa, ccuCodCentroCusto)
+
+-- Lotações and Áreas da Empresa (Cadastros > Lotações, Cadastros > Áreas da Empresa).
+SET client_min_messages = warning;
+-- Tables that other registers share are made only where missing, with the columns these jobs use.
+-- The levels of the lotação code (general library and the "Estrutura do Código" tab).
+-- The lotações of each company, their tree (parent node, access key) and the names of the levels above each.
+-- What uses a lotação (a lotação in use is not deleted).
+CREATE TABLE SAU_CIPA (
+    cipCodLotacao  VARCHAR(20)
 );
-CREATE TABLE IF NOT EXISTS MAPA_CUSTO (
+CREATE TABLE CES_QL_EXISTENTE (
+    CodLotacao  VARCHAR(20)
+);
+CREATE TABLE CES_QL_PLANEJADO (
+    CodLotacao  VARCHAR(20)
+);
+CREATE TABLE RATEIO_LOTAC (
+    rtlCodLotacao  VARCHAR(20)
+);
+CREATE TABLE HIST_LOTACAO (
+    hltCodLotacao  VARCHAR(20)
+);
+CREATE TABLE FICHAFINANC_HEADER (
+    fihCodLotacao  VARCHAR(20)
+);
+-- Cost centres and the lotação's share in each (plain and alternative).
+CREATE TABLE MAPA_CUSTOALT (
     mapCodEmpresa      VARCHAR(10),
     mapCodLotacao      VARCHAR(20),
-    mapCodCentroCusto  VARCHAR(20)
+    mapCodCentroCusto  VARCHAR(20),
+    mapParticipacao    NUMERIC(7,2),
+    mapReserva         VARCHAR(40),
+    PRIMARY KEY (mapCodEmpresa, mapCodLotacao, mapCodCentroCusto)
+);
+-- Labour types (auxiliary code table) and the lotação's.
+CREATE TABLE MAOOBRA (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(60)
+);
+CREATE TABLE LOTACAO_MDO (
+    lmoCodEmpresa  VARCHAR(10),
+    lmoCodLotacao  VARCHAR(20),
+    lmoCodMaoObra  VARCHAR(10),
+    PRIMARY KEY (lmoCodEmpresa, lmoCodLotacao, lmoCodMaoObra)
+);
+-- Project teams and the lotação's.
+CREATE TABLE LOTACAO_TIME (
+    ltmCodEmpresa  VARCHAR(10),
+    ltmCodLotacao  VARCHAR(20),
+    ltmCodTime     VARCHAR(10),
+    PRIMARY KEY (ltmCodEmpresa, ltmCodLotacao, ltmCodTime)
+);
+-- Goals of a lotação for the portal (CST0086).
+CREATE TABLE WEB_LOTACAO_META (
+    CodEmpresa  VARCHAR(10),
+    CodLotacao  VARCHAR(20),
+    Meta1       VARCHAR(250),
+    Meta2       VARCHAR(250),
+    Meta3       VARCHAR(250),
+    Meta4       VARCHAR(250),
+    PRIMARY KEY (CodEmpresa, CodLotacao)
+);
+-- Areas of the company and the lotações linked to each.
+CREATE TABLE CAD_AREA (
+    CodArea      VARCHAR(10) PRIMARY KEY,
+    Denominacao  VARCHAR(30)
+);
+CREATE TABLE CAD_AREA_LOTACAO (
+    CodEmpresa  VARCHAR(10),
+    CodArea     VARCHAR(10),
+    CodLotacao  VARCHAR(20),
+    PRIMARY KEY (CodEmpresa, CodLotacao)
+);
+-- Occupational-health registers kept per lotação (copied to a new lotação from its twin).
+CREATE TABLE SAU_LOT_CRG_EXAME (
+    lceCodEmpresa   VARCHAR(10),
+    lceCodLotacao   VARCHAR(20),
+    lceCodCargo     VARCHAR(10),
+    lceCodEmpExMed  VARCHAR(10),
+    lceCodExame     VARCHAR(10),
+    PRIMARY KEY (lceCodEmpresa, lceCodLotacao, lceCodCargo, lceCodEmpExMed, lceCodExame)
+);
+CREATE TABLE SAU_LOT_CRG_EXAME_PER (
+    lcpCodEmpresa     VARCHAR(10),
+    lcpCodLotacao     VARCHAR(20),
+    lcpCodCargo       VARCHAR(10),
+    lcpCodExame       VARCHAR(10),
+    lcpPeriodicidade  INTEGER,
+    PRIMARY KEY (lcpCodEmpresa, lcpCodLotacao, lcpCodCargo, lcpCodExame)
+);
+CREATE TABLE SAU_MAPA_RISCO (
+    mprCodEmpresa    VARCHAR(10),
+    mprCodLotacao    VARCHAR(20),
+    mprDataRegistro  DATE,
+    mprCodEmpExMed   VARCHAR(10),
+    mprCodRisco      VARCHAR(10),
+    mprDescricao     VARCHAR(100),
+    PRIMARY KEY (mprCodEmpresa, mprCodLotacao, mprDataRegistro, mprCodEmpExMed, mprCodRisco)
+);
+CREATE TABLE SAU_MAPA_RISCO_EQP (
+    mreCodEmpresa      VARCHAR(10),
+    mreCodLotacao      VARCHAR(20),
+    mreDataRegistro    DATE,
+    mreCodEquipamento  VARCHAR(10),
+    PRIMARY KEY (mreCodEmpresa, mreCodLotacao, mreDataRegistro, mreCodEquipamento)
+);
+CREATE TABLE SAU_LOTACAO_LOCAL (
+    sllCodEmpresa  VARCHAR(10),
+    sllCodLotacao  VARCHAR(20),
+    sllCodLocal    VARCHAR(10),
+    PRIMARY KEY (sllCodEmpresa, sllCodLotacao, sllCodLocal)
 );

@@ -184,4 +184,6 @@ Public Module CRPrivilegiosConstantes
     Public Const PRIV_INCLUI As Integer = CRSegMgr80.crEnumPrivilegios.crIncluir
     Public Const PRIV_EXCLUI As Integer = CRSegMgr80.crEnumPrivilegios.crExcluir
     Public Const PRIV_IMPRIME As Integer = CRSegMgr80.crEnumPrivilegios.crImprimir
+    Public Const crPrivEdicao As Short = CRSegMgr80.crEnumPrivilegios.crPrivAlteracao
+    Public Const crPrivExclusao As Short = CRSegMgr80.crEnumPrivilegios.crPrivExclusao
 End Module
