@@ -113,3 +113,51 @@ CREATE TABLE MASCARA_EDICAO (
     masReserva           VARCHAR(40),
     PRIMARY KEY (masNroCampo, masCampoDesemp)
 );
+
+-- Sindicatos (Cadastros > Sindicatos): the unions, their parameters and the days left out of their
+-- collective vacations.
+CREATE TABLE SINDICATO (
+    sinCodSindicato       VARCHAR(3) PRIMARY KEY,
+    sinNomeSindicato      VARCHAR(40),
+    sinDataDissidio       DATE,
+    sinDirigenteSindical  VARCHAR(40),
+    sinMesContribSind     INTEGER,
+    sinEstabilLicMater    INTEGER,
+    sinEstabilDirSindic   INTEGER,
+    sinEndRua             VARCHAR(30),
+    sinEndNumero          VARCHAR(10),
+    sinEndComplem         VARCHAR(10),
+    sinEndBairro          VARCHAR(30),
+    sinEndCidade          VARCHAR(25),
+    sinEndEstado          VARCHAR(2),
+    sinEndCEP             VARCHAR(8),
+    sinTelefone           VARCHAR(20),
+    sinRamal              VARCHAR(10),
+    sinFax                VARCHAR(20),
+    sinCGCCompleto        VARCHAR(20),
+    sinCodigoSindical     VARCHAR(20),
+    sinHabilitado         INTEGER,
+    sinForCalcMed13       INTEGER,
+    sinForApurBase13      INTEGER,
+    sinQtdeMeses13        INTEGER,
+    sinMaioresMeses13     INTEGER,
+    sinForCalcMedFer      INTEGER,
+    sinForApurBaseFer     INTEGER,
+    sinQtdeMesesFer       INTEGER,
+    sinMaioresMesesFer    INTEGER,
+    sinForCalcMedAvPrv    INTEGER,
+    sinQtdeMesesAvPrv     INTEGER,
+    sinMaioresMesesAvPrv  INTEGER
+);
+CREATE TABLE SINDICATO_PARAM_GERAIS (
+    spgCodSindicato  VARCHAR(3),
+    spgCodParam      INTEGER,
+    spgDescricao     VARCHAR(60),
+    spgParametro     VARCHAR(80),
+    PRIMARY KEY (spgCodSindicato, spgCodParam)
+);
+CREATE TABLE SINDICATO_DIAS_EXCL_FCOLET (
+    sdfCodSindicato  VARCHAR(3),
+    sdfDiaExcluido   DATE,
+    PRIMARY KEY (sdfCodSindicato, sdfDiaExcluido)
+);

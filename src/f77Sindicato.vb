@@ -10,7 +10,7 @@ Partial Friend Class f77Sindicato
 	'Gerenciador de relatório
 	Dim Report1 As New CRRelMgr80.CRGerenciadorRelatorios 
 	
-	Dim oSind As New o77Sindicato
+	Dim oSind As New o77SindicatoNew
 	Dim liModoEdicao As Short
 	Dim lfLoading As Boolean
 	
@@ -34,6 +34,123 @@ Partial Friend Class f77Sindicato
 			CRTBAR1.CR_SetBarra("2221102")
 		End If
 		
+	End Sub
+	
+	' Hooked to CRTBAR1.Clicado by the constructor (AddHandler), so it has no Handles clause.
+	Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button)
+		On Error GoTo Trata_Erro
+		
+		Select Case button.Key
+			
+			Case "SAI"
+				VBLibrary.VB6Methods.Unload6(Me)
+				Exit Sub
+				
+			Case "INCLUI"
+				If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.Atualizar, 0) Then Exit Sub
+				liModoEdicao = 1
+				SSTab1.TabEnabled(1) = True
+				SSTab1.TabCaption(1) = "Inclusão"
+				SSTab1.Tab = 1
+				sLimpaTela()
+				txCodSind.SetFocus()
+				CRTBAR1.CR_SetBarra("2222102")
+				
+			Case "EDITA"
+				If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.Atualizar, 0) Then Exit Sub
+				liModoEdicao = 0
+				SSTab1.TabEnabled(1) = True
+				SSTab1.TabCaption(1) = "Edição"
+				SSTab1.Tab = 1
+				sBuscaDados()
+				txCodSind.Enabled = False
+				CRTBAR1.CR_SetBarra("2222102")
+				
+			Case "EXCLUI"
+				If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.ExcluirReg, 0) Then Exit Sub
+				If CR77Lib.oErr.CR_Msg(12, 292, "Exclusão") <> MsgBoxResult.Yes Then Exit Select
+				oSind.CodSindicato = txCodSind.Text
+				oSind.Exclui()
+				If oSind.Retorno = 0 Then
+					CR77Lib.oAudit.CR_Registra("Cad. Sindicato/Exclui/Código: " & txCodSind.Text)
+					CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crCancel)
+				End If
+				
+			Case "SALVA"
+				If Trim(txCodSind.Text) = "" Then
+					Call CR77Lib.oErr.CR_Msg(13, 64, "Crítica")
+					txCodSind.SetFocus()
+					Exit Sub
+				ElseIf Trim(txNomeSind.Text) = "" Then
+					Call CR77Lib.oErr.CR_Msg(14, 64, "Crítica")
+					txNomeSind.SetFocus()
+					Exit Sub
+				End If
+				If Trim(txEndEstado.Text) <> "" Then
+					txEndEstado.Text = VB.UCase(txEndEstado.Text)
+					If CR77Lib.oModObj.CR_fGetDescrCarac("ESTADO", txEndEstado.Text) = "" Then
+						Call CR77Lib.oErr.CR_Msg(24, 64, "Crítica")
+						txEndEstado.SetFocus()
+						Exit Sub
+					End If
+				End If
+				MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+				' Only this screen's fields are set; the averaging rules keep the values last read.
+				With oSind
+					.CodSindicato = txCodSind.Text
+					.NomeSindicato = txNomeSind.Text
+					.DataDissidio = IIf(IsDate(txeDtUltDissidio.FormattedText), txeDtUltDissidio.FormattedText, "")
+					.DirigenteSindical = txDirigSind.Text
+					.MesContribSind = Val(txMesContrib.Text)
+					.EstabilLicMater = Val(txEstMater.Text)
+					.EndRua = txEndRua.Text
+					.EndNumero = txEndNumero.Text
+					.EndComplem = txEndComplem.Text
+					.EndBairro = txEndBairro.Text
+					.EndCidade = txEndCidade.Text
+					.EndEstado = txEndEstado.Text
+					.EndCEP = CRLib80.CRBiblioteca.GetTextBoxValue(txeEndCep)
+					.Telefone = txTelefone.Text
+					.Ramal = txRamal.Text
+					.Fax = txFax.Text
+					.CGCCompleto = CRLib80.CRBiblioteca.GetTextBoxValue(txeCGC)
+					.CodigoSindical = txCodSindical.Text
+					.Habilitado = chkHabilitado.Value
+					.Salva(liModoEdicao)
+					If .Retorno > 2 Then
+						Call CR77Lib.oErr.CR_Msg(.Retorno, 16, "Salva")
+					ElseIf .Retorno = 0 Then
+						CR77Lib.oAudit.CR_Registra("Cad. Sindicato/" & IIf(liModoEdicao = 1, "Inclui", "Edita") & "/Código: " & txCodSind.Text & "-" & txNomeSind.Text)
+						CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crCancel)
+					End If
+				End With
+				
+			Case "CANCELA"
+				CRTBAR1.CR_SetBarra("1202201")
+				liModoEdicao = 0
+				SSTab1.Tab = 0
+				SSTab1.TabCaption(1) = "..."
+				SSTab1.TabEnabled(1) = False
+				sLimpaTela()
+				smostragrid()
+				
+			Case "IMPRIME"
+				If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.Imprimir, 0) Then Exit Sub
+				MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+				Report1.LogOnServer(CR77Lib.CR_oRegConexao.FonteDados, CR77Lib.CR_oRegConexao.UserID, CR77Lib.CR_oRegConexao.UserPWD)
+				Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+				Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rpSind", False, 0)
+				If Not Report1.Action(1) Then Call CR77Lib.oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, 16, "Impressão", 0)
+				
+		End Select
+		
+Sai_Rotina: 
+		MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+		Exit Sub
+		
+Trata_Erro: 
+		Call CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+		Resume Sai_Rotina
 	End Sub
 	
 	Private Sub cmdPlist_Click() Handles cmdPList.Click

@@ -212,5 +212,161 @@ L0:
 
     End Sub
 
+    Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button) Handles CRTBAR1.Clicado
+        On Error GoTo L1
+
+        Select Case button.Key
+
+            Case "SAI"
+                VB6Methods.Unload6(Me)
+                Exit Sub
+
+            Case "INCLUI"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.Atualizar, 0) Then Exit Sub
+                liModoEdicao = 1
+                SSTab1.TabEnabled(1) = True
+                SSTab1.TabCaption(1) = "Inclusão"
+                SSTab1.Tab = 1
+                sLimpaTela()
+                ' A union not saved yet has no parameters and no excluded days.
+                cmdParam.Enabled = False
+                SSTab2.TabEnabled(2) = False
+                txCodSind.SetFocus()
+                CRTBAR1.CR_SetBarra("2222102")
+
+            Case "EDITA"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.Atualizar, 0) Then Exit Sub
+                liModoEdicao = 0
+                SSTab1.TabEnabled(1) = True
+                SSTab1.TabCaption(1) = "Edição"
+                SSTab1.Tab = 1
+                ' Loads the union whose code is in txCodSind, which a grid click fills in.
+                sBuscaDados()
+                txCodSind.Enabled = False
+                cmdParam.Enabled = True
+                CRTBAR1.CR_SetBarra("2222102")
+
+            Case "EXCLUI"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.ExcluirReg, 0) Then Exit Sub
+                If oErr.CR_Msg(12, 292, "Exclusão") <> vbYes Then Exit Select
+                Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
+                With oSind
+                    .CodSindicato = txCodSind.Text
+                    .Exclui()
+                    If .Retorno = 0 Then
+                        oAudit.CR_Registra("Cad. Sindicato/Exclui/Código: " & txCodSind.Text)
+                        CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crTBCancela)
+                    End If
+                End With
+
+            Case "SALVA"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.Atualizar, 0) Then Exit Sub
+                ' Code and name are required; the save stops at the first empty one.
+                If Trim(txCodSind.Text) = "" Then
+                    oErr.CR_Msg(13, 64, "Crítica")
+                    txCodSind.SetFocus()
+                    Exit Sub
+                ElseIf Trim(txNomeSind.Text) = "" Then
+                    oErr.CR_Msg(14, 64, "Crítica")
+                    txNomeSind.SetFocus()
+                    Exit Sub
+                End If
+                ' A date typed in the settlement box must be a whole date.
+                If Trim(txeDtUltDissidio.Text) <> "" And Not IsDate(txeDtUltDissidio.FormattedText) Then
+                    oErr.CR_Msg(22, 16, "Crítica")
+                    txeDtUltDissidio.SetFocus()
+                    Exit Sub
+                End If
+                ' A blank state is accepted; a filled-in one must exist in the ESTADO table.
+                If Trim(txEndEstado.Text) <> "" Then
+                    txEndEstado.Text = UCase(txEndEstado.Text)
+                    If CR77Lib.oModObj.CR_fGetDescrCarac("ESTADO", txEndEstado.Text) = "" Then
+                        oErr.CR_Msg(24, 64, "Crítica")
+                        txEndEstado.SetFocus()
+                        Exit Sub
+                    End If
+                End If
+                Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
+                With oSind
+                    .CodSindicato = txCodSind.Text
+                    .NomeSindicato = txNomeSind.Text
+                    .DataDissidio = If(IsDate(txeDtUltDissidio.FormattedText), txeDtUltDissidio.FormattedText, "")
+                    .DirigenteSindical = txDirigSind.Text
+                    .MesContribSind = Val(txMesContrib.Text)
+                    .EstabilLicMater = Val(txEstMater.Text)
+                    .EstabilDirSindic = Val(txEstSind.Text)
+                    .EndRua = txEndRua.Text
+                    .EndNumero = txEndNumero.Text
+                    .EndComplem = txEndComplem.Text
+                    .EndBairro = txEndBairro.Text
+                    .EndCidade = txEndCidade.Text
+                    .EndEstado = txEndEstado.Text
+                    .EndCEP = CRLib80.CRBiblioteca.GetTextBoxValue(txeEndCep)
+                    .Telefone = txTelefone.Text
+                    .Ramal = txRamal.Text
+                    .Fax = txFax.Text
+                    .CGCCompleto = CRLib80.CRBiblioteca.GetTextBoxValue(txeCGC)
+                    .CodigoSindical = txCodSindical.Text
+                    .Habilitado = chkHabilitado.Value
+                    ' Stored as sBuscaDados reads them: 1 for index 0, 2 for index 1, 0 for none.
+                    .ForCalcMed13 = fOpcaoEscolhida(opForCalcMed13)
+                    .ForApurBase13 = fOpcaoEscolhida(opForApurBase13)
+                    .QtdeMeses13 = Val(txQtdeMeses13.Text)
+                    .MaioresMeses13 = Val(txMaioresMeses13.Text)
+                    .ForCalcMedFer = fOpcaoEscolhida(opForCalcMedFer)
+                    .ForApurBaseFer = fOpcaoEscolhida(opForApurBaseFer)
+                    .QtdeMesesFer = Val(txQtdeMesesFer.Text)
+                    .MaioresMesesFer = Val(txMaioresMesesFer.Text)
+                    .ForCalcMedAvPrv = fOpcaoEscolhida(opForCalcMedAvPrv)
+                    .QtdeMesesAvPrv = Val(txQtdeMesesAvPrv.Text)
+                    .MaioresMesesAvPrv = Val(txMaioresMesesAvPrv.Text)
+                    .Salva(liModoEdicao)
+                    ' Codes above 2 (15 code exists, 45 code missing) are shown as message numbers.
+                    If .Retorno > 2 Then
+                        oErr.CR_Msg(.Retorno, 16, "Salva")
+                    ElseIf .Retorno = 0 Then
+                        oAudit.CR_Registra("Cad. Sindicato/" & If(liModoEdicao = 1, "Inclui", "Edita") & "/Código: " & txCodSind.Text & "-" & txNomeSind.Text)
+                        CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crTBCancela)
+                    End If
+                End With
+
+            Case "CANCELA"
+                ' The toolbar goes back to browse first, so the tab change below does not cancel again.
+                CRTBAR1.CR_SetBarra("1202201")
+                liModoEdicao = 0
+                SSTab1.Tab = 0
+                SSTab1.TabCaption(1) = "..."
+                SSTab1.TabEnabled(1) = False
+                sLimpaTela()
+                smostragrid()
+
+            Case "IMPRIME"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.Imprimir, 0) Then Exit Sub
+                Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
+                Report1.LogOnServer(CR77Lib.CR_oRegConexao.FonteDados, CR77Lib.CR_oRegConexao.UserID, CR77Lib.CR_oRegConexao.UserPWD)
+                Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+                Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rpSind", False, 0)
+                If Not Report1.Action(1) Then CR77Lib.oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, 16, "Impressão", 0)
+
+        End Select
+
+L0:
+        Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
+        Exit Sub
+
+L1:
+        CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+        Resume L0
+    End Sub
+
+    ''' <summary>
+    ''' The stored value of an option pair: 1 when index 0 is set, 2 when index 1 is, 0 for neither.
+    ''' </summary>
+    Private Function fOpcaoEscolhida(ByVal pOpcoes As VB6ControlArray(Of VB6OptionButton)) As Short
+        If pOpcoes(0).Value Then Return 1
+        If pOpcoes(1).Value Then Return 2
+        Return 0
+    End Function
+
 End Class
 #Enable Warning BC42105, BC42106
