@@ -116,7 +116,7 @@ CREATE TABLE MASCARA_EDICAO (
 
 -- Sindicatos (Cadastros > Sindicatos): the unions, their parameters and the days left out of their
 -- collective vacations.
-CREATE TABLE SINDICATO (
+CREATE TABLE IF NOT EXISTS SINDICATO (
     sinCodSindicato       VARCHAR(3) PRIMARY KEY,
     sinNomeSindicato      VARCHAR(40),
     sinDataDissidio       DATE,
@@ -149,15 +149,184 @@ CREATE TABLE SINDICATO (
     sinQtdeMesesAvPrv     INTEGER,
     sinMaioresMesesAvPrv  INTEGER
 );
-CREATE TABLE SINDICATO_PARAM_GERAIS (
+CREATE TABLE IF NOT EXISTS SINDICATO_PARAM_GERAIS (
     spgCodSindicato  VARCHAR(3),
     spgCodParam      INTEGER,
     spgDescricao     VARCHAR(60),
     spgParametro     VARCHAR(80),
     PRIMARY KEY (spgCodSindicato, spgCodParam)
 );
-CREATE TABLE SINDICATO_DIAS_EXCL_FCOLET (
+CREATE TABLE IF NOT EXISTS SINDICATO_DIAS_EXCL_FCOLET (
     sdfCodSindicato  VARCHAR(3),
     sdfDiaExcluido   DATE,
     PRIMARY KEY (sdfCodSindicato, sdfDiaExcluido)
 );
+
+-- Características Auxiliares (Cadastros > Características Auxiliares): the auxiliary code tables,
+-- listed in CARACTERISTICA_HEADER (cahIdManutencao 1: items kept on the screen). Each table is named
+-- by its code, with cadCodDetAssunto and cadDenominacao plus the cad* columns that the screens switch
+-- on for it; CARACTERISTICA_DETALHE holds the items the report rpCara prints. ESTADO exists above.
+-- Printing first scans the bank agencies (BANCO_AGENCIA, the Bancos/Agências register's table: only
+-- its key here, where that register's section has not made it).
+CREATE TABLE IF NOT EXISTS BANCO_AGENCIA (
+    bcoCodBancoAgencia  VARCHAR(10) PRIMARY KEY
+);
+CREATE TABLE IF NOT EXISTS CARACTERISTICA_HEADER (
+    cahCodAssunto    VARCHAR(8) PRIMARY KEY,
+    cahDenominacao   VARCHAR(60),
+    cahIdManutencao  INTEGER,
+    cahReserva       VARCHAR(40)
+);
+CREATE TABLE IF NOT EXISTS CARACTERISTICA_DETALHE (
+    cadCodAssunto     VARCHAR(8),
+    cadCodDetAssunto  VARCHAR(10),
+    cadDenominacao    VARCHAR(250)
+);
+CREATE TABLE IF NOT EXISTS NIVELCUR (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250)
+);
+CREATE TABLE IF NOT EXISTS FGCAURES (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250)
+);
+CREATE TABLE IF NOT EXISTS CAGEDRES (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250)
+);
+CREATE TABLE IF NOT EXISTS MAOOBRA (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250)
+);
+CREATE TABLE IF NOT EXISTS TPFORNEC (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250)
+);
+CREATE TABLE IF NOT EXISTS ESTCIVIL (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRAIS        VARCHAR(10)
+);
+CREATE TABLE IF NOT EXISTS NACIONAL (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRAIS        VARCHAR(10)
+);
+CREATE TABLE IF NOT EXISTS CATEGTRA (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRAIS        VARCHAR(10)
+);
+CREATE TABLE IF NOT EXISTS RACACOR (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRAIS        VARCHAR(10)
+);
+CREATE TABLE IF NOT EXISTS RACAURES (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRAIS        VARCHAR(10)
+);
+CREATE TABLE IF NOT EXISTS VINCRAIS (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRAIS        VARCHAR(10)
+);
+CREATE TABLE IF NOT EXISTS TPLOGRAD (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRAIS        VARCHAR(10)
+);
+CREATE TABLE IF NOT EXISTS GRAUINST (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRAIS        VARCHAR(10),
+    cadGrauInstESocial VARCHAR(10)
+);
+CREATE TABLE IF NOT EXISTS HABILID (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodNivel       VARCHAR(10)
+);
+CREATE TABLE IF NOT EXISTS CAUSARES (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRsFGTS      VARCHAR(10),
+    cadCodRsRAIS      VARCHAR(10),
+    cadCodRsCAGED     VARCHAR(10)
+);
+CREATE TABLE IF NOT EXISTS TPADCAGE (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRsFGTS      VARCHAR(10),
+    cadCodRsRAIS      VARCHAR(10),
+    cadCodRsCAGED     VARCHAR(10)
+);
+CREATE TABLE IF NOT EXISTS TPADFGTS (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRsFGTS      VARCHAR(10),
+    cadCodRsRAIS      VARCHAR(10),
+    cadCodRsCAGED     VARCHAR(10)
+);
+CREATE TABLE IF NOT EXISTS TPADRAIS (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRAIS        VARCHAR(10),
+    cadCodRsFGTS      VARCHAR(10),
+    cadCodRsRAIS      VARCHAR(10),
+    cadCodRsCAGED     VARCHAR(10)
+);
+CREATE TABLE IF NOT EXISTS TIPCONTR (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodTipoContrTRCT VARCHAR(10),
+    cadCodTipoContrEsocial VARCHAR(10)
+);
+CREATE TABLE IF NOT EXISTS PRAZOSPD (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadPrazo          VARCHAR(10)
+);
+CREATE TABLE IF NOT EXISTS TPAFHNET (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodCausaRescHumanus VARCHAR(10)
+);
+CREATE TABLE IF NOT EXISTS TPRSESOC (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodCausaRescHumanusES VARCHAR(10)
+);
+CREATE TABLE IF NOT EXISTS TIPOSAL (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadTipoSalHmlg    VARCHAR(10),
+    cadTipoSalESocial VARCHAR(10)
+);
+INSERT INTO CARACTERISTICA_HEADER (cahCodAssunto, cahDenominacao, cahIdManutencao) VALUES
+    ('CAGEDRES', 'Causas de Desligamento CAGED', 1),
+    ('CATEGTRA', 'Categoria do Trabalhador', 1),
+    ('CAUSARES', 'Causas de Rescisão', 1),
+    ('ESTADO', 'Estados', 1),
+    ('ESTCIVIL', 'Estado Civil', 1),
+    ('FGCAURES', 'Causas de Rescisão FGTS', 1),
+    ('GRAUINST', 'Grau de Instrução', 1),
+    ('HABILID', 'Habilidades', 1),
+    ('MAOOBRA', 'Tipos de Mão de Obra', 1),
+    ('NACIONAL', 'Nacionalidade', 1),
+    ('NIVELCUR', 'Níveis de Curso', 1),
+    ('PRAZOSPD', 'Prazos', 1),
+    ('RACACOR', 'Raça/Cor', 1),
+    ('RACAURES', 'Causas de Rescisão RAIS', 1),
+    ('TIPCONTR', 'Tipos de Contrato', 1),
+    ('TIPOSAL', 'Tipos de Salário', 1),
+    ('TPADCAGE', 'Tipos de Admissão CAGED', 1),
+    ('TPADFGTS', 'Tipos de Admissão FGTS', 1),
+    ('TPADRAIS', 'Tipos de Admissão RAIS', 1),
+    ('TPAFHNET', 'Tipos de Afastamento HomologNet', 1),
+    ('TPFORNEC', 'Tipos de Fornecedor', 0),
+    ('TPLOGRAD', 'Tipos de Logradouro', 1),
+    ('TPRSESOC', 'Motivos de Rescisão eSocial', 1),
+    ('VINCRAIS', 'Vínculos RAIS', 1)
+ON CONFLICT (cahCodAssunto) DO NOTHING;

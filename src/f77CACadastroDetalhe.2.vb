@@ -432,7 +432,7 @@ Partial Friend Class f77CACadastroDetalhe
                                     End If
                                 End If
 
-                                CRTBAR1.CR_SetBarra("22221")
+                                CRTBAR1.CR_SetBarra("22211")
                             End If
 
                             ' Cleared whether or not MontaSet succeeded.

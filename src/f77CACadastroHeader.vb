@@ -173,6 +173,7 @@ ERRO_OCUPA_TEMPO:
                 P_CAD.P_cadTipoSalHmlg = False
                 P_CAD.P_cadGrauInst = False
                 P_CAD.P_cadCdAdm = 0
+                P_CAD.P_cadTpLograd = False
 
                 If .CodAssunto = P_CAD.P_cahIdTab Then
                     With oCarDet
