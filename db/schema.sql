@@ -147,7 +147,8 @@ CREATE TABLE ESO_AGENTE_INTEGRACAO (
 -- Street types (auxiliary code table).
 CREATE TABLE TPLOGRAD (
     cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
-    cadDenominacao    VARCHAR(60)
+    cadDenominacao    VARCHAR(60),
+    cadCodRAIS        VARCHAR(10)
 );
 
 -- Collaborators' internship data (read by the Estágio registers' delete checks).
@@ -623,3 +624,211 @@ CREATE TABLE SAU_LOTACAO_LOCAL (
     sllCodLocal    VARCHAR(10),
     PRIMARY KEY (sllCodEmpresa, sllCodLotacao, sllCodLocal)
 );
+
+-- Sindicatos (Cadastros > Sindicatos): the unions, their parameters and the days left out of their
+-- collective vacations.
+CREATE TABLE SINDICATO (
+    sinCodSindicato       VARCHAR(3) PRIMARY KEY,
+    sinNomeSindicato      VARCHAR(40),
+    sinDataDissidio       DATE,
+    sinDirigenteSindical  VARCHAR(40),
+    sinMesContribSind     INTEGER,
+    sinEstabilLicMater    INTEGER,
+    sinEstabilDirSindic   INTEGER,
+    sinEndRua             VARCHAR(30),
+    sinEndNumero          VARCHAR(10),
+    sinEndComplem         VARCHAR(10),
+    sinEndBairro          VARCHAR(30),
+    sinEndCidade          VARCHAR(25),
+    sinEndEstado          VARCHAR(2),
+    sinEndCEP             VARCHAR(8),
+    sinTelefone           VARCHAR(20),
+    sinRamal              VARCHAR(10),
+    sinFax                VARCHAR(20),
+    sinCGCCompleto        VARCHAR(20),
+    sinCodigoSindical     VARCHAR(20),
+    sinHabilitado         INTEGER,
+    sinForCalcMed13       INTEGER,
+    sinForApurBase13      INTEGER,
+    sinQtdeMeses13        INTEGER,
+    sinMaioresMeses13     INTEGER,
+    sinForCalcMedFer      INTEGER,
+    sinForApurBaseFer     INTEGER,
+    sinQtdeMesesFer       INTEGER,
+    sinMaioresMesesFer    INTEGER,
+    sinForCalcMedAvPrv    INTEGER,
+    sinQtdeMesesAvPrv     INTEGER,
+    sinMaioresMesesAvPrv  INTEGER
+);
+CREATE TABLE SINDICATO_PARAM_GERAIS (
+    spgCodSindicato  VARCHAR(3),
+    spgCodParam      INTEGER,
+    spgDescricao     VARCHAR(60),
+    spgParametro     VARCHAR(80),
+    PRIMARY KEY (spgCodSindicato, spgCodParam)
+);
+CREATE TABLE SINDICATO_DIAS_EXCL_FCOLET (
+    sdfCodSindicato  VARCHAR(3),
+    sdfDiaExcluido   DATE,
+    PRIMARY KEY (sdfCodSindicato, sdfDiaExcluido)
+);
+
+-- Características Auxiliares (Cadastros > Características Auxiliares): the auxiliary code tables,
+-- listed in CARACTERISTICA_HEADER (cahIdManutencao 1: items kept on the screen). Each table is named
+-- by its code, with cadCodDetAssunto and cadDenominacao plus the cad* columns that the screens switch
+-- on for it; CARACTERISTICA_DETALHE holds the items the report rpCara prints. ESTADO exists above.
+-- Printing first scans the bank agencies (BANCO_AGENCIA, the Bancos/Agências register's table: only
+-- its key here, where that register's section has not made it).
+CREATE TABLE BANCO_AGENCIA (
+    bcoCodBancoAgencia  VARCHAR(10) PRIMARY KEY
+);
+CREATE TABLE CARACTERISTICA_HEADER (
+    cahCodAssunto    VARCHAR(8) PRIMARY KEY,
+    cahDenominacao   VARCHAR(60),
+    cahIdManutencao  INTEGER,
+    cahReserva       VARCHAR(40)
+);
+CREATE TABLE CARACTERISTICA_DETALHE (
+    cadCodAssunto     VARCHAR(8),
+    cadCodDetAssunto  VARCHAR(10),
+    cadDenominacao    VARCHAR(250)
+);
+CREATE TABLE NIVELCUR (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250)
+);
+CREATE TABLE FGCAURES (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250)
+);
+CREATE TABLE CAGEDRES (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250)
+);
+CREATE TABLE TPFORNEC (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250)
+);
+CREATE TABLE ESTCIVIL (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRAIS        VARCHAR(10)
+);
+CREATE TABLE NACIONAL (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRAIS        VARCHAR(10)
+);
+CREATE TABLE CATEGTRA (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRAIS        VARCHAR(10)
+);
+CREATE TABLE RACACOR (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRAIS        VARCHAR(10)
+);
+CREATE TABLE RACAURES (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRAIS        VARCHAR(10)
+);
+CREATE TABLE VINCRAIS (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRAIS        VARCHAR(10)
+);
+CREATE TABLE GRAUINST (
+    cadCodDetAssunto    VARCHAR(10) PRIMARY KEY,
+    cadDenominacao      VARCHAR(250),
+    cadCodRAIS          VARCHAR(10),
+    cadGrauInstESocial  VARCHAR(10)
+);
+CREATE TABLE HABILID (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodNivel       VARCHAR(10)
+);
+CREATE TABLE CAUSARES (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRsFGTS      VARCHAR(10),
+    cadCodRsRAIS      VARCHAR(10),
+    cadCodRsCAGED     VARCHAR(10)
+);
+CREATE TABLE TPADCAGE (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRsFGTS      VARCHAR(10),
+    cadCodRsRAIS      VARCHAR(10),
+    cadCodRsCAGED     VARCHAR(10)
+);
+CREATE TABLE TPADFGTS (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRsFGTS      VARCHAR(10),
+    cadCodRsRAIS      VARCHAR(10),
+    cadCodRsCAGED     VARCHAR(10)
+);
+CREATE TABLE TPADRAIS (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRAIS        VARCHAR(10),
+    cadCodRsFGTS      VARCHAR(10),
+    cadCodRsRAIS      VARCHAR(10),
+    cadCodRsCAGED     VARCHAR(10)
+);
+CREATE TABLE TIPCONTR (
+    cadCodDetAssunto        VARCHAR(10) PRIMARY KEY,
+    cadDenominacao          VARCHAR(250),
+    cadCodTipoContrTRCT     VARCHAR(10),
+    cadCodTipoContrEsocial  VARCHAR(10)
+);
+CREATE TABLE PRAZOSPD (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadPrazo          VARCHAR(10)
+);
+CREATE TABLE TPAFHNET (
+    cadCodDetAssunto        VARCHAR(10) PRIMARY KEY,
+    cadDenominacao          VARCHAR(250),
+    cadCodCausaRescHumanus  VARCHAR(10)
+);
+CREATE TABLE TPRSESOC (
+    cadCodDetAssunto          VARCHAR(10) PRIMARY KEY,
+    cadDenominacao            VARCHAR(250),
+    cadCodCausaRescHumanusES  VARCHAR(10)
+);
+CREATE TABLE TIPOSAL (
+    cadCodDetAssunto   VARCHAR(10) PRIMARY KEY,
+    cadDenominacao     VARCHAR(250),
+    cadTipoSalHmlg     VARCHAR(10),
+    cadTipoSalESocial  VARCHAR(10)
+);
+INSERT INTO CARACTERISTICA_HEADER (cahCodAssunto, cahDenominacao, cahIdManutencao) VALUES
+    ('CAGEDRES', 'Causas de Desligamento CAGED', 1),
+    ('CATEGTRA', 'Categoria do Trabalhador', 1),
+    ('CAUSARES', 'Causas de Rescisão', 1),
+    ('ESTADO', 'Estados', 1),
+    ('ESTCIVIL', 'Estado Civil', 1),
+    ('FGCAURES', 'Causas de Rescisão FGTS', 1),
+    ('GRAUINST', 'Grau de Instrução', 1),
+    ('HABILID', 'Habilidades', 1),
+    ('MAOOBRA', 'Tipos de Mão de Obra', 1),
+    ('NACIONAL', 'Nacionalidade', 1),
+    ('NIVELCUR', 'Níveis de Curso', 1),
+    ('PRAZOSPD', 'Prazos', 1),
+    ('RACACOR', 'Raça/Cor', 1),
+    ('RACAURES', 'Causas de Rescisão RAIS', 1),
+    ('TIPCONTR', 'Tipos de Contrato', 1),
+    ('TIPOSAL', 'Tipos de Salário', 1),
+    ('TPADCAGE', 'Tipos de Admissão CAGED', 1),
+    ('TPADFGTS', 'Tipos de Admissão FGTS', 1),
+    ('TPADRAIS', 'Tipos de Admissão RAIS', 1),
+    ('TPAFHNET', 'Tipos de Afastamento HomologNet', 1),
+    ('TPFORNEC', 'Tipos de Fornecedor', 0),
+    ('TPLOGRAD', 'Tipos de Logradouro', 1),
+    ('TPRSESOC', 'Motivos de Rescisão eSocial', 1),
+    ('VINCRAIS', 'Vínculos RAIS', 1)
+ON CONFLICT (cahCodAssunto) DO NOTHING;
