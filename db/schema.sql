@@ -147,7 +147,8 @@ CREATE TABLE ESO_AGENTE_INTEGRACAO (
 -- Street types (auxiliary code table).
 CREATE TABLE TPLOGRAD (
     cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
-    cadDenominacao    VARCHAR(60)
+    cadDenominacao    VARCHAR(60),
+    cadCodRAIS        VARCHAR(10)
 );
 
 -- Collaborators' internship data (read by the Estágio registers' delete checks).
@@ -235,25 +236,23 @@ CREATE TABLE SIS_RELATORIO_ESPECIAL (
 
 -- Chefias (Cadastros > Chefias, Chefias para WEB). The people, filiais, person types and lotações
 -- are shared with other registers: created here only when absent, with the columns these jobs use.
-CREATE TABLE IF NOT EXISTS FILIAL (
+CREATE TABLE FILIAL (
     filCodEmpresa  VARCHAR(10),
     filNroFilial   INTEGER,
     filNomeFilial  VARCHAR(60),
     filHabilitado  INTEGER,
     PRIMARY KEY (filCodEmpresa, filNroFilial)
 );
-ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filHabilitado INTEGER;
-CREATE TABLE IF NOT EXISTS TIPO_PESSOA (
+CREATE TABLE TIPO_PESSOA (
     tppCodTipoPessoa  VARCHAR(2) PRIMARY KEY,
     tppDenominacao    VARCHAR(60),
     tppCodAgrupMatr   VARCHAR(10)
 );
-ALTER TABLE TIPO_PESSOA ADD COLUMN IF NOT EXISTS tppCodAgrupMatr VARCHAR(10);
-CREATE TABLE IF NOT EXISTS PESSOA_PESS (
+CREATE TABLE PESSOA_PESS (
     pesCodPessoa   INTEGER PRIMARY KEY,
     pesTipoPessoa  VARCHAR(2)
 );
-CREATE TABLE IF NOT EXISTS MATRICULA_EXTERNA (
+CREATE TABLE MATRICULA_EXTERNA (
     mteCodPessoa       INTEGER PRIMARY KEY,
     mteNroMatrExterno  VARCHAR(20),
     mteNomeExtenso     VARCHAR(100),
@@ -263,21 +262,47 @@ CREATE TABLE IF NOT EXISTS MATRICULA_EXTERNA (
     mteUltSituacao     VARCHAR(2),
     mteCandidato       INTEGER DEFAULT 0
 );
-CREATE TABLE IF NOT EXISTS PESSOA_FUNC (
+CREATE TABLE PESSOA_FUNC (
     pfuCodPessoa        INTEGER PRIMARY KEY,
     pfuCodLotacao       VARCHAR(30),
     pfuNroRegistro      VARCHAR(20),
-    pfuCodPessoaSuperv  INTEGER
+    pfuCodPessoaSuperv  INTEGER,
+    pfuCodCentroCusto   VARCHAR(20),
+    pfuCodTime          VARCHAR(20)
 );
-ALTER TABLE PESSOA_FUNC ADD COLUMN IF NOT EXISTS pfuCodPessoaSuperv INTEGER;
-CREATE TABLE IF NOT EXISTS LOTACAO (
-    lotCodEmpresa   VARCHAR(10),
-    lotCodLotacao   VARCHAR(30),
-    lotDenominacao  VARCHAR(60),
-    lotHabilitado   INTEGER DEFAULT 0,
+CREATE TABLE LOTACAO (
+    lotCodEmpresa          VARCHAR(10),
+    lotCodLotacao          VARCHAR(30),
+    lotDenominacao         VARCHAR(60),
+    lotHabilitado          INTEGER DEFAULT 0,
+    lotNodoPai             VARCHAR(20),
+    lotChaveAcesso         VARCHAR(255),
+    lotTipoLotacao         SMALLINT,
+    lotVincProjeto         SMALLINT,
+    lotCodLotacaoReduzido  VARCHAR(20),
+    lotCodLotacaoMega      VARCHAR(20),
+    lotNroPosSubDv1        SMALLINT,
+    lotDenomSubDv1         VARCHAR(30),
+    lotNroPosSubDv2        SMALLINT,
+    lotDenomSubDv2         VARCHAR(30),
+    lotNroPosSubDv3        SMALLINT,
+    lotDenomSubDv3         VARCHAR(30),
+    lotNroPosSubDv4        SMALLINT,
+    lotDenomSubDv4         VARCHAR(30),
+    lotNroPosSubDv5        SMALLINT,
+    lotDenomSubDv5         VARCHAR(30),
+    lotNroPosSubDv6        SMALLINT,
+    lotDenomSubDv6         VARCHAR(30),
+    lotNroPosSubDv7        SMALLINT,
+    lotDenomSubDv7         VARCHAR(30),
+    lotNroPosSubDv8        SMALLINT,
+    lotDenomSubDv8         VARCHAR(30),
+    lotNroPosSubDv9        SMALLINT,
+    lotDenomSubDv9         VARCHAR(30),
+    lotNroPosSubDv10       SMALLINT,
+    lotDenomSubDv10        VARCHAR(30),
     PRIMARY KEY (lotCodEmpresa, lotCodLotacao)
 );
-ALTER TABLE LOTACAO ADD COLUMN IF NOT EXISTS lotHabilitado INTEGER DEFAULT 0;
 -- The chiefs of each lotação (grade and status T titular / I interino kept for CST0042).
 CREATE TABLE LOTACAO_RESPONSAVEL (
     ltrCodPessoa     INTEGER,
@@ -323,6 +348,490 @@ CREATE TABLE WEB_CHEFIA (
     CodEmpresa      VARCHAR(10),
     PRIMARY KEY (Nivel, CodChefe, CodSubordinado)
 );
+
+-- Centros de Custo and Centros de Resultados (Cadastros > Centros de Custo / Centros de Resultados).
+CREATE TABLE CENTRO_CUSTO (
+    ccuCodEmpresa          VARCHAR(10),
+    ccuCodCentroCusto      VARCHAR(20),
+    ccuDenominacao         VARCHAR(60),
+    ccuCodCentroCustoMega  VARCHAR(20),
+    ccuCodPatrAfetacao     VARCHAR(20),
+    ccuHabilitado          SMALLINT DEFAULT 0,
+    PRIMARY KEY (ccuCodEmpresa, ccuCodCentroCusto)
+);
+-- The breaks of the cost-centre code (one row per level).
+CREATE TABLE ESTRUTURA_CCUSTO (
+    escNroSeql      SMALLINT PRIMARY KEY,
+    escPosInic      SMALLINT,
+    escQtdePos      SMALLINT,
+    escDenominacao  VARCHAR(60)
+);
+CREATE TABLE CENTRO_RESULTADO (
+    crsCodEmpresa          VARCHAR(10),
+    crsCodCentroResultado  VARCHAR(20),
+    crsDenominacao         VARCHAR(60),
+    PRIMARY KEY (crsCodEmpresa, crsCodCentroResultado)
+);
+CREATE TABLE VINC_CENTRO_RESULTADO (
+    vccCodEmpresa          VARCHAR(10),
+    vccCodCentroResultado  VARCHAR(20),
+    vccCodCentroCusto      VARCHAR(20),
+    PRIMARY KEY (vccCodEmpresa, vccCodCentroResultado, vccCodCentroCusto)
+);
+-- Read by the cost-centre delete check (other registers use these tables too).
+CREATE TABLE CONTA_CONTABIL (
+    ccoCodEmpresa           VARCHAR(10),
+    ccoCodPlanoContas       VARCHAR(30),
+    ccoCaracOrgCentroCusto  VARCHAR(20)
+);
+CREATE TABLE MAPA_CUSTO (
+    mapCodEmpresa      VARCHAR(10),
+    mapCodLotacao      VARCHAR(20),
+    mapCodCentroCusto  VARCHAR(20),
+    mapParticipacao    NUMERIC(7,2),
+    mapReserva         VARCHAR(40),
+    PRIMARY KEY (mapCodEmpresa, mapCodLotacao, mapCodCentroCusto)
+);
+CREATE TABLE MOVIMENTO (
+    movCodCentroCusto  VARCHAR(20),
+    movCodLotacao      VARCHAR(20)
+);
+
+-- Indicadores Econômicos (Cadastros > Indicadores Econômicos): indicators, quotations, note composition.
+CREATE TABLE INDIC_ECONOMICO (
+    iecCodIndicEconomico   VARCHAR(8) PRIMARY KEY,
+    iecSimboloIndicEconom  VARCHAR(8),
+    iecDenominacao         VARCHAR(30),
+    iecTipoIndicEconom     SMALLINT,
+    iecMoeda               SMALLINT,
+    iecReserva             VARCHAR(40)
+);
+CREATE TABLE INDICE_FATOR (
+    ifaCodIndicEconomico   VARCHAR(8),
+    ifaDtInicVigencia      DATE,
+    ifaValorIndice         NUMERIC(18,7),
+    ifaFatorMultiplicacao  NUMERIC(18,7),
+    ifaFatorDivisao        NUMERIC(18,7),
+    ifaReserva             VARCHAR(40),
+    PRIMARY KEY (ifaCodIndicEconomico, ifaDtInicVigencia)
+);
+CREATE TABLE COMPOSICAO_CEDULAR (
+    cceCodIndicEconomico  VARCHAR(8),
+    cceValorFacial        NUMERIC(15,2),
+    cceReserva            VARCHAR(40),
+    PRIMARY KEY (cceCodIndicEconomico, cceValorFacial)
+);
+
+-- Projetos, Atividades dos Projetos, Times dos Projetos (Cadastros > Projetos, 13-15).
+CREATE TABLE PROJETO (
+    prjCodProjeto   VARCHAR(20) PRIMARY KEY,
+    prjDenominacao  VARCHAR(100),
+    prjReserva      VARCHAR(100),
+    prjHabilitado   SMALLINT
+);
+CREATE TABLE PROJETO_ATIVIDADE (
+    CodProjeto    VARCHAR(20),
+    CodAtividade  VARCHAR(20),
+    Denominacao   VARCHAR(100),
+    Habilitado    SMALLINT,
+    PRIMARY KEY (CodProjeto, CodAtividade)
+);
+CREATE TABLE PROJETO_TIME (
+    CodTime      VARCHAR(20) PRIMARY KEY,
+    Denominacao  VARCHAR(100),
+    Habilitado   SMALLINT
+);
+-- People apportioned to projects (read by the project's delete check, per apportionment type 0/1/2).
+CREATE TABLE PROJETO_PESSOA (
+    pjpCodPessoa   INTEGER,
+    pjpCodProjeto  VARCHAR(20)
+);
+CREATE TABLE PROJETO_PESSOA_ATIV (
+    pjpCodPessoa   INTEGER,
+    pjpCodProjeto  VARCHAR(20)
+);
+CREATE TABLE PROJETO_PESSOA_ATIV_LOTAC (
+    pjpCodPessoa   INTEGER,
+    pjpCodProjeto  VARCHAR(20)
+);
+-- Employees' data (the team's delete check reads pfuCodTime); other registers add their columns.
+
+-- Linhas de Negócio, their projects and allocations, Unidades de Negócio (Cadastros, 35-37 and 41).
+CREATE TABLE LINHA_NEGOCIO (
+    CodEmpresa  VARCHAR(10),
+    CodLinha    VARCHAR(20),
+    Descricao   VARCHAR(100),
+    Habilitado  SMALLINT,
+    PRIMARY KEY (CodEmpresa, CodLinha)
+);
+-- Lotações linked to a business line.
+CREATE TABLE LINHA_NEGOCIO_LOTACAO (
+    CodEmpresa  VARCHAR(10),
+    CodLinha    VARCHAR(20),
+    CodLotacao  VARCHAR(20),
+    PRIMARY KEY (CodEmpresa, CodLinha, CodLotacao)
+);
+CREATE TABLE PROJETO_LINHA_NEGOCIO (
+    CodEmpresa   VARCHAR(10),
+    CodProjeto   VARCHAR(20),
+    Denominacao  VARCHAR(100),
+    Reserva      VARCHAR(100),
+    Habilitado   SMALLINT,
+    PRIMARY KEY (CodEmpresa, CodProjeto)
+);
+-- Lotação x cost centre x business line x project.
+CREATE TABLE LINHA_NEGOCIO_PROJETO (
+    CodEmpLotac     VARCHAR(10),
+    CodLotacao      VARCHAR(20),
+    CodEmpCCusto    VARCHAR(10),
+    CodCentroCusto  VARCHAR(20),
+    CodEmpLinha     VARCHAR(10),
+    CodLinha        VARCHAR(20),
+    CodEmpProjeto   VARCHAR(10),
+    CodProjeto      VARCHAR(20)
+);
+CREATE TABLE UNIDADE_NEGOCIO (
+    CodEmpresaLotacao  VARCHAR(10),
+    CodUnidade         VARCHAR(20),
+    Denominacao        VARCHAR(100),
+    PRIMARY KEY (CodEmpresaLotacao, CodUnidade)
+);
+-- The business unit of each lotação.
+CREATE TABLE UNIDADE_NEGOCIO_X_LOTACAO (
+    CodEmpresaLotacao         VARCHAR(10),
+    CodLotacao                VARCHAR(20),
+    CodEmpresaLotacaoUnidade  VARCHAR(10),
+    CodUnidade                VARCHAR(20),
+    PRIMARY KEY (CodEmpresaLotacao, CodLotacao)
+);
+-- Lotações, the levels of their code, cost centres and the lotação x cost centre map, as these
+-- registers read them (the lotação and cost-centre registers own them).
+CREATE TABLE ESTRUTURA_LOTACAO (
+    eslNroSeql      SMALLINT PRIMARY KEY,
+    eslPosInic      SMALLINT,
+    eslQtdePos      SMALLINT,
+    eslDenominacao  VARCHAR(60)
+);
+
+-- Lotações and Áreas da Empresa (Cadastros > Lotações, Cadastros > Áreas da Empresa).
+SET client_min_messages = warning;
+-- Tables that other registers share are made only where missing, with the columns these jobs use.
+-- The levels of the lotação code (general library and the "Estrutura do Código" tab).
+-- The lotações of each company, their tree (parent node, access key) and the names of the levels above each.
+-- What uses a lotação (a lotação in use is not deleted).
+CREATE TABLE SAU_CIPA (
+    cipCodLotacao  VARCHAR(20)
+);
+CREATE TABLE CES_QL_EXISTENTE (
+    CodLotacao  VARCHAR(20)
+);
+CREATE TABLE CES_QL_PLANEJADO (
+    CodLotacao  VARCHAR(20)
+);
+CREATE TABLE RATEIO_LOTAC (
+    rtlCodLotacao  VARCHAR(20)
+);
+CREATE TABLE HIST_LOTACAO (
+    hltCodLotacao  VARCHAR(20)
+);
+CREATE TABLE FICHAFINANC_HEADER (
+    fihCodLotacao  VARCHAR(20)
+);
+-- Cost centres and the lotação's share in each (plain and alternative).
+CREATE TABLE MAPA_CUSTOALT (
+    mapCodEmpresa      VARCHAR(10),
+    mapCodLotacao      VARCHAR(20),
+    mapCodCentroCusto  VARCHAR(20),
+    mapParticipacao    NUMERIC(7,2),
+    mapReserva         VARCHAR(40),
+    PRIMARY KEY (mapCodEmpresa, mapCodLotacao, mapCodCentroCusto)
+);
+-- Labour types (auxiliary code table) and the lotação's.
+CREATE TABLE MAOOBRA (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(60)
+);
+CREATE TABLE LOTACAO_MDO (
+    lmoCodEmpresa  VARCHAR(10),
+    lmoCodLotacao  VARCHAR(20),
+    lmoCodMaoObra  VARCHAR(10),
+    PRIMARY KEY (lmoCodEmpresa, lmoCodLotacao, lmoCodMaoObra)
+);
+-- Project teams and the lotação's.
+CREATE TABLE LOTACAO_TIME (
+    ltmCodEmpresa  VARCHAR(10),
+    ltmCodLotacao  VARCHAR(20),
+    ltmCodTime     VARCHAR(10),
+    PRIMARY KEY (ltmCodEmpresa, ltmCodLotacao, ltmCodTime)
+);
+-- Goals of a lotação for the portal (CST0086).
+CREATE TABLE WEB_LOTACAO_META (
+    CodEmpresa  VARCHAR(10),
+    CodLotacao  VARCHAR(20),
+    Meta1       VARCHAR(250),
+    Meta2       VARCHAR(250),
+    Meta3       VARCHAR(250),
+    Meta4       VARCHAR(250),
+    PRIMARY KEY (CodEmpresa, CodLotacao)
+);
+-- Areas of the company and the lotações linked to each.
+CREATE TABLE CAD_AREA (
+    CodArea      VARCHAR(10) PRIMARY KEY,
+    Denominacao  VARCHAR(30)
+);
+CREATE TABLE CAD_AREA_LOTACAO (
+    CodEmpresa  VARCHAR(10),
+    CodArea     VARCHAR(10),
+    CodLotacao  VARCHAR(20),
+    PRIMARY KEY (CodEmpresa, CodLotacao)
+);
+-- Occupational-health registers kept per lotação (copied to a new lotação from its twin).
+CREATE TABLE SAU_LOT_CRG_EXAME (
+    lceCodEmpresa   VARCHAR(10),
+    lceCodLotacao   VARCHAR(20),
+    lceCodCargo     VARCHAR(10),
+    lceCodEmpExMed  VARCHAR(10),
+    lceCodExame     VARCHAR(10),
+    PRIMARY KEY (lceCodEmpresa, lceCodLotacao, lceCodCargo, lceCodEmpExMed, lceCodExame)
+);
+CREATE TABLE SAU_LOT_CRG_EXAME_PER (
+    lcpCodEmpresa     VARCHAR(10),
+    lcpCodLotacao     VARCHAR(20),
+    lcpCodCargo       VARCHAR(10),
+    lcpCodExame       VARCHAR(10),
+    lcpPeriodicidade  INTEGER,
+    PRIMARY KEY (lcpCodEmpresa, lcpCodLotacao, lcpCodCargo, lcpCodExame)
+);
+CREATE TABLE SAU_MAPA_RISCO (
+    mprCodEmpresa    VARCHAR(10),
+    mprCodLotacao    VARCHAR(20),
+    mprDataRegistro  DATE,
+    mprCodEmpExMed   VARCHAR(10),
+    mprCodRisco      VARCHAR(10),
+    mprDescricao     VARCHAR(100),
+    PRIMARY KEY (mprCodEmpresa, mprCodLotacao, mprDataRegistro, mprCodEmpExMed, mprCodRisco)
+);
+CREATE TABLE SAU_MAPA_RISCO_EQP (
+    mreCodEmpresa      VARCHAR(10),
+    mreCodLotacao      VARCHAR(20),
+    mreDataRegistro    DATE,
+    mreCodEquipamento  VARCHAR(10),
+    PRIMARY KEY (mreCodEmpresa, mreCodLotacao, mreDataRegistro, mreCodEquipamento)
+);
+CREATE TABLE SAU_LOTACAO_LOCAL (
+    sllCodEmpresa  VARCHAR(10),
+    sllCodLotacao  VARCHAR(20),
+    sllCodLocal    VARCHAR(10),
+    PRIMARY KEY (sllCodEmpresa, sllCodLotacao, sllCodLocal)
+);
+
+-- Sindicatos (Cadastros > Sindicatos): the unions, their parameters and the days left out of their
+-- collective vacations.
+CREATE TABLE SINDICATO (
+    sinCodSindicato       VARCHAR(3) PRIMARY KEY,
+    sinNomeSindicato      VARCHAR(40),
+    sinDataDissidio       DATE,
+    sinDirigenteSindical  VARCHAR(40),
+    sinMesContribSind     INTEGER,
+    sinEstabilLicMater    INTEGER,
+    sinEstabilDirSindic   INTEGER,
+    sinEndRua             VARCHAR(30),
+    sinEndNumero          VARCHAR(10),
+    sinEndComplem         VARCHAR(10),
+    sinEndBairro          VARCHAR(30),
+    sinEndCidade          VARCHAR(25),
+    sinEndEstado          VARCHAR(2),
+    sinEndCEP             VARCHAR(8),
+    sinTelefone           VARCHAR(20),
+    sinRamal              VARCHAR(10),
+    sinFax                VARCHAR(20),
+    sinCGCCompleto        VARCHAR(20),
+    sinCodigoSindical     VARCHAR(20),
+    sinHabilitado         INTEGER,
+    sinForCalcMed13       INTEGER,
+    sinForApurBase13      INTEGER,
+    sinQtdeMeses13        INTEGER,
+    sinMaioresMeses13     INTEGER,
+    sinForCalcMedFer      INTEGER,
+    sinForApurBaseFer     INTEGER,
+    sinQtdeMesesFer       INTEGER,
+    sinMaioresMesesFer    INTEGER,
+    sinForCalcMedAvPrv    INTEGER,
+    sinQtdeMesesAvPrv     INTEGER,
+    sinMaioresMesesAvPrv  INTEGER
+);
+CREATE TABLE SINDICATO_PARAM_GERAIS (
+    spgCodSindicato  VARCHAR(3),
+    spgCodParam      INTEGER,
+    spgDescricao     VARCHAR(60),
+    spgParametro     VARCHAR(80),
+    PRIMARY KEY (spgCodSindicato, spgCodParam)
+);
+CREATE TABLE SINDICATO_DIAS_EXCL_FCOLET (
+    sdfCodSindicato  VARCHAR(3),
+    sdfDiaExcluido   DATE,
+    PRIMARY KEY (sdfCodSindicato, sdfDiaExcluido)
+);
+
+-- Características Auxiliares (Cadastros > Características Auxiliares): the auxiliary code tables,
+-- listed in CARACTERISTICA_HEADER (cahIdManutencao 1: items kept on the screen). Each table is named
+-- by its code, with cadCodDetAssunto and cadDenominacao plus the cad* columns that the screens switch
+-- on for it; CARACTERISTICA_DETALHE holds the items the report rpCara prints. ESTADO exists above.
+-- Printing first scans the bank agencies (BANCO_AGENCIA, the Bancos/Agências register's table: only
+-- its key here, where that register's section has not made it).
+CREATE TABLE BANCO_AGENCIA (
+    bcoCodBancoAgencia  VARCHAR(10) PRIMARY KEY
+);
+CREATE TABLE CARACTERISTICA_HEADER (
+    cahCodAssunto    VARCHAR(8) PRIMARY KEY,
+    cahDenominacao   VARCHAR(60),
+    cahIdManutencao  INTEGER,
+    cahReserva       VARCHAR(40)
+);
+CREATE TABLE CARACTERISTICA_DETALHE (
+    cadCodAssunto     VARCHAR(8),
+    cadCodDetAssunto  VARCHAR(10),
+    cadDenominacao    VARCHAR(250)
+);
+CREATE TABLE NIVELCUR (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250)
+);
+CREATE TABLE FGCAURES (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250)
+);
+CREATE TABLE CAGEDRES (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250)
+);
+CREATE TABLE TPFORNEC (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250)
+);
+CREATE TABLE ESTCIVIL (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRAIS        VARCHAR(10)
+);
+CREATE TABLE NACIONAL (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRAIS        VARCHAR(10)
+);
+CREATE TABLE CATEGTRA (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRAIS        VARCHAR(10)
+);
+CREATE TABLE RACACOR (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRAIS        VARCHAR(10)
+);
+CREATE TABLE RACAURES (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRAIS        VARCHAR(10)
+);
+CREATE TABLE VINCRAIS (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRAIS        VARCHAR(10)
+);
+CREATE TABLE GRAUINST (
+    cadCodDetAssunto    VARCHAR(10) PRIMARY KEY,
+    cadDenominacao      VARCHAR(250),
+    cadCodRAIS          VARCHAR(10),
+    cadGrauInstESocial  VARCHAR(10)
+);
+CREATE TABLE HABILID (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodNivel       VARCHAR(10)
+);
+CREATE TABLE CAUSARES (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRsFGTS      VARCHAR(10),
+    cadCodRsRAIS      VARCHAR(10),
+    cadCodRsCAGED     VARCHAR(10)
+);
+CREATE TABLE TPADCAGE (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRsFGTS      VARCHAR(10),
+    cadCodRsRAIS      VARCHAR(10),
+    cadCodRsCAGED     VARCHAR(10)
+);
+CREATE TABLE TPADFGTS (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRsFGTS      VARCHAR(10),
+    cadCodRsRAIS      VARCHAR(10),
+    cadCodRsCAGED     VARCHAR(10)
+);
+CREATE TABLE TPADRAIS (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadCodRAIS        VARCHAR(10),
+    cadCodRsFGTS      VARCHAR(10),
+    cadCodRsRAIS      VARCHAR(10),
+    cadCodRsCAGED     VARCHAR(10)
+);
+CREATE TABLE TIPCONTR (
+    cadCodDetAssunto        VARCHAR(10) PRIMARY KEY,
+    cadDenominacao          VARCHAR(250),
+    cadCodTipoContrTRCT     VARCHAR(10),
+    cadCodTipoContrEsocial  VARCHAR(10)
+);
+CREATE TABLE PRAZOSPD (
+    cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
+    cadDenominacao    VARCHAR(250),
+    cadPrazo          VARCHAR(10)
+);
+CREATE TABLE TPAFHNET (
+    cadCodDetAssunto        VARCHAR(10) PRIMARY KEY,
+    cadDenominacao          VARCHAR(250),
+    cadCodCausaRescHumanus  VARCHAR(10)
+);
+CREATE TABLE TPRSESOC (
+    cadCodDetAssunto          VARCHAR(10) PRIMARY KEY,
+    cadDenominacao            VARCHAR(250),
+    cadCodCausaRescHumanusES  VARCHAR(10)
+);
+CREATE TABLE TIPOSAL (
+    cadCodDetAssunto   VARCHAR(10) PRIMARY KEY,
+    cadDenominacao     VARCHAR(250),
+    cadTipoSalHmlg     VARCHAR(10),
+    cadTipoSalESocial  VARCHAR(10)
+);
+INSERT INTO CARACTERISTICA_HEADER (cahCodAssunto, cahDenominacao, cahIdManutencao) VALUES
+    ('CAGEDRES', 'Causas de Desligamento CAGED', 1),
+    ('CATEGTRA', 'Categoria do Trabalhador', 1),
+    ('CAUSARES', 'Causas de Rescisão', 1),
+    ('ESTADO', 'Estados', 1),
+    ('ESTCIVIL', 'Estado Civil', 1),
+    ('FGCAURES', 'Causas de Rescisão FGTS', 1),
+    ('GRAUINST', 'Grau de Instrução', 1),
+    ('HABILID', 'Habilidades', 1),
+    ('MAOOBRA', 'Tipos de Mão de Obra', 1),
+    ('NACIONAL', 'Nacionalidade', 1),
+    ('NIVELCUR', 'Níveis de Curso', 1),
+    ('PRAZOSPD', 'Prazos', 1),
+    ('RACACOR', 'Raça/Cor', 1),
+    ('RACAURES', 'Causas de Rescisão RAIS', 1),
+    ('TIPCONTR', 'Tipos de Contrato', 1),
+    ('TIPOSAL', 'Tipos de Salário', 1),
+    ('TPADCAGE', 'Tipos de Admissão CAGED', 1),
+    ('TPADFGTS', 'Tipos de Admissão FGTS', 1),
+    ('TPADRAIS', 'Tipos de Admissão RAIS', 1),
+    ('TPAFHNET', 'Tipos de Afastamento HomologNet', 1),
+    ('TPFORNEC', 'Tipos de Fornecedor', 0),
+    ('TPLOGRAD', 'Tipos de Logradouro', 1),
+    ('TPRSESOC', 'Motivos de Rescisão eSocial', 1),
+    ('VINCRAIS', 'Vínculos RAIS', 1)
+ON CONFLICT (cahCodAssunto) DO NOTHING;
 
 -- Níveis de Aprovação (Portal) (Cadastros > Níveis de Aprovação): the approval levels of each portal routine
 -- (per level SNn 0 immediate supervisor, 1 upper chief level - CodPessoan holds how many levels up -,
