@@ -623,3 +623,16 @@ CREATE TABLE SAU_LOTACAO_LOCAL (
     sllCodLocal    VARCHAR(10),
     PRIMARY KEY (sllCodEmpresa, sllCodLotacao, sllCodLocal)
 );
+-- Disciplinas (custom CST0047): disciplines and the lotações linked to each (one discipline per
+-- lotação); the delete check reads PESSOA_FUNC.pfuIDFuncionario.
+CREATE TABLE CST_DISCIPLINA (
+    cadCodDetAssunto  VARCHAR(17) PRIMARY KEY,
+    cadDenominacao    VARCHAR(70)
+);
+CREATE TABLE CST_DISCIPLINA_X_LOTACAO (
+    CodEmpresaLotacao  VARCHAR(10),
+    CodLotacao         VARCHAR(20),
+    cadCodDetAssunto   VARCHAR(17),
+    PRIMARY KEY (CodEmpresaLotacao, CodLotacao)
+);
+ALTER TABLE PESSOA_FUNC ADD COLUMN pfuIDFuncionario VARCHAR(20);

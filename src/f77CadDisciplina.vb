@@ -165,7 +165,7 @@ Partial Class f77CadDisciplina
 10195:
                 If Trim(Me.txtCod.Text) = "" Then
 10200:
-                    VB6Methods.MsgBox6("Informe o código do Banco", MsgBoxStyle.Critical, "Crítica")
+                    VB6Methods.MsgBox6("Informe o código da Disciplina", MsgBoxStyle.Critical, "Crítica")
 10205:
                     txtCod.SetFocus()
 10210:
