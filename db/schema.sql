@@ -636,3 +636,21 @@ CREATE TABLE CST_DISCIPLINA_X_LOTACAO (
     PRIMARY KEY (CodEmpresaLotacao, CodLotacao)
 );
 ALTER TABLE PESSOA_FUNC ADD COLUMN pfuIDFuncionario VARCHAR(20);
+-- C.Custo x Sindicato x Mão de Obra (custom CST0083): the union and labour type of each lotação;
+-- the menu opens it once service 620 of system 7770 has a run recorded in SIS_CONTROLE_SERVICO.
+CREATE TABLE IF NOT EXISTS SINDICATO (
+    sinCodSindicato   VARCHAR(10) PRIMARY KEY,
+    sinNomeSindicato  VARCHAR(60)
+);
+CREATE TABLE LOTACAO_X_SINDICATO_X_MO (
+    CodEmpresaLotacao  VARCHAR(10),
+    CodLotacao         VARCHAR(20),
+    CodSindicato       VARCHAR(10),
+    CodMO              VARCHAR(10),
+    PRIMARY KEY (CodEmpresaLotacao, CodLotacao, CodSindicato, CodMO)
+);
+CREATE TABLE SIS_CONTROLE_SERVICO (
+    CodSistema    VARCHAR(10),
+    NroServico    INTEGER,
+    DataExecucao  TIMESTAMP
+);
