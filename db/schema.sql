@@ -268,7 +268,8 @@ CREATE TABLE PESSOA_FUNC (
     pfuNroRegistro      VARCHAR(20),
     pfuCodPessoaSuperv  INTEGER,
     pfuCodCentroCusto   VARCHAR(20),
-    pfuCodTime          VARCHAR(20)
+    pfuCodTime          VARCHAR(20),
+    pfuIDFuncionario    VARCHAR(20)
 );
 CREATE TABLE LOTACAO (
     lotCodEmpresa          VARCHAR(10),
@@ -832,6 +833,47 @@ INSERT INTO CARACTERISTICA_HEADER (cahCodAssunto, cahDenominacao, cahIdManutenca
     ('TPRSESOC', 'Motivos de Rescisão eSocial', 1),
     ('VINCRAIS', 'Vínculos RAIS', 1)
 ON CONFLICT (cahCodAssunto) DO NOTHING;
+
+-- Street types (auxiliary code table).
+
+-- Lotações and Áreas da Empresa (Cadastros > Lotações, Cadastros > Áreas da Empresa).
+SET client_min_messages = warning;
+-- Tables that other registers share are made only where missing, with the columns these jobs use.
+-- The levels of the lotação code (general library and the "Estrutura do Código" tab).
+-- The lotações of each company, their tree (parent node, access key) and the names of the levels above each.
+-- What uses a lotação (a lotação in use is not deleted).
+-- Cost centres and the lotação's share in each (plain and alternative).
+-- Labour types (auxiliary code table) and the lotação's.
+-- Project teams and the lotação's.
+-- Goals of a lotação for the portal (CST0086).
+-- Areas of the company and the lotações linked to each.
+-- Occupational-health registers kept per lotação (copied to a new lotação from its twin).
+-- Disciplinas (custom CST0047): disciplines and the lotações linked to each (one discipline per
+-- lotação); the delete check reads PESSOA_FUNC.pfuIDFuncionario.
+CREATE TABLE CST_DISCIPLINA (
+    cadCodDetAssunto  VARCHAR(17) PRIMARY KEY,
+    cadDenominacao    VARCHAR(70)
+);
+CREATE TABLE CST_DISCIPLINA_X_LOTACAO (
+    CodEmpresaLotacao  VARCHAR(10),
+    CodLotacao         VARCHAR(20),
+    cadCodDetAssunto   VARCHAR(17),
+    PRIMARY KEY (CodEmpresaLotacao, CodLotacao)
+);
+-- C.Custo x Sindicato x Mão de Obra (custom CST0083): the union and labour type of each lotação;
+-- the menu opens it once service 620 of system 7770 has a run recorded in SIS_CONTROLE_SERVICO.
+CREATE TABLE LOTACAO_X_SINDICATO_X_MO (
+    CodEmpresaLotacao  VARCHAR(10),
+    CodLotacao         VARCHAR(20),
+    CodSindicato       VARCHAR(10),
+    CodMO              VARCHAR(10),
+    PRIMARY KEY (CodEmpresaLotacao, CodLotacao, CodSindicato, CodMO)
+);
+CREATE TABLE SIS_CONTROLE_SERVICO (
+    CodSistema    VARCHAR(10),
+    NroServico    INTEGER,
+    DataExecucao  TIMESTAMP
+);
 
 -- Níveis de Aprovação (Portal) (Cadastros > Níveis de Aprovação): the approval levels of each portal routine
 -- (per level SNn 0 immediate supervisor, 1 upper chief level - CodPessoan holds how many levels up -,
