@@ -83,6 +83,13 @@ Friend Module Sessao
         Return lMDI
     End Function
 
+    ''' <summary>Clicks the main window's menu item of that name (e.g. "mnuCadOpc_025") and returns the form of type T it opened.</summary>
+    Public Function AbreMenu(Of T As Form)(ByVal pItem As String) As T
+        CType(CR77LibView.FMDI.Controls6(pItem), ToolStripItem).PerformClick()
+        Application.DoEvents()
+        Return Application.OpenForms.OfType(Of T)().Last()
+    End Function
+
     Private ReadOnly mPosicoes As New Dictionary(Of String, Integer)(StringComparer.OrdinalIgnoreCase) From {
         {"SAI", 1}, {"INCLUI", 3}, {"EDITA", 4}, {"EXCLUI", 5}, {"SALVA", 6}, {"CANCELA", 7}, {"SELECT", 8}, {"IMPRIME", 9}}
 
