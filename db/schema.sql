@@ -113,3 +113,42 @@ CREATE TABLE MASCARA_EDICAO (
     masReserva           VARCHAR(40),
     PRIMARY KEY (masNroCampo, masCampoDesemp)
 );
+
+-- User reports and documents (Cadastros > Relatórios e Documentos de Usuário).
+CREATE TABLE RELDOC_HEADER (
+    rlhCodIdent     VARCHAR(10) PRIMARY KEY,
+    rlhDenominacao  VARCHAR(60),
+    rlhReserva      VARCHAR(40)
+);
+CREATE TABLE RELDOC_DETAL (
+    rldCodIdent     VARCHAR(10),
+    rldCodDetal     VARCHAR(10),
+    rldDenominacao  VARCHAR(60),
+    rldNomeExt      VARCHAR(255),
+    rldNroTabelas   INTEGER,
+    rldEscopo       INTEGER,
+    rldNroModulo    INTEGER,
+    rldNivelAcesso  INTEGER,
+    rldIdDono       VARCHAR(30),
+    PRIMARY KEY (rldCodIdent, rldCodDetal)
+);
+
+-- Collaborator documents (Cadastros > Estrutura dos Documentos do Colaborador): file types, groups and
+-- the documents of each group.
+CREATE TABLE DOCUMENTO_PARAMETRO (
+    TipoArquivo           VARCHAR(10) PRIMARY KEY,
+    Denominacao           VARCHAR(70),
+    ProgramaVisualizador  VARCHAR(255)
+);
+CREATE TABLE DOCUMENTO_GRUPO (
+    CodGrupo     VARCHAR(10) PRIMARY KEY,
+    Denominacao  VARCHAR(70)
+);
+CREATE TABLE DOCUMENTO_DETALHE (
+    CodGrupo          VARCHAR(10),
+    CodDocumento      VARCHAR(10),
+    Denominacao       VARCHAR(70),
+    CodIdentificacao  VARCHAR(30),
+    NomeExt           VARCHAR(255),
+    PRIMARY KEY (CodGrupo, CodDocumento)
+);

@@ -43,7 +43,7 @@ Friend Class f77DocColabDetalhe
         ' A chosen folder always ends with exactly one backslash. An empty choice stays empty, so
         ' the required-field check on save still stops it.
         If Trim(txNomeExt.Text) <> "" Then
-            If Right(txNomeExt.Text, 1) <> "\" Then
+            If Strings.Right(txNomeExt.Text, 1) <> "\" Then
                 txNomeExt.AppendText("\")
             End If
         End If
