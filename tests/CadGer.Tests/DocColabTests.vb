@@ -59,6 +59,8 @@ Public Class DocColabTests
         Sessao.Clica(f.CRTBAR1, "EXCLUI")
         Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM DOCUMENTO_PARAMETRO WHERE TipoArquivo = 'TIF'")))
         Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM DOCUMENTO_PARAMETRO")))
+        ' Only the delete confirmations were shown: no error on the way.
+        Assert.All(Sessao.Mensagens, Sub(m) Assert.Equal("Mensagem 12", m))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
@@ -154,6 +156,8 @@ Public Class DocColabTests
         Dim lPedido As String = Sessao.UltimoRelatorio()
         Assert.Contains("rpdccl", lPedido)
         Assert.Contains("NomEmpr= 'Matriz Teste'", lPedido)
+        ' Only the delete confirmations were shown: no error on the way.
+        Assert.All(Sessao.Mensagens, Sub(m) Assert.Equal("Mensagem 12", m))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 

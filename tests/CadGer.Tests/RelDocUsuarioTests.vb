@@ -77,6 +77,8 @@ Public Class RelDocUsuarioTests
         Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM RELDOC_HEADER WHERE rlhCodIdent = 'CONTR'")))
         f.grCot.Row = 1 : f.grCot.Col = 0
         Assert.Equal("DECL", f.grCot.Text)
+        ' Only the delete confirmation was shown: no error on the way.
+        Assert.All(Sessao.Mensagens, Sub(m) Assert.Equal("Mensagem 12", m))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
