@@ -152,3 +152,48 @@ CREATE TABLE DOCUMENTO_DETALHE (
     NomeExt           VARCHAR(255),
     PRIMARY KEY (CodGrupo, CodDocumento)
 );
+
+-- Mail servers, corporate e-mail accounts, e-mail signatures and e-mail templates (Cadastros > Servidores,
+-- E-mails Corporativos, Cadastro de E-mails).
+CREATE TABLE EML_SERVIDOR (
+    CodServidor  VARCHAR(20) PRIMARY KEY,
+    CodEmpresa   VARCHAR(10),
+    Descricao    VARCHAR(70),
+    SMTP         VARCHAR(70),
+    Porta        INTEGER,
+    SSL          INTEGER,
+    Abrangencia  INTEGER,
+    Habilitado   INTEGER
+);
+CREATE TABLE EML_EMAIL_CORPORATIVO (
+    CodEmailCorp      VARCHAR(10) PRIMARY KEY,
+    Descricao         VARCHAR(70),
+    EmailCorporativo  VARCHAR(250),
+    SenhaEmail        VARCHAR(70)
+);
+CREATE TABLE EML_EMAIL_ASSINATURA (
+    Id              INTEGER PRIMARY KEY,
+    Descricao       VARCHAR(70),
+    Imagem          BYTEA,
+    LinkHrefImagem  VARCHAR(100)
+);
+CREATE TABLE EML_CADASTRO_EMAIL (
+    CodTipoEmail   INTEGER PRIMARY KEY,
+    Descricao      VARCHAR(70),
+    TipoEmail      INTEGER,
+    CodEmailCorp   VARCHAR(10),
+    CodAssinatura  INTEGER,
+    Habilitado     INTEGER,
+    Automatico     INTEGER,
+    AnexoEmail     VARCHAR(250),
+    TextoEmail1    VARCHAR(245),
+    TextoEmail2    VARCHAR(245),
+    TextoEmail3    VARCHAR(245),
+    TextoEmail4    VARCHAR(245),
+    TextoEmail5    VARCHAR(245),
+    TextoEmail6    VARCHAR(245),
+    TextoEmail7    VARCHAR(245),
+    TextoEmail8    VARCHAR(245),
+    TextoEmail9    VARCHAR(245),
+    TextoEmail10   VARCHAR(245)
+);

@@ -169,6 +169,165 @@ TratErro:
         lblAssinaturaEmail.Caption = assinatura.Descricao
     End Sub
 
+    Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button)
+
+        On Error GoTo TratErro
+
+        Select Case button.Key
+
+            Case "SAI"
+                VBLibrary.VB6Methods.Unload6(Me)
+                Exit Sub
+
+            Case "SELECT"
+                RaiseEvent Selecao(oCadEml)
+                VBLibrary.VB6Methods.Unload6(Me)
+                Exit Sub
+
+            Case "EDITA"                'Edição do Objeto
+                If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.PrivAlterar, 0) Then
+                    Exit Sub
+                End If
+                ' The type code stays disabled, so the key cannot change; fInclusao False routes
+                ' SALVA to Edita.
+                fInclusao = False
+                SSTab1.Tab = 1
+                SSTab1.set_TabCaption(1, "Edição")
+                SSTab1.set_TabEnabled(1, True)
+                CRTBAR1.CR_SetBarra("2212100")
+                txDescricao.SetFocus()
+
+            Case "INCLUI"                'Inclusão do Objeto
+                If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.PrivAlterar, 0) Then
+                    Exit Sub
+                End If
+                sLimpaTela()
+                fInclusao = True
+                ' Proximo supplies the new code; the user never types it.
+                Me.txCodTipoEmail.Text = oCadCadEml.Proximo()
+                Me.cmbTipoEmail.ListIndex = -1
+                CRTBAR1.CR_SetBarra("2221100")
+                SSTab1.Enabled = True
+                SSTab1.Tab = 1
+                SSTab1.set_TabEnabled(1, True)
+                SSTab1.set_TabCaption(1, "Inclusão")
+                txDescricao.SetFocus()
+
+            Case "EXCLUI"                'Exclusão do Objeto
+                If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.PrivExcluir, 0) Then
+                    Exit Sub
+                End If
+
+                ' Every action ends by clicking Cancel, which returns to tab 0, clears the fields
+                ' and reloads the grid.
+                If CR77Lib.oErr.CR_Msg(12, 292, "Confirmação") <> MsgBoxResult.Yes Then
+                    CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.tbBtnCancel)
+                Else
+                    oCadEml.CodTipoEmail = Trim(txCodTipoEmail.Text)
+                    oCadCadEml.Exclui(oCadEml)
+                    CR77Lib.oAudit.CR_Registra("Cad. E-mail/Exclui/Código: " & txCodTipoEmail.Text)
+                    CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.tbBtnCancel)
+                End If
+
+            Case "SALVA"                 'Gravação do Objeto
+                If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.PrivAlterar, 0) Then
+                    Exit Sub
+                End If
+
+                'críticas de tela
+                If Trim(txDescricao.Text) = "" Then
+                    CR77Lib.oErr.CR_Msg(152, 64, "Crítica")
+                    txDescricao.SetFocus()
+                    Exit Sub
+                End If
+
+                If cmbTipoEmail.ListIndex < 0 Then
+                    CR77Lib.oErr.CR_Msg(24, 64, "Crítica")
+                    cmbTipoEmail.Focus()
+                    Exit Sub
+                End If
+
+                ' The sending account, picked from the corporate e-mails, is required and must still
+                ' exist.
+                If Trim(txCodEmailCorp.Text) <> "" Then oCadEmlCorpor.Carrega(Trim(txCodEmailCorp.Text))
+                If Trim(txCodEmailCorp.Text) = "" OrElse oCadEmlCorpor.EmailsCorpor.Count = 0 Then
+                    CR77Lib.oErr.CR_Msg(24, 64, "Crítica")
+                    txCodEmailCorp.SetFocus()
+                    Exit Sub
+                End If
+
+                Me.MousePointer = 11
+
+                With oCadEml
+                    .CodTipoEmail = Trim(txCodTipoEmail.Text)
+                    .Descricao = txDescricao.Text
+                    .TipoEmail = cmbTipoEmail.ItemData(cmbTipoEmail.ListIndex)
+                    .CodEmailCorp = Trim(txCodEmailCorp.Text)
+                    ' The signature is optional: none is kept as 0.
+                    .CodAssinatura = Val(txCodAssinaturaEmail.Text)
+                    .Habilitado = chkHabilitado.Value
+                    .Automatico = chkAutomatico.Value
+                    .AnexoEmail = txAnexoEmail.Text
+                    ' The text is kept in ten parts of 245 characters, the 2450 the box takes.
+                    .TextoEmail1 = Mid(txTextoEmail1.Text, 1, 245)
+                    .TextoEmail2 = Mid(txTextoEmail1.Text, 246, 245)
+                    .TextoEmail3 = Mid(txTextoEmail1.Text, 491, 245)
+                    .TextoEmail4 = Mid(txTextoEmail1.Text, 736, 245)
+                    .TextoEmail5 = Mid(txTextoEmail1.Text, 981, 245)
+                    .TextoEmail6 = Mid(txTextoEmail1.Text, 1226, 245)
+                    .TextoEmail7 = Mid(txTextoEmail1.Text, 1471, 245)
+                    .TextoEmail8 = Mid(txTextoEmail1.Text, 1716, 245)
+                    .TextoEmail9 = Mid(txTextoEmail1.Text, 1961, 245)
+                    .TextoEmail10 = Mid(txTextoEmail1.Text, 2206, 245)
+                End With
+
+                If fInclusao Then
+                    oCadCadEml.Inclui(oCadEml)
+                Else
+                    oCadCadEml.Edita(oCadEml)
+                End If
+
+                CR77Lib.oAudit.CR_Registra("Cad. E-mail/" & If(fInclusao, "Inclui/", "Edita/") & "Código: " & txCodTipoEmail.Text)
+
+                CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.tbBtnCancel)
+
+            Case "CANCELA"
+                CRTBAR1.CR_SetBarra("1222201")
+                SSTab1.Tab = 0
+                SSTab1.set_TabCaption(1, "...")
+                SSTab1.set_TabEnabled(1, False)
+                fInclusao = False
+                sLimpaTela()
+                sCarregaGrade()
+
+            Case "IMPRIME"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.CRPrivImprimir, 0) Then
+                    Exit Sub
+                End If
+                Me.MousePointer = 11
+                With Report1
+                    .LogOnServer(CR77Lib.CR_oRegConexao.FonteDados, CR77Lib.CR_oRegConexao.UserID, CR77Lib.CR_oRegConexao.UserPWD)
+                    .SelectionFormula = ""
+                    .SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 1)
+                    .ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rpCadEml", False, 0)
+                    If Not .Action(1) Then
+                        CR77Lib.oErr.CR_ExibeErros(.CodErro, .MsgErro, 16, "Impressão", 0)
+                    End If
+                End With
+
+        End Select
+
+SaidaClicado:
+        ' Both the normal and the error path pass through here, so the cursor is always restored.
+        Me.MousePointer = 0
+        Exit Sub
+
+TratErro:
+        Call CR77Lib.CR_s77ExibeMsg(Err, "Operação")
+        Resume SaidaClicado
+
+    End Sub
+
     Private Sub Form_Load() Handles MyBase.Load
 
         ' Seta o Help Context ID
@@ -414,7 +573,7 @@ TratErro:
 
     ' Esta rotina e chamada logo apos o form_load
     ' Seta algumas propriedades e exibe o formulario
-    Public Sub Exibe(ByVal ModoSelecao As Boolean, ByVal pCodigo As String)
+    Public Sub Exibe(Optional ByVal ModoSelecao As Boolean = False, Optional ByVal pCodigo As String = "")
 
         CRTBAR1.CR_MostraTitulo(CR77LibLogin.HSIS.MostraTituloTBar)
 

@@ -275,7 +275,7 @@ Trata_Erro:
         CRTBAR1.CR_SetBotao(crEnumTBBotoes.tbBtnOK, crEnumTBBotaoStatus.tbBtnHabilitado)
     End Sub
 
-    Public Sub Exibe(ByVal ModoSelecao As Boolean, ByVal pCodigo As String)
+    Public Sub Exibe(Optional ByVal ModoSelecao As Boolean = False, Optional ByVal pCodigo As String = "")
         CRTBAR1.CR_MostraTitulo(HSIS.MostraTituloTBar)
         ' Selection mode enables the SELECT button, which raises Selecao with oEcr and closes the
         ' form.

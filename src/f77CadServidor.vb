@@ -45,6 +45,139 @@ Partial Friend Class f77CadServidor
     If Not fLoading Then CRTBAR1.CR_SetBotao(crEnumTBBotoes.crTBGravar, crEnumTBBotaoStatus.crTBEnabled)
   End Sub
 
+  Private Sub CRTBAR1_Clicado(ByVal button As VB6Button)
+    On Error GoTo Trata_Erro
+
+    Select Case button.Key
+
+      Case "SAI"
+        VB6Methods.Unload6(Me)
+        Exit Sub
+
+      Case "SELECT"
+        RaiseEvent Selecao(oSrv)
+        VB6Methods.Unload6(Me)
+        Exit Sub
+
+      Case "EDITA"                'Edição do Objeto
+        If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.PrivAlterar, 0) Then
+          Exit Sub
+        End If
+        ' The code field stays disabled during edits, so the key cannot change; fInclusao False
+        ' routes SALVA to Edita.
+        fInclusao = False
+        SSTab1.Tab = 1
+        SSTab1.TabCaption(1) = "Edição"
+        SSTab1.TabEnabled(1) = True
+        CRTBAR1.CR_SetBarra("2212100")
+        txDescricao.SetFocus()
+
+      Case "INCLUI"                'Inclusão do Objeto
+        If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.PrivAlterar, 0) Then
+          Exit Sub
+        End If
+        sLimpaTela()
+        fInclusao = True
+        CRTBAR1.CR_SetBarra("2221100")
+        SSTab1.Enabled = True
+        SSTab1.Tab = 1
+        SSTab1.TabEnabled(1) = True
+        SSTab1.TabCaption(1) = "Inclusão"
+        txCodServidor.Enabled = True
+        txCodServidor.SetFocus()
+
+      Case "EXCLUI"                'Exclusão do Objeto
+        If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.PrivExcluir, 0) Then
+          Exit Sub
+        End If
+
+        ' Every action ends by clicking Cancel, which returns to tab 0, clears the fields and
+        ' reloads the grid.
+        If CR77Lib.oErr.CR_Msg(12, 292, "Confirmação") <> MsgBoxResult.Yes Then
+          CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.tbBtnCancel)
+        Else
+          oSrv.CodServidor = Trim(txCodServidor.Text)
+          oCadSrv.Exclui(oSrv)
+          CR77Lib.oAudit.CR_Registra("Cad. Servidor/Exclui/Código: " & oSrv.CodServidor)
+          CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.tbBtnCancel)
+        End If
+
+      Case "SALVA"                 'Gravação do Objeto
+        If Not CR77Lib.CR_f76ChecaUsrPriv(sUsrPrivInd, CRSegMgr80.crEnumPrivilegios.PrivAlterar, 0) Then
+          Exit Sub
+        End If
+
+        'críticas de tela
+        If Trim(txCodServidor.Text) = "" Then
+          CR77Lib.oErr.CR_Msg(13, 64, "Crítica")
+          txCodServidor.SetFocus()
+          Exit Sub
+        End If
+
+        If Trim(txDescricao.Text) = "" Then
+          CR77Lib.oErr.CR_Msg(152, 64, "Crítica")
+          txDescricao.SetFocus()
+          Exit Sub
+        End If
+
+        If Trim(txSMTP.Text) = "" Then
+          CR77Lib.oErr.CR_Msg(24, 64, "Crítica")
+          txSMTP.SetFocus()
+          Exit Sub
+        End If
+
+        If Not VB6Methods.IsNumeric6(txPorta.Text) Then
+          CR77Lib.oErr.CR_Msg(24, 64, "Crítica")
+          txPorta.SetFocus()
+          Exit Sub
+        End If
+
+        Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
+
+        With oSrv
+          .CodServidor = Trim(txCodServidor.Text)
+          .Descricao = txDescricao.Text
+          .SMTP = Trim(txSMTP.Text)
+          .Porta = CShort(txPorta.Text)
+          .SSL = chkSSL.Value
+          .Habilitado = chkHabilitado.Value
+          ' A global server (option 0) is kept under company "000"; one of the company under the
+          ' company in use.
+          .Abrangencia = If(optAbrangencia(0).Value, 0, 1)
+          .CodEmpresa = If(.Abrangencia = 0, "000", CR77LibLogin.HSIS.CodEmpresa)
+        End With
+
+        If fInclusao Then
+          oCadSrv.Inclui(oSrv)
+        Else
+          oCadSrv.Edita(oSrv)
+        End If
+
+        CR77Lib.oAudit.CR_Registra("Cad. Servidor/" & If(fInclusao, "Inclui/", "Edita/") & "Código: " & oSrv.CodServidor)
+
+        CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.tbBtnCancel)
+
+      Case "CANCELA"
+        CRTBAR1.CR_SetBarra("1222200")
+        SSTab1.Tab = 0
+        SSTab1.TabCaption(1) = "..."
+        SSTab1.TabEnabled(1) = False
+        fInclusao = False
+        sLimpaTela()
+        sCarregaGrade()
+
+    End Select
+
+    ' Both the normal path and the error path end here, which restores the cursor set by SALVA.
+Trata_Fim:
+    Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
+    Exit Sub
+
+Trata_Erro:
+    CR77Lib.CR_s77ExibeMsg(Err(), "Operação")
+    Resume Trata_Fim
+  End Sub
+
   Private Sub Form_Load() Handles MyBase.Load
     CR77Lib.setaHelpContextID(Me)
     Me.Icon = FMDI.Icon
@@ -122,7 +255,7 @@ Partial Friend Class f77CadServidor
     If Not fLoading Then CRTBAR1.CR_SetBotao(crEnumTBBotoes.crTBGravar, crEnumTBBotaoStatus.crTBEnabled)
   End Sub
 
-  Public Sub Exibe(ModoSelecao As Boolean, pCodigo As String)
+  Public Sub Exibe(Optional ModoSelecao As Boolean = False, Optional pCodigo As String = "")
     CRTBAR1.CR_MostraTitulo(CR77LibLogin.HSIS.MostraTituloTBar)
     'mostra tela
     CRTBAR1.CR_PermiteSelecao = ModoSelecao
@@ -243,9 +376,9 @@ TrataErro:
         With oSrv
           txCodServidor.Text = .CodServidor
           txDescricao.Text = .Descricao
-          ' Abrangencia indexes optAbrangencia, where 0 is optAbrangencia_001 ("Empresa") and 1 is
-          ' optAbrangencia_000 ("Global"). Any other value raises and jumps to TrataErro, so the
-          ' fields after it stay unfilled.
+          ' Abrangencia indexes optAbrangencia by the Index in the control's name, where 0 is
+          ' optAbrangencia_000 ("Global") and 1 is optAbrangencia_001 ("Empresa"). Any other value
+          ' raises and jumps to TrataErro, so the fields after it stay unfilled.
           optAbrangencia(CInt(.Abrangencia)).Value = True
           chkHabilitado.Value = .Habilitado
           txSMTP.Text = .SMTP
@@ -275,7 +408,7 @@ TrataErro:
     txCodServidor.Text = ""
     txCodServidor.Enabled = False
     txDescricao.Text = ""
-    ' Index 0 of optAbrangencia is optAbrangencia_001, the "Empresa" button.
+    ' Index 0 of optAbrangencia is optAbrangencia_000, the "Global" button.
     optAbrangencia(0).Value = True
     chkHabilitado.Value = 0
     txSMTP.Text = ""
