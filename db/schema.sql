@@ -1002,3 +1002,87 @@ CREATE TABLE TEMP_HIST_WEB_TRN_SOLIC_TREIN (
     NroEstacao  INTEGER,
     CodPessoa   INTEGER
 );
+
+-- User reports and documents (Cadastros > Relatórios e Documentos de Usuário).
+CREATE TABLE RELDOC_HEADER (
+    rlhCodIdent     VARCHAR(10) PRIMARY KEY,
+    rlhDenominacao  VARCHAR(60),
+    rlhReserva      VARCHAR(40)
+);
+CREATE TABLE RELDOC_DETAL (
+    rldCodIdent     VARCHAR(10),
+    rldCodDetal     VARCHAR(10),
+    rldDenominacao  VARCHAR(60),
+    rldNomeExt      VARCHAR(255),
+    rldNroTabelas   INTEGER,
+    rldEscopo       INTEGER,
+    rldNroModulo    INTEGER,
+    rldNivelAcesso  INTEGER,
+    rldIdDono       VARCHAR(30),
+    PRIMARY KEY (rldCodIdent, rldCodDetal)
+);
+
+-- Collaborator documents (Cadastros > Estrutura dos Documentos do Colaborador): file types, groups and
+-- the documents of each group.
+CREATE TABLE DOCUMENTO_PARAMETRO (
+    TipoArquivo           VARCHAR(10) PRIMARY KEY,
+    Denominacao           VARCHAR(70),
+    ProgramaVisualizador  VARCHAR(255)
+);
+CREATE TABLE DOCUMENTO_GRUPO (
+    CodGrupo     VARCHAR(10) PRIMARY KEY,
+    Denominacao  VARCHAR(70)
+);
+CREATE TABLE DOCUMENTO_DETALHE (
+    CodGrupo          VARCHAR(10),
+    CodDocumento      VARCHAR(10),
+    Denominacao       VARCHAR(70),
+    CodIdentificacao  VARCHAR(30),
+    NomeExt           VARCHAR(255),
+    PRIMARY KEY (CodGrupo, CodDocumento)
+);
+
+-- Mail servers, corporate e-mail accounts, e-mail signatures and e-mail templates (Cadastros > Servidores,
+-- E-mails Corporativos, Cadastro de E-mails).
+CREATE TABLE EML_SERVIDOR (
+    CodServidor  VARCHAR(20) PRIMARY KEY,
+    CodEmpresa   VARCHAR(10),
+    Descricao    VARCHAR(70),
+    SMTP         VARCHAR(70),
+    Porta        INTEGER,
+    SSL          INTEGER,
+    Abrangencia  INTEGER,
+    Habilitado   INTEGER
+);
+CREATE TABLE EML_EMAIL_CORPORATIVO (
+    CodEmailCorp      VARCHAR(10) PRIMARY KEY,
+    Descricao         VARCHAR(70),
+    EmailCorporativo  VARCHAR(250),
+    SenhaEmail        VARCHAR(70)
+);
+CREATE TABLE EML_EMAIL_ASSINATURA (
+    Id              INTEGER PRIMARY KEY,
+    Descricao       VARCHAR(70),
+    Imagem          BYTEA,
+    LinkHrefImagem  VARCHAR(100)
+);
+CREATE TABLE EML_CADASTRO_EMAIL (
+    CodTipoEmail   INTEGER PRIMARY KEY,
+    Descricao      VARCHAR(70),
+    TipoEmail      INTEGER,
+    CodEmailCorp   VARCHAR(10),
+    CodAssinatura  INTEGER,
+    Habilitado     INTEGER,
+    Automatico     INTEGER,
+    AnexoEmail     VARCHAR(250),
+    TextoEmail1    VARCHAR(245),
+    TextoEmail2    VARCHAR(245),
+    TextoEmail3    VARCHAR(245),
+    TextoEmail4    VARCHAR(245),
+    TextoEmail5    VARCHAR(245),
+    TextoEmail6    VARCHAR(245),
+    TextoEmail7    VARCHAR(245),
+    TextoEmail8    VARCHAR(245),
+    TextoEmail9    VARCHAR(245),
+    TextoEmail10   VARCHAR(245)
+);

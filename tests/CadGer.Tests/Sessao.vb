@@ -60,7 +60,10 @@ Friend Module Sessao
     Public Sub FechaMDI()
         If CR77LibView.FMDI Is Nothing Then Return
         Responder(DialogResult.Yes)
+        Dim lConexao As ADODB.Connection = CR77LibLogin.HSIS.BDConexao
         VBLibrary.VB6Methods.Unload6(CR77LibView.FMDI)
+        ' The main window lets go of the connection; the next start opens a new one.
+        If CR77LibLogin.HSIS.BDConexao Is Nothing Then lConexao.Close()
         Mensagens.Clear()
     End Sub
 
