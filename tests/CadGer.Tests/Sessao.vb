@@ -60,7 +60,10 @@ Friend Module Sessao
     Public Sub FechaMDI()
         If CR77LibView.FMDI Is Nothing Then Return
         Responder(DialogResult.Yes)
+        Dim lConexao As ADODB.Connection = CR77LibLogin.HSIS.BDConexao
         VBLibrary.VB6Methods.Unload6(CR77LibView.FMDI)
+        ' The main window lets go of the connection; the next start opens a new one.
+        If CR77LibLogin.HSIS.BDConexao Is Nothing Then lConexao.Close()
         Mensagens.Clear()
     End Sub
 
@@ -81,6 +84,13 @@ Friend Module Sessao
         Dim lMDI As MDICadastros = AbreMDI()
         lMDI.cbEmpresa.ListIndex = 0
         Return lMDI
+    End Function
+
+    ''' <summary>Clicks the main window's menu item of that name (e.g. "mnuCadOpc_025") and returns the form of type T it opened.</summary>
+    Public Function AbreMenu(Of T As Form)(ByVal pItem As String) As T
+        CType(CR77LibView.FMDI.Controls6(pItem), ToolStripItem).PerformClick()
+        Application.DoEvents()
+        Return Application.OpenForms.OfType(Of T)().Last()
     End Function
 
     Private ReadOnly mPosicoes As New Dictionary(Of String, Integer)(StringComparer.OrdinalIgnoreCase) From {
