@@ -237,10 +237,30 @@ CREATE TABLE SIS_RELATORIO_ESPECIAL (
 -- Chefias (Cadastros > Chefias, Chefias para WEB). The people, filiais, person types and lotações
 -- are shared with other registers: created here only when absent, with the columns these jobs use.
 CREATE TABLE FILIAL (
-    filCodEmpresa  VARCHAR(10),
-    filNroFilial   INTEGER,
-    filNomeFilial  VARCHAR(60),
-    filHabilitado  INTEGER,
+    filCodEmpresa         VARCHAR(10),
+    filNroFilial          INTEGER,
+    filNomeFilial         VARCHAR(60),
+    filHabilitado         INTEGER,
+    filCGCCompleto        VARCHAR(20),
+    filCEINumero          VARCHAR(20),
+    filCPFNumero          VARCHAR(20),
+    filCAEPFNumero        VARCHAR(20),
+    filInscrEstadual      VARCHAR(20),
+    filInscrMunicipal     VARCHAR(20),
+    filEndRua             VARCHAR(100),
+    filEndNumero          VARCHAR(10),
+    filEndComplem         VARCHAR(60),
+    filEndBairro          VARCHAR(60),
+    filEndCidade          VARCHAR(60),
+    filEndEstado          VARCHAR(2),
+    filEndCEP             VARCHAR(10),
+    filTelefone           VARCHAR(20),
+    filRamal              VARCHAR(10),
+    filFax                VARCHAR(20),
+    filCodMunIBGE         VARCHAR(10),
+    filRegional           VARCHAR(10),
+    filCodTipoLogradouro  VARCHAR(10),
+    filTipoLogradouro     VARCHAR(60),
     PRIMARY KEY (filCodEmpresa, filNroFilial)
 );
 CREATE TABLE TIPO_PESSOA (
@@ -1113,27 +1133,7 @@ CREATE TABLE PARAMETRO_FILIAL (
 -- Empresas (Cadastros > Empresas > Filiais > Calendário): the address columns of the branch register
 -- (FILIAL, created above with its key, name and disabled flag), its regions (auxiliary code table) and
 -- each branch's marked days (2 feriado, 3 ponto facultativo).
-ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filCGCCompleto        VARCHAR(20);
-ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filCEINumero          VARCHAR(20);
-ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filCPFNumero          VARCHAR(20);
-ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filCAEPFNumero        VARCHAR(20);
-ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filInscrEstadual      VARCHAR(20);
-ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filInscrMunicipal     VARCHAR(20);
-ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filEndRua             VARCHAR(100);
-ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filEndNumero          VARCHAR(10);
-ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filEndComplem         VARCHAR(60);
-ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filEndBairro          VARCHAR(60);
-ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filEndCidade          VARCHAR(60);
-ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filEndEstado          VARCHAR(2);
-ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filEndCEP             VARCHAR(10);
-ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filTelefone           VARCHAR(20);
-ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filRamal              VARCHAR(10);
-ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filFax                VARCHAR(20);
-ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filCodMunIBGE         VARCHAR(10);
-ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filRegional           VARCHAR(10);
-ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filCodTipoLogradouro  VARCHAR(10);
-ALTER TABLE FILIAL ADD COLUMN IF NOT EXISTS filTipoLogradouro     VARCHAR(60);
-CREATE TABLE IF NOT EXISTS REGIONAL (
+CREATE TABLE REGIONAL (
     cadCodDetAssunto  VARCHAR(10) PRIMARY KEY,
     cadDenominacao    VARCHAR(60)
 );
