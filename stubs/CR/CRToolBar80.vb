@@ -14,13 +14,15 @@ Namespace CRToolBar80
     Public Enum crEnumTBBotoes
         ' INCLUI
         crTBBtNovoItem = 3 : btManuNovo = 3 : crTBIncluir = 3 : btNovo = 3 : crNovo = 3 : tbNovo = 3
-        cadIncluir = 3 : btNovoAba = 3
+        cadIncluir = 3
         ' EDITA
         crTBBtAlterar = 4 : crTBAltera = 4 : crTBAlterar = 4 : crTBEditar = 4 : crTBEdita = 4 : crtxChange = 4
         crEdita = 4 : Editar = 4 : tbEdita = 4 : tbbEdita = 4 : TBABREREGISTRO = 4 : COD_EXIBIR = 4
         btManuInserir = 4 : btAbrir = 4 : crALTERA = 4 : tbAlterar = 4 : CrTBBAlterar = 4 : TBBotaoEdita = 4
         bMdfd = 4 : crTBCorrige = 4 : crTBEnter = 4 : crConsulta = 4 : crRefresh = 4 : cr_ConAvanca = 4
         btnIrTela = 4 : cadDetalhe = 4 : tbBtnInfo = 4 : crTBBtConsultar = 4
+        ' btNovoAba: the button that opens a listed record in the edit tab (disabled over an empty list)
+        btNovoAba = 4
         ' EXCLUI
         crtbExclui = 5 : TBTTOLIMP = 5
         ' SALVA

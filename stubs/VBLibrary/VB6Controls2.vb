@@ -230,20 +230,27 @@ Namespace VBLibrary
         Private mClipMode As MSMask.ClipModeConstants
         Private mTextMaskFormat As MaskFormat = MaskFormat.IncludeLiterals
         Private mBuilt As Boolean
+        ' Mono's flag for "writing the text shown" (absent elsewhere), and ours for "Change is running".
+        Private Shared ReadOnly cEscrevendo As Reflection.FieldInfo = GetType(MaskedTextBox).GetField("setting_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Private mNaMudanca As Boolean
 
         Public Sub New()
             Culture = Globalization.CultureInfo.InvariantCulture
             mBuilt = True
         End Sub
 
-        ''' <summary>The mask; the text format stays as set when the mask changes (Mono's box forgets it).</summary>
+        ''' <summary>The mask; the text format and the text typed stay as they were when the mask changes, as
+        ''' in .NET (Mono's box forgets both).</summary>
         Public Shadows Property Mask As String
             Get
                 Return MyBase.Mask
             End Get
             Set(value As String)
+                Dim lProvider As MaskedTextProvider = If(mBuilt, MaskedTextProvider, Nothing)
+                Dim lTexto As String = If(lProvider Is Nothing, MyBase.Text, lProvider.ToString(False, False))
                 MyBase.Mask = value
                 MyBase.TextMaskFormat = mTextMaskFormat
+                If lTexto <> "" AndAlso Text = "" Then Text = lTexto
             End Set
         End Property
 
@@ -263,6 +270,9 @@ Namespace VBLibrary
                 ' The base constructor reads Text before the box has its mask.
                 Dim lProvider As MaskedTextProvider = If(mBuilt, MaskedTextProvider, Nothing)
                 If lProvider Is Nothing Then Return MyBase.Text
+                ' While Mono's box writes the text it shows, it compares that with Text: it must get the text
+                ' shown then, or a full mask without literals ("###" holding "341") would stay blank on screen.
+                If Not mNaMudanca AndAlso cEscrevendo IsNot Nothing AndAlso CBool(cEscrevendo.GetValue(Me)) Then Return MyBase.Text
                 Return lProvider.ToString((mTextMaskFormat And MaskFormat.IncludePrompt) <> 0, (mTextMaskFormat And MaskFormat.IncludeLiterals) <> 0)
             End Get
             Set(value As String)
@@ -310,8 +320,14 @@ Namespace VBLibrary
         End Sub
 
         Protected Overrides Sub OnTextChanged(e As EventArgs)
-            MyBase.OnTextChanged(e)
-            If EventsOn(Me) Then RaiseEvent Change()
+            Dim lAntes As Boolean = mNaMudanca
+            mNaMudanca = True
+            Try
+                MyBase.OnTextChanged(e)
+                If EventsOn(Me) Then RaiseEvent Change()
+            Finally
+                mNaMudanca = lAntes
+            End Try
         End Sub
 
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
@@ -483,10 +499,18 @@ Namespace VBLibrary
             End Try
         End Sub
 
+        ''' <summary>Removes an item; the other items keep their selection, as in VB6 and .NET (Mono's box drops it).</summary>
         Public Sub RemoveItem(ByVal Index As Integer)
             mQuiet = True
             Try
+                Dim lSelecionados As New List(Of Integer)
+                For Each i As Integer In SelectedIndices
+                    If i <> Index Then lSelecionados.Add(If(i > Index, i - 1, i))
+                Next
                 Items.RemoveAt(Index)
+                For Each i As Integer In lSelecionados
+                    If Not GetSelected(i) Then SetSelected(i, True)
+                Next
             Finally
                 mQuiet = False
             End Try
