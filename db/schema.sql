@@ -113,3 +113,36 @@ CREATE TABLE MASCARA_EDICAO (
     masReserva           VARCHAR(40),
     PRIMARY KEY (masNroCampo, masCampoDesemp)
 );
+
+-- Bank agencies and company cash accounts, bank groups and the agency-group links (Cadastros > Bancos).
+CREATE TABLE BANCO_AGENCIA (
+    bcoCodBancoAgencia   VARCHAR(8) PRIMARY KEY,
+    bcoCodBanco          VARCHAR(10),
+    bcoNomeBanco         VARCHAR(40),
+    bcoNroAgenciaDigito  VARCHAR(20),
+    bcoNomeAgencia       VARCHAR(40),
+    bcoTipoBancoAgencia  SMALLINT,
+    bcoPracaAgencia      VARCHAR(40),
+    bcoEndRua            VARCHAR(60),
+    bcoEndNumero         VARCHAR(10),
+    bcoEndComplem        VARCHAR(30),
+    bcoEndBairro         VARCHAR(40),
+    bcoEndCidade         VARCHAR(40),
+    bcoEndEstado         VARCHAR(2),
+    bcoEndCEP            VARCHAR(8),
+    bcoTelefone          VARCHAR(20),
+    bcoRamal             VARCHAR(10),
+    bcoFax               VARCHAR(20),
+    bcoReserva           VARCHAR(40),
+    bcoCodAgrup          INTEGER,
+    bcoHabilitado        SMALLINT
+);
+CREATE TABLE BANCO_AGRUPAMENTO (
+    bcaCodAgrup     INTEGER PRIMARY KEY,
+    bcaDenominacao  VARCHAR(60)
+);
+CREATE TABLE BANCO_GRUPO (
+    bcgCodAgrup         INTEGER,
+    bcgCodBancoAgencia  VARCHAR(8),
+    PRIMARY KEY (bcgCodAgrup, bcgCodBancoAgencia)
+);

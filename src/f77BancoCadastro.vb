@@ -87,6 +87,142 @@ Partial Friend Class f77BancoCadastro
 
     End Sub
 
+    Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button)
+
+        On Error GoTo Trata_Erros
+
+        Select Case button.Key
+
+            Case "SAI"
+
+                VBLibrary.VB6Methods.Unload6(Me)
+                Exit Sub
+
+            Case "INCLUI"
+
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivAtualiza, 0) Then Exit Sub
+                sLimpaTela()
+                ' sLimpaTela selects "Estabelecimento Bancário", whose address frame is enabled.
+                Me.frBanco.Enabled = True
+                liModoEdicao = 1
+                Me.SSTab1.TabEnabled(1) = True
+                Me.SSTab1.Tab = 1
+                Me.SSTab1.TabCaption(1) = "Inclusão"
+                Me.txCodBcoAg.SetFocus()
+                CRTBAR1.CR_SetBarra("2202100")
+
+            Case "EDITA"
+
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivAtualiza, 0) Then Exit Sub
+                liModoEdicao = 2
+                Me.SSTab1.TabEnabled(1) = True
+                Me.SSTab1.Tab = 1
+                Me.SSTab1.TabCaption(1) = "Edição"
+                sBuscaDados()
+                CRTBAR1.CR_SetBarra("2202100")
+
+            Case "EXCLUI"
+
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivExclui, 0) Then Exit Sub
+
+                If CR77Lib.oErr.CR_Msg(12, 292, "Exclusão") = MsgBoxResult.Yes Then
+                    Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+                    With oBcoAg
+                        .CodBancoAgencia = Trim(txCodBcoAg.Text)
+                        .Exclui()
+                        If .Retorno = 0 Then
+                            CR77Lib.oAudit.CR_Registra("Bancos/Agências/Exclui/Cód.:" & .CodBancoAgencia)
+                            CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crTBCancela)
+                        End If
+                    End With
+                End If
+
+            Case "SALVA"
+
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivAtualiza, 0) Then Exit Sub
+
+                ' Code and name are required; the save stops at the first empty one.
+                If Trim(txCodBcoAg.Text) = "" Then
+                    CR77Lib.oErr.CR_Msg(13, 64, "Crítica")
+                    txCodBcoAg.SetFocus()
+                    Exit Sub
+                ElseIf Trim(txNomeBco.Text) = "" Then
+                    CR77Lib.oErr.CR_Msg(14, 64, "Crítica")
+                    txNomeBco.SetFocus()
+                    Exit Sub
+                End If
+                ' A blank state is accepted; a filled-in one must exist in the ESTADO table.
+                If Trim(txEndEstado.Text) <> "" Then
+                    txEndEstado.Text = UCase(Trim(txEndEstado.Text))
+                    If CR77Lib.oModObj.CR_fGetDescrCarac("ESTADO", txEndEstado.Text) = "" Then
+                        CR77Lib.oErr.CR_Msg(24, 64, "Crítica")
+                        txEndEstado.SetFocus()
+                        Exit Sub
+                    End If
+                End If
+
+                Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+                With oBcoAg
+                    .CodBancoAgencia = Trim(txCodBcoAg.Text)
+                    ' opTpBanco(0) is type 1 and opTpBanco(1) type 2, as sBuscaDados reads them.
+                    .TipoBancoAgencia = If(opTpBanco(0).Value, 1, 2)
+                    .NomeBanco = txNomeBco.Text
+                    .CodBanco = CRLib80.CRBiblioteca.GetTextBoxValue(txeCodBco)
+                    .NroAgenciaDigito = CRLib80.CRBiblioteca.GetTextBoxValue(txeNroAg)
+                    .NomeAgencia = txNomeAg.Text
+                    .PracaAgencia = txPracaAg.Text
+                    .EndRua = txEndRua.Text
+                    .EndNumero = txEndNumero.Text
+                    .EndComplem = txEndComplem.Text
+                    .EndBairro = txEndBairro.Text
+                    .EndCidade = txEndCidade.Text
+                    .EndEstado = txEndEstado.Text
+                    .EndCEP = CRLib80.CRBiblioteca.GetTextBoxValue(txeEndCep)
+                    .Telefone = txTelefone.Text
+                    .Ramal = txRamal.Text
+                    .Fax = txFax.Text
+                    .Habilitado = chkDesabilitada.Value
+                    .Salva(liModoEdicao)
+                    ' Retorno values above 2 (15 code exists, 45 code not found) are message
+                    ' numbers; 1 and 2 keep the form as it is.
+                    If .Retorno > 2 Then
+                        CR77Lib.oErr.CR_Msg(.Retorno, 16, "Salva")
+                    ElseIf .Retorno = 0 Then
+                        CR77Lib.oAudit.CR_Registra("Bancos/Agências/" & If(liModoEdicao = 1, "Inclui/", "Edita/") & "Cód.:" & .CodBancoAgencia)
+                        CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crTBCancela)
+                    End If
+                End With
+
+            Case "CANCELA"
+
+                sLimpaTela()
+                liModoEdicao = 0
+                Me.SSTab1.Tab = 0
+                Me.SSTab1.TabCaption(1) = "<...>"
+                Me.SSTab1.TabEnabled(1) = False
+                sMostraGrid()
+                CRTBAR1.CR_SetBarra("1202201")
+
+            Case "IMPRIME"
+
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivImprime, 0) Then Exit Sub
+                Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+                Report1.LogOnServer(CR77Lib.CR_oRegConexao.FonteDados, CR77Lib.CR_oRegConexao.UserID, CR77Lib.CR_oRegConexao.UserPWD)
+                Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+                Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rpcbco", False, 0)
+                If Not Report1.Action(1) Then CR77Lib.oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, 16, "Impressão", 0)
+
+        End Select
+
+Sai_Rotina:
+        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+        Exit Sub
+
+Trata_Erros:
+        CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+        Resume Sai_Rotina
+    End Sub
+
     Private Sub Form_Load() Handles MyBase.Load
 
         CR77Lib.setaHelpContextID(Me)

@@ -112,13 +112,13 @@ Erro_CRTBAR1_Clicado:
         Me.oBancoAgrupamento = New CadGer.oBancoAgrupamento()
         With Me.oBancoAgrupamento
             .BDConexao = HSIS.BDConexao
-            .BDClasse = HSIS.BDClasse()
+            .BDClasse = HSIS.BDClasse
         End With
 
         Me.oBancoGrupo = New CadGer.oBancoGrupo()
         With Me.oBancoGrupo
             .BDConexao = HSIS.BDConexao
-            .BDClasse = HSIS.BDClasse()
+            .BDClasse = HSIS.BDClasse
         End With
 
         ' While the list is filled, ticking items must not enable Save and Cancel as if the user

@@ -144,7 +144,7 @@ Friend Class frmCadGrupo
                 SSTab1.Tab = 1
                 SSTab1.TabEnabled(1) = True
                 SSTab1.TabCaption(1) = "Inclusão"
-                CRTBAR1.CR_SetBarra("2221110")
+                CRTBAR1.CR_SetBarra("2221101")
                 txtCod.Locked = False
 
                 With oBancoAgrupamento
@@ -256,7 +256,7 @@ Friend Class frmCadGrupo
                 SSTab1.TabEnabled(1) = False
                 fInclusao = False
 
-                CRTBAR1.CR_SetBarra("1222210")
+                CRTBAR1.CR_SetBarra("1222201")
             Case "IMPRIME"
 
                 With Report1
@@ -349,7 +349,7 @@ TrataErro:
 10260:  Call sMontaGrid(msfDados)
 10270:
 Inicializacao_do_form_concluida:
-10280:  CRTBAR1.CR_SetBarra("1222210")
+10280:  CRTBAR1.CR_SetBarra("1222201")
 10290:  Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 10300:  Exit Sub
 10310:
@@ -430,7 +430,7 @@ TrataErro:
 
                 .Col = 0
 
-                Call CRTBAR1.CR_SetBarra("2112110")
+                Call CRTBAR1.CR_SetBarra("2112101")
 
                 ' Extends the selection across every column of the row.
                 .ColSel = .Cols - 1
