@@ -28,12 +28,13 @@ Partial Module CR77Lib
 	Public I_LogrCep As TD_LogrCep
 
 	' The company whose registers the session company uses, per subject: lotações, cost centres,
-	' occupational medicine, service providers and positions. Set when a company is started.
+	' occupational medicine, service providers, positions and benefits. Set when a company is started.
 	Public P_EmpLotac As String = ""
 	Public P_EmpCCusto As String = ""
 	Public P_EmpExMed As String = ""
 	Public P_EmpPrest As String = ""
 	Public P_EmpCargo As String = ""
+	Public P_EmpBenef As String = ""
 
 	Private mMsgEspera As System.Windows.Forms.Form
 

@@ -197,6 +197,7 @@ Module CR77LibLogin
 		CR77Lib.P_EmpExMed = HSIS.CodEmpresa
 		CR77Lib.P_EmpPrest = HSIS.CodEmpresa
 		CR77Lib.P_EmpCargo = HSIS.CodEmpresa
+		CR77Lib.P_EmpBenef = HSIS.CodEmpresa
 		Return True
 	End Function
 
