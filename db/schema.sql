@@ -146,3 +146,67 @@ CREATE TABLE BANCO_GRUPO (
     bcgCodBancoAgencia  VARCHAR(8),
     PRIMARY KEY (bcgCodAgrup, bcgCodBancoAgencia)
 );
+
+-- Suppliers (service providers of benefits), their types, and the registers that use them (Cadastros > Fornecedores).
+CREATE TABLE PRESTADOR_BENEFICIO (
+    prsCodEmpresa       VARCHAR(10),
+    prsCodPrestador     VARCHAR(20),
+    prsRazaoSocial      VARCHAR(40),
+    prsNomeFantasia     VARCHAR(40),
+    prsTipoEmpresa      SMALLINT,
+    prsCGCCompleto      VARCHAR(20),
+    prsCEINumero        VARCHAR(20),
+    prsCPFNumeroDigito  VARCHAR(20),
+    prsInscrEstadual    VARCHAR(20),
+    prsInscrMunicipal   VARCHAR(20),
+    prsEndRua           VARCHAR(60),
+    prsEndNumero        VARCHAR(10),
+    prsEndComplem       VARCHAR(30),
+    prsEndBairro        VARCHAR(40),
+    prsEndCidade        VARCHAR(40),
+    prsEndEstado        VARCHAR(2),
+    prsEndCEP           VARCHAR(8),
+    prsTelefone         VARCHAR(20),
+    prsRamal            VARCHAR(10),
+    prsFax              VARCHAR(20),
+    prsNomeContato      VARCHAR(40),
+    prsReserva          VARCHAR(40),
+    prsRegistroANS      VARCHAR(10),
+    prsClinica          SMALLINT,
+    prsHabilitado       SMALLINT,
+    prsTipoFornecedor   VARCHAR(8),
+    PRIMARY KEY (prsCodEmpresa, prsCodPrestador)
+);
+CREATE TABLE PRESTADOR_VINC_BNF_GRP_RUB (
+    CodEmpresaPrestador  VARCHAR(10),
+    CodPrestador         VARCHAR(20)
+);
+CREATE TABLE PRESTADOR_LINHA_DEPARA (
+    CodEmpresaPrestador  VARCHAR(10),
+    CodPrestador         VARCHAR(20)
+);
+CREATE TABLE PRESTADOR_VINC_LOCAL (
+    CodEmpresaPrestador  VARCHAR(10),
+    CodPrestador         VARCHAR(20)
+);
+CREATE TABLE PRESTADOR_VINC_LOCAL_CAD_EFL (
+    CodEmpresaPrestador  VARCHAR(10),
+    CodPrestador         VARCHAR(20)
+);
+CREATE TABLE PRESTADOR_VINC_LOCAL_EFL (
+    CodEmpresaPrestador  VARCHAR(10),
+    CodPrestador         VARCHAR(20)
+);
+-- Supplier types (auxiliary code table: code and name).
+CREATE TABLE TPFORNEC (
+    cadCodDetAssunto  VARCHAR(8) PRIMARY KEY,
+    cadDenominacao    VARCHAR(60)
+);
+-- Benefits and transport lines, as far as the supplier delete check reads them.
+CREATE TABLE BENEFICIO (
+    bnfCodEmpresa    VARCHAR(10),
+    bnfCodPrestador  VARCHAR(20)
+);
+CREATE TABLE LINHA (
+    linCodPrestador  VARCHAR(20)
+);

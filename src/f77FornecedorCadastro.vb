@@ -161,6 +161,8 @@ Trata_Erro:
 				If CR_f76ChecaUsrPriv(lsUsrPrivInd, crEnumPrivilegios.priInclui, 0) Then
 					P_CAD.P_ModoOperacao = 1
 					f77FornecedorEdita.Show(1, Nothing)
+					' Incluir is offered only while Cancelar is off, so it is switched on for the reload.
+					CRTBAR1.CR_SetBotao(crEnumTBBotoes.tbbAtualiza, crEnumTBBotaoStatus.crTBHabilitado)
 					CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.tbbAtualiza)
 				End If
 			Case "EXCLUI"

@@ -67,6 +67,106 @@ Partial Friend Class f77FornecedorEdita
         End With
     End Sub
 	
+    Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button)
+        On Error GoTo Trata_Erro
+
+        Select Case button.Key
+            Case "SAI"
+                VBLibrary.VB6Methods.Unload6(Me)
+                Exit Sub
+
+            Case "SALVA"
+                ' P_ModoOperacao 1 includes, any other value edits the supplier that was loaded.
+                If P_ModoOperacao = 1 Then
+                    If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.priInclui, 0) Then Exit Sub
+                Else
+                    If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivAtualiza, 0) Then Exit Sub
+                End If
+
+                ' Code and name are required; the save stops at the first empty one.
+                If Trim(txCodFornec.Text) = "" Then
+                    SSTab1.Tab = 0
+                    Call oErr.CR_Msg(13, 64, "Crítica")
+                    txCodFornec.SetFocus()
+                    Exit Sub
+                ElseIf Trim(txRazaoSocial.Text) = "" Then
+                    SSTab1.Tab = 0
+                    Call oErr.CR_Msg(14, 64, "Crítica")
+                    txRazaoSocial.SetFocus()
+                    Exit Sub
+                End If
+                ' A blank state is accepted; a filled-in one must exist in the ESTADO table.
+                If Trim(txEndEstado.Text) <> "" Then
+                    txEndEstado.Text = UCase(Trim(txEndEstado.Text))
+                    If oModObj.CR_fGetDescrCarac("ESTADO", txEndEstado.Text) = "" Then
+                        SSTab1.Tab = 1
+                        Call oErr.CR_Msg(24, 64, "Crítica")
+                        txEndEstado.SetFocus()
+                        Exit Sub
+                    End If
+                End If
+
+                Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+                With oFornec
+                    .CustomID = CR77LibLogin.HSIS.CustomID
+                    .CodEmpresa = CR77Lib.P_EmpPrest
+                    .CodPrestador = Trim(txCodFornec.Text)
+                    .RazaoSocial = txRazaoSocial.Text
+                    .NomeFantasia = txNomeFantasia.Text
+                    ' iTipoEmpresa is 1 CNPJ, 2 CEI or 3 CPF, as opTpEmp_Click sets it.
+                    .TipoEmpresa = iTipoEmpresa
+                    .CGCCompleto = CRLib80.CRBiblioteca.GetTextBoxValue(txeCGC)
+                    .CEINumero = CRLib80.CRBiblioteca.GetTextBoxValue(txeCEI)
+                    .CPFNumeroDigito = CRLib80.CRBiblioteca.GetTextBoxValue(txeCPF)
+                    .Clinica = chkClinica.Value
+                    .InscrEstadual = CRLib80.CRBiblioteca.GetTextBoxValue(txeInscrEst)
+                    .InscrMunicipal = CRLib80.CRBiblioteca.GetTextBoxValue(txeInscrMun)
+                    .EndRua = txEndRua.Text
+                    .EndNumero = txEndNumero.Text
+                    .EndComplem = txEndComplem.Text
+                    .EndBairro = txEndBairro.Text
+                    .EndCidade = txEndCidade.Text
+                    .EndEstado = txEndEstado.Text
+                    .EndCEP = CRLib80.CRBiblioteca.GetTextBoxValue(txeEndCep)
+                    .Telefone = txTelefone.Text
+                    .Ramal = txRamal.Text
+                    .Fax = txFax.Text
+                    .NomeContato = txContato.Text
+                    .RegistroANS = txRegistroANS.Text
+                    .TipoFornecedor = Trim(txtTipoFornecedor.Text)
+                    .Habilitado = chkHabilitado.Value
+                    .Salva(P_ModoOperacao)
+
+                    ' Salva shows its own message for a code already used (15) or gone (45),
+                    ' except with CST0021, where 45 comes back to be shown here.
+                    If .Retorno = 45 Then
+                        Call oErr.CR_Msg(45, 16, "Crítica")
+                    ElseIf .Retorno = 0 Then
+                        oAudit.CR_Registra("Cad. Fornecedores/" & If(P_ModoOperacao = 1, "Inclui: ", "Edita: ") & .CodPrestador)
+                        ' A non-zero P_CodRetorno makes the list reload when this window closes.
+                        P_CodRetorno = -1
+                        CRTBAR1.CR_SetBarra("00022")
+                        VBLibrary.VB6Methods.Unload6(Me)
+                        Exit Sub
+                    End If
+                End With
+
+            Case "CANCELA"
+                ' The screen goes back to what it held when opened: blank for an inclusion, the
+                ' stored supplier for an edit.
+                Call smostratela(If(P_ModoOperacao = 1, 1, 0))
+                CRTBAR1.CR_SetBarra("00022")
+
+        End Select
+
+Saida_Trata_Erro:
+        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+        Exit Sub
+Trata_Erro:
+        Call oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+        Resume Saida_Trata_Erro
+    End Sub
+
 	Private Sub Form_Load() Handles MyBase.Load
 		CR77Lib.setaHelpContextID(Me)
         On Error GoTo Trata_Erro
