@@ -10,8 +10,7 @@ Public Class AreaTests
         Next
         Sessao.Sql("INSERT INTO LOTACAO (lotCodEmpresa, lotCodLotacao, lotDenominacao, lotNodoPai) VALUES " &
                    "('1', '01', 'Diretoria Geral', '01'), ('1', '01001', 'Departamento Pessoal', '01'), ('1', '02', 'Diretoria Industrial', '02')")
-        Dim lForm As f77AreaCadastro = Global.CadGer.My.MyProject.Forms.f77AreaCadastro
-        lForm.Show()
+        Dim lForm As f77AreaCadastro = Sessao.AbreMenu(Of f77AreaCadastro)("mnuCadOpc_011")
         Application.DoEvents()
         Return lForm
     End Function

@@ -18,8 +18,7 @@ Public Class BancoTests
                        "VALUES ('" & lCod & "', '001', 'BANCO " & lCod & "', '12345', 1, 0)")
         Next
         ' As the menu entry (Cadastros > Bancos) opens it.
-        Dim lForm As f77BancoCadastro = Global.CadGer.My.MyProject.Forms.f77BancoCadastro
-        lForm.Show()
+        Dim lForm As f77BancoCadastro = Sessao.AbreMenu(Of f77BancoCadastro)("mnuCadOpc_001")
         Application.DoEvents()
         Return lForm
     End Function

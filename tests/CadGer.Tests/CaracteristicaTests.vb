@@ -12,8 +12,7 @@ Public Class CaracteristicaTests
         Sessao.Sql("INSERT INTO RACAURES VALUES ('11', 'Sem justa causa', '11'), ('21', 'A pedido', '21')")
         Sessao.Sql("INSERT INTO CAGEDRES VALUES ('31', 'Dispensa sem justa causa'), ('40', 'Desligamento a pedido')")
         ' As the menu entry (Cadastros > Características Auxiliares) opens it.
-        Dim lForm As f77CACadastroHeader = Global.CadGer.My.MyProject.Forms.f77CACadastroHeader
-        lForm.Show()
+        Dim lForm As f77CACadastroHeader = Sessao.AbreMenu(Of f77CACadastroHeader)("mnuCadOpc_019")
         Application.DoEvents()
         Return lForm
     End Function

@@ -17,8 +17,7 @@ Public Class CentroCustoTests
     Private Function AbreCentrosCusto() As f77CentroCustoCadastro
         PreparaBase()
         ' As the menu entry (Cadastros > Centros de Custo) opens it.
-        Dim lForm As f77CentroCustoCadastro = Global.CadGer.My.MyProject.Forms.f77CentroCustoCadastro
-        lForm.Show()
+        Dim lForm As f77CentroCustoCadastro = Sessao.AbreMenu(Of f77CentroCustoCadastro)("mnuCadOpc_004")
         Application.DoEvents()
         Return lForm
     End Function
@@ -128,8 +127,7 @@ Public Class CentroCustoTests
         PreparaBase()
         Sessao.Sql("INSERT INTO CENTRO_CUSTO (ccuCodEmpresa, ccuCodCentroCusto, ccuDenominacao) VALUES ('1', '01001', 'Administração'), ('1', '02001', 'Produção'), ('1', '03001', 'Vendas')")
         ' As the menu entry (Cadastros > Centros de Resultados) opens it.
-        Dim lForm As f77CentroResultadoCadastro = Global.CadGer.My.MyProject.Forms.f77CentroResultadoCadastro
-        lForm.Show()
+        Dim lForm As f77CentroResultadoCadastro = Sessao.AbreMenu(Of f77CentroResultadoCadastro)("mnuCadOpc_005")
         Application.DoEvents()
         Return lForm
     End Function

@@ -103,9 +103,10 @@ Public Class ChefiasTests
 
     ''' <summary>As menu entry 3 opens the structured screen (custom CST0004 or the structured-chief option).</summary>
     Private Function AbreEstruturada() As f77ChefiasEstrutHierarquicaNew
-        Dim lForm As f77ChefiasEstrutHierarquicaNew = Global.CadGer.My.MyProject.Forms.f77ChefiasEstrutHierarquicaNew
+        Sessao.Sql("DELETE FROM OPCAO_MODULO WHERE NroModulo = 1 AND NroOpcao = 6")
+        P_CAD.P_sCarregaOpcoes()
+        Dim lForm As f77ChefiasEstrutHierarquicaNew = Sessao.AbreMenu(Of f77ChefiasEstrutHierarquicaNew)("mnuCadOpc_003")
         lForm.AlterouEstrutura = True
-        lForm.Show()
         Application.DoEvents()
         Return lForm
     End Function
@@ -242,8 +243,11 @@ Public Class ChefiasTests
 
     ''' <summary>As menu entry 3 opens the classic screen (no structured-chief option).</summary>
     Private Function AbreClassica() As f77ChefiasEstrutHierarquica
-        Dim lForm As f77ChefiasEstrutHierarquica = Global.CadGer.My.MyProject.Forms.f77ChefiasEstrutHierarquica
-        lForm.Show()
+        ' Module option 1/6 off (unstructured chiefs), reloaded as Opções does after its dialog.
+        Sessao.Sql("DELETE FROM OPCAO_MODULO WHERE NroModulo = 1 AND NroOpcao = 6")
+        Sessao.Sql("INSERT INTO OPCAO_MODULO (NroModulo, NroOpcao, Valor) VALUES (1, 6, '0')")
+        P_CAD.P_sCarregaOpcoes()
+        Dim lForm As f77ChefiasEstrutHierarquica = Sessao.AbreMenu(Of f77ChefiasEstrutHierarquica)("mnuCadOpc_003")
         Application.DoEvents()
         Return lForm
     End Function

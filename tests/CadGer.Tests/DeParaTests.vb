@@ -7,8 +7,7 @@ Public Class DeParaTests
         Sessao.Sql("DELETE FROM MGA_DEPARA") : Sessao.Sql("DELETE FROM CODRECEB")
         Sessao.Sql("INSERT INTO CODRECEB VALUES ('01', 'Depósito'), ('02', 'Cheque')")
         ' As the menu entry (Cadastros > De/Para) opens it.
-        Dim f As frmCadDePara = Global.CadGer.My.MyProject.Forms.frmCadDePara
-        f.Show()
+        Dim f As frmCadDePara = Sessao.AbreMenu(Of frmCadDePara)("mnuCadOpc_049")
         ' The payment-type mapping.
         For i As Integer = 0 To f.cmbTipoDePara.ListCount - 1
             If f.cmbTipoDePara.ItemData(i) = 2 Then f.cmbTipoDePara.ListIndex = i

@@ -12,8 +12,7 @@ Public Class DisciplinaTests
         Next
         Sessao.Sql("INSERT INTO LOTACAO (lotCodEmpresa, lotCodLotacao, lotDenominacao, lotHabilitado) VALUES " &
                    "('1', '001', 'Sede', 0), ('1', '002', 'Obra Norte', 0), ('1', '003', 'Obra Sul', NULL), ('1', '004', 'Desativada', 1), ('2', '009', 'Outra empresa', 0)")
-        Dim f As f77CadDisciplina = Global.CadGer.My.MyProject.Forms.f77CadDisciplina
-        f.Show()
+        Dim f As f77CadDisciplina = Sessao.AbreMenu(Of f77CadDisciplina)("mnuCadOpc_033")
         Application.DoEvents()
         Assert.True(f.Visible, String.Join(" | ", Sessao.Mensagens))
         Return f

@@ -25,8 +25,7 @@ Public Class DocColabTests
     Private Function AbreParametros() As f77DocColabParametros
         Limpa()
         ' As the menu entry (Cadastros > Estrutura dos Documentos do Colaborador > Parâmetros) opens it.
-        Dim lForm As f77DocColabParametros = Global.CadGer.My.MyProject.Forms.f77DocColabParametros
-        lForm.Show()
+        Dim lForm As f77DocColabParametros = Sessao.AbreMenu(Of f77DocColabParametros)("mnuDocColOpc_000")
         Application.DoEvents()
         Return lForm
     End Function
@@ -76,8 +75,7 @@ Public Class DocColabTests
     Private Function AbreGrupos() As f77DocColabCadastro
         Limpa()
         ' As the menu entry (Cadastros > Estrutura dos Documentos do Colaborador > Estrutura dos Documentos) opens it.
-        Dim lForm As f77DocColabCadastro = Global.CadGer.My.MyProject.Forms.f77DocColabCadastro
-        lForm.Show()
+        Dim lForm As f77DocColabCadastro = Sessao.AbreMenu(Of f77DocColabCadastro)("mnuDocColOpc_001")
         Application.DoEvents()
         Return lForm
     End Function

@@ -47,9 +47,7 @@ Public Class EmailTests
         ' A server of the other company, not listed while company 1 is in use.
         Sessao.Sql("INSERT INTO EML_SERVIDOR (CodServidor, CodEmpresa, Descricao, SMTP, Porta, SSL, Abrangencia, Habilitado) VALUES ('OUTRA', '2', 'Da filial', 'smtp.filial.example', 25, 0, 1, 0)")
         ' As the menu entry (Cadastros > Servidores) opens it.
-        Dim lForm As f77CadServidor = Global.CadGer.My.MyProject.Forms.f77CadServidor
-        VBLibrary.VB6Methods.Load6(lForm)
-        lForm.Exibe()
+        Dim lForm As f77CadServidor = Sessao.AbreMenu(Of f77CadServidor)("mnuCadOpc_029")
         Application.DoEvents()
         Return lForm
     End Function
@@ -119,9 +117,7 @@ Public Class EmailTests
 
     Private Function AbreContas() As f77CadEmailCorpor
         ' As the menu entry (Cadastros > E-mails Corporativos) opens it.
-        Dim lForm As f77CadEmailCorpor = Global.CadGer.My.MyProject.Forms.f77CadEmailCorpor
-        VBLibrary.VB6Methods.Load6(lForm)
-        lForm.Exibe()
+        Dim lForm As f77CadEmailCorpor = Sessao.AbreMenu(Of f77CadEmailCorpor)("mnuCadOpc_030")
         Application.DoEvents()
         Return lForm
     End Function
@@ -184,9 +180,7 @@ Public Class EmailTests
         Sessao.Sql("INSERT INTO EML_EMAIL_CORPORATIVO (CodEmailCorp, Descricao, EmailCorporativo, SenhaEmail) VALUES " &
                    "('RH', 'Conta RH', 'rh@empresa.example', 'x'), ('VENDAS', 'Conta Vendas', 'vendas@empresa.example', 'y')")
         ' As the menu entry (Cadastros > Cadastro de E-mails) opens it.
-        Dim lForm As f77CadCadastroEmail = Global.CadGer.My.MyProject.Forms.f77CadCadastroEmail
-        VBLibrary.VB6Methods.Load6(lForm)
-        lForm.Exibe()
+        Dim lForm As f77CadCadastroEmail = Sessao.AbreMenu(Of f77CadCadastroEmail)("mnuCadOpc_031")
         Application.DoEvents()
         Return lForm
     End Function

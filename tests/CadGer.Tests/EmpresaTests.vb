@@ -14,8 +14,7 @@ Public Class EmpresaTests
         Sessao.Sql("UPDATE EMPRESA SET empNomeFantasia = 'Filial SP', empTipoEmpresa = '2', empChaveAtivacao = '4321' WHERE empCodEmpresa = '2'")
         Sessao.Sql("DELETE FROM PARAMETRO_EMPRESA")
         ' As the menu entry (Cadastros > Empresas) opens it.
-        Dim f As f77Empresas = Global.CadGer.My.MyProject.Forms.f77Empresas
-        f.Show()
+        Dim f As f77Empresas = Sessao.AbreMenu(Of f77Empresas)("mnuCadOpc_006")
         Application.DoEvents()
         Return f
     End Function

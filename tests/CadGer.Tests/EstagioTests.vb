@@ -27,8 +27,7 @@ Public Class EstagioTests
     Public Sub InstituicoesDeEnsino_IncludeEditDelete()
         Prepara()
         ' As Estágio > Instituição de Ensino opens it.
-        Dim f As f77InstEnsino = Global.CadGer.My.MyProject.Forms.f77InstEnsino
-        f.Show()
+        Dim f As f77InstEnsino = Sessao.AbreMenu(Of f77InstEnsino)("mnuCadOpcEstagio_000")
         Sessao.Clica(f.CRTBAR1, "INCLUI") : Preenche(f, "IE1", "Escola Técnica", 1, 0) : Sessao.Clica(f.CRTBAR1, "SALVA")
         Sessao.Clica(f.CRTBAR1, "INCLUI") : Preenche(f, "IE2", "Faculdade Central", 0, 1) : Sessao.Clica(f.CRTBAR1, "SALVA")
         Assert.Equal("SP", Sessao.Valor("SELECT UF FROM ESO_INST_ENSINO WHERE Codigo = 'IE1'"))
@@ -54,8 +53,7 @@ Public Class EstagioTests
         Prepara()
         Sessao.Sql("INSERT INTO ESO_INST_ENSINO (Codigo, Nome) VALUES ('IE1', 'Escola Técnica')")
         Sessao.Sql("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffESESCodInstEnsino) VALUES (10, 'IE1')")
-        Dim f As f77InstEnsino = Global.CadGer.My.MyProject.Forms.f77InstEnsino
-        f.Show()
+        Dim f As f77InstEnsino = Sessao.AbreMenu(Of f77InstEnsino)("mnuCadOpcEstagio_000")
         Sessao.ClicaGrade(f.grGrid, 1)
         Sessao.Clica(f.CRTBAR1, "EXCLUI")
         Assert.Contains(Sessao.Mensagens, Function(m) m.StartsWith("Exclusão não permitida!"))
@@ -73,8 +71,7 @@ Public Class EstagioTests
     Public Sub AgentesDeIntegracao_IncludeEditDelete()
         Prepara()
         ' As Estágio > Agente de Integração opens it.
-        Dim f As f77AgenteIntegracao = Global.CadGer.My.MyProject.Forms.f77AgenteIntegracao
-        f.Show()
+        Dim f As f77AgenteIntegracao = Sessao.AbreMenu(Of f77AgenteIntegracao)("mnuCadOpcEstagio_001")
         Sessao.Clica(f.CRTBAR1, "INCLUI") : Preenche(f, "AG1", "Agência de Estágios", 0, 0) : Sessao.Clica(f.CRTBAR1, "SALVA")
         Sessao.Clica(f.CRTBAR1, "INCLUI") : Preenche(f, "AG2", "Centro de Integração", 1, 1) : Sessao.Clica(f.CRTBAR1, "SALVA")
         Assert.Equal(2L, CLng(Sessao.Valor("SELECT COUNT(*) FROM ESO_AGENTE_INTEGRACAO")))

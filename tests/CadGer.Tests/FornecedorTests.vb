@@ -16,8 +16,7 @@ Public Class FornecedorTests
                    "(4, 'global', '##.###.###/####-##'), (5, 'global', '##.###.#####/##'), (6, 'global', '###.###.###-##'), " &
                    "(7, 'global', '###.###.###.###'), (8, 'global', '#########')")
         ' As the menu entry (Cadastros > Fornecedores) opens it.
-        Dim lForm As f77FornecedorCadastro = Global.CadGer.My.MyProject.Forms.f77FornecedorCadastro
-        lForm.Show()
+        Dim lForm As f77FornecedorCadastro = Sessao.AbreMenu(Of f77FornecedorCadastro)("mnuCadOpc_007")
         Application.DoEvents()
         Return lForm
     End Function

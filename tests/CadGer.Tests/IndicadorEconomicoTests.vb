@@ -12,8 +12,7 @@ Public Class IndicadorEconomicoTests
             Sessao.Sql("INSERT INTO INDIC_ECONOMICO (iecCodIndicEconomico, iecSimboloIndicEconom, iecDenominacao, iecTipoIndicEconom, iecMoeda) VALUES ('" & lCodigo & "', '" & lCodigo & "', 'Moeda " & lCodigo & "', 3, 1)")
         Next
         ' As the menu entry (Cadastros > Indicadores Econômicos) opens it.
-        Dim lForm As f77IndicEconCadastro = Global.CadGer.My.MyProject.Forms.f77IndicEconCadastro
-        lForm.Show()
+        Dim lForm As f77IndicEconCadastro = Sessao.AbreMenu(Of f77IndicEconCadastro)("mnuCadOpc_009")
         Application.DoEvents()
         Return lForm
     End Function

@@ -75,8 +75,7 @@ Public Class LinhaNegocioTests
     Private Function AbreLinhas() As F77LinhaNegocio
         AbreComLotacoes()
         ' As the menu entry (Cadastros > Linhas de Negócio) opens it.
-        Dim lForm As F77LinhaNegocio = Global.CadGer.My.MyProject.Forms.F77LinhaNegocio
-        lForm.Show()
+        Dim lForm As F77LinhaNegocio = Sessao.AbreMenu(Of F77LinhaNegocio)("mnuCadOpc_035")
         Application.DoEvents()
         Return lForm
     End Function
@@ -170,8 +169,7 @@ Public Class LinhaNegocioTests
     Public Sub ProjetosDaLinha_IncludeEditDelete()
         AbreComLotacoes()
         ' As the menu entry (Cadastros > Linhas de Negócio - Projetos) opens it.
-        Dim f As f77CadProjetoLinNeg = Global.CadGer.My.MyProject.Forms.f77CadProjetoLinNeg
-        f.Show()
+        Dim f As f77CadProjetoLinNeg = Sessao.AbreMenu(Of f77CadProjetoLinNeg)("mnuCadOpc_036")
         Application.DoEvents()
         For Each lProj As String() In {New String() {"PN1", "Usina"}, New String() {"PN2", "Estação de tratamento"}}
             Sessao.Clica(f.CRTBAR1, "INCLUI")
@@ -224,8 +222,7 @@ Public Class LinhaNegocioTests
         AbreComLotacoes()
         SemeiaCadastros("1")
         ' As the menu entry (Cadastros > C.Custo X Linha Neg. X Projeto) opens it.
-        Dim f As F77LinhaNegocioxProj = Global.CadGer.My.MyProject.Forms.F77LinhaNegocioxProj
-        f.Show()
+        Dim f As F77LinhaNegocioxProj = Sessao.AbreMenu(Of F77LinhaNegocioxProj)("mnuCadOpc_037")
         Application.DoEvents()
 
         ' Including starts the chain of lists: lotação, then (its only cost centre filled) line and
@@ -294,8 +291,7 @@ Public Class LinhaNegocioTests
         ' company;lotação;cost centre;line;project (current);cost centre;line;project (new).
         IO.File.WriteAllLines(lArquivo, {"1;001;CC1;L01;PN1;;;PN2", "1;002;CC2;L02;PN2;CC9;;"})
 
-        Dim f As F77LinhaNegocioxProj = Global.CadGer.My.MyProject.Forms.F77LinhaNegocioxProj
-        f.Show()
+        Dim f As F77LinhaNegocioxProj = Sessao.AbreMenu(Of F77LinhaNegocioxProj)("mnuCadOpc_037")
         Application.DoEvents()
         f.cmdImpVal.PerformClick()
         Application.DoEvents()
@@ -332,8 +328,7 @@ Public Class LinhaNegocioTests
     Public Sub Unidades_IncludeWithLotacoes_EditDelete_Print()
         AbreComLotacoes()
         ' As the menu entry (Cadastros > Unidades de Negócio) opens it.
-        Dim f As F77CadUnidadeNegocio = Global.CadGer.My.MyProject.Forms.F77CadUnidadeNegocio
-        f.Show()
+        Dim f As F77CadUnidadeNegocio = Sessao.AbreMenu(Of F77CadUnidadeNegocio)("mnuCadOpc_041")
         Application.DoEvents()
 
         Sessao.Clica(f.CRTBAR1, "INCLUI")
@@ -400,8 +395,7 @@ Public Class LinhaNegocioTests
     <Fact>
     Public Sub Unidades_EmptyNameIsRefused_AndNothingWritten()
         AbreComLotacoes()
-        Dim f As F77CadUnidadeNegocio = Global.CadGer.My.MyProject.Forms.F77CadUnidadeNegocio
-        f.Show()
+        Dim f As F77CadUnidadeNegocio = Sessao.AbreMenu(Of F77CadUnidadeNegocio)("mnuCadOpc_041")
         Application.DoEvents()
         Sessao.Clica(f.CRTBAR1, "INCLUI")
         f.txtCod.Text = "UN9"

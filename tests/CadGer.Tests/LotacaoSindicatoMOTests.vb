@@ -17,8 +17,7 @@ Public Class LotacaoSindicatoMOTests
         Sessao.Sql("INSERT INTO SIS_CONTROLE_SERVICO (CodSistema, NroServico, DataExecucao) VALUES ('7770', 620, LOCALTIMESTAMP)")
         ' The menu entry opens the screen once service 620 of system 7770 has a recorded run.
         Assert.True(CR77Lib.oModObj.CR_f77ExisteColunaTabela("SIS_CONTROLE_SERVICO", "*") AndAlso CR77Lib.oModObj.CR_f77ExecutouServico("7770", 620))
-        Dim f As F77CadLOT_SDT_MO = Global.CadGer.My.MyProject.Forms.F77CadLOT_SDT_MO
-        f.Show()
+        Dim f As F77CadLOT_SDT_MO = Sessao.AbreMenu(Of F77CadLOT_SDT_MO)("mnuCadOpc_043")
         Application.DoEvents()
         Assert.True(f.Visible, String.Join(" | ", Sessao.Mensagens))
         Return f

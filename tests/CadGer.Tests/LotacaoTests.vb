@@ -28,8 +28,7 @@ Public Class LotacaoTests
 
     ''' <summary>Cadastros > Lotações, as its menu entry opens it.</summary>
     Friend Shared Function AbreLotacoes() As f77LotacaoCadastro
-        Dim lForm As f77LotacaoCadastro = Global.CadGer.My.MyProject.Forms.f77LotacaoCadastro
-        lForm.Show()
+        Dim lForm As f77LotacaoCadastro = Sessao.AbreMenu(Of f77LotacaoCadastro)("mnuCadOpc_010")
         Application.DoEvents()
         Return lForm
     End Function

@@ -7,8 +7,7 @@ Public Class MascaraTests
         Sessao.Sql("DELETE FROM MASCARA_EDICAO")
         Sessao.Sql("DELETE FROM AUDITORIA")
         ' As the menu entry (Cadastros > Máscara de Edição) opens it.
-        Dim lForm As f77MascaraEdicaoCadastro = Global.CadGer.My.MyProject.Forms.f77MascaraEdicaoCadastro
-        lForm.Show()
+        Dim lForm As f77MascaraEdicaoCadastro = Sessao.AbreMenu(Of f77MascaraEdicaoCadastro)("mnuCadOpc_027")
         Application.DoEvents()
         Return lForm
     End Function
@@ -67,7 +66,7 @@ Public Class MascaraTests
             CR77LibLogin.HSIS.UsrNivel = 1
             P_CAD.P_Priv.ParMscEdicao = "1110"
             VBLibrary.VB6Methods.Unload6(f)
-            f = Global.CadGer.My.MyProject.Forms.f77MascaraEdicaoCadastro
+            f = Sessao.AbreMenu(Of f77MascaraEdicaoCadastro)("mnuCadOpc_027")
             f.Show()
             Sessao.ClicaGrade(f.grCot, 1)
             Sessao.Clica(f.CRTBAR1, "EXCLUI")

@@ -10,9 +10,7 @@ Public Class MunicipioTests
         Sessao.Sql("DELETE FROM MASCARA_EDICAO")
         Sessao.Sql("INSERT INTO MASCARA_EDICAO (masNroCampo, masCampoDesemp, masDenominacaoCampo, masEdicao, masEdicaoFormat, masEdicaoMask) VALUES (12, 'global', 'Cód. Município (IBGE)', 'DDDDDDD', '@@@@@@@', '#######')")
         ' As the menu entry (Cadastros > Municípios) opens it.
-        Dim lForm As f77CadMunicipio = Global.CadGer.My.MyProject.Forms.f77CadMunicipio
-        VBLibrary.VB6Methods.Load6(lForm)
-        lForm.Exibe()
+        Dim lForm As f77CadMunicipio = Sessao.AbreMenu(Of f77CadMunicipio)("mnuCadOpc_025")
         Application.DoEvents()
         Return lForm
     End Function

@@ -26,8 +26,7 @@ Public Class NiveisAprovacaoTests
 
     ''' <summary>As menu entry 47 (Cadastros > Níveis de Aprovação (Portal), shown when WEB_APROVACAO_STATUS exists) opens it.</summary>
     Private Function AbreNiveis() As f77CadNiveisAprovacao
-        Dim lForm As f77CadNiveisAprovacao = Global.CadGer.My.MyProject.Forms.f77CadNiveisAprovacao
-        lForm.Show()
+        Dim lForm As f77CadNiveisAprovacao = Sessao.AbreMenu(Of f77CadNiveisAprovacao)("mnuCadOpc_047")
         Application.DoEvents()
         Return lForm
     End Function

@@ -83,8 +83,7 @@ Public Class ParametroTests
         JanelasModais.Limpa()
         Sessao.Sql("DELETE FROM PARAMETRO_GLOBAL")
         ' As the menu entry (Parâmetros > Globais) opens it.
-        Dim f As f77ParametroGlobal = Global.CadGer.My.MyProject.Forms.f77ParametroGlobal
-        f.Show()
+        Dim f As f77ParametroGlobal = Sessao.AbreMenu(Of f77ParametroGlobal)("mnuParOpc_000")
         Application.DoEvents()
 
         IncluiGlobal(f, 15, "30/60")
@@ -161,8 +160,7 @@ Public Class ParametroTests
         ' Company 2's parameter stays out of company 1's list.
         Sessao.Sql("INSERT INTO PARAMETRO_EMPRESA VALUES ('2', 5, 'SEFIP(Contato)', 'Outra')")
         ' As the menu entry (Parâmetros > Empresa) opens it.
-        Dim f As f77ParametroEmpresa = Global.CadGer.My.MyProject.Forms.f77ParametroEmpresa
-        f.Show()
+        Dim f As f77ParametroEmpresa = Sessao.AbreMenu(Of f77ParametroEmpresa)("mnuParOpc_001")
         Application.DoEvents()
 
         ' Row 2 of the list is parameter 1 (salary per day, an option), row 7 parameter 6 (a number).
@@ -242,8 +240,7 @@ Public Class ParametroTests
         Sessao.Sql("INSERT INTO FILIAL (filCodEmpresa, filNroFilial, filNomeFilial, filHabilitado) VALUES ('1', 1, 'Centro', 0), ('1', 2, 'Norte', 0), ('2', 1, 'Outra', 0)")
         Sessao.Sql("INSERT INTO PARAMETRO_FILIAL VALUES ('1', 1, 3, 'SEFIP(Cód. Ativ. Econômica)', 'da filial 1')")
         ' As the menu entry (Parâmetros > Filial) opens it.
-        Dim f As f77ParametroFilial = Global.CadGer.My.MyProject.Forms.f77ParametroFilial
-        f.Show()
+        Dim f As f77ParametroFilial = Sessao.AbreMenu(Of f77ParametroFilial)("mnuParOpc_002")
         Application.DoEvents()
         Assert.Equal(2, f.cbFilial.ListCount)
         Assert.Equal("da filial 1", Celula(f.grCot, 1, 2))

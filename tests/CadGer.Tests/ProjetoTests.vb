@@ -23,8 +23,7 @@ Public Class ProjetoTests
     Private Function AbreProjetos() As f77CadProjeto
         AbreComRateio()
         ' As the menu entry (Cadastros > Projetos) opens it.
-        Dim lForm As f77CadProjeto = Global.CadGer.My.MyProject.Forms.f77CadProjeto
-        lForm.Show()
+        Dim lForm As f77CadProjeto = Sessao.AbreMenu(Of f77CadProjeto)("mnuCadOpc_013")
         Application.DoEvents()
         Return lForm
     End Function
@@ -142,8 +141,7 @@ Public Class ProjetoTests
         AbreComRateio()
         Sessao.Sql("INSERT INTO PROJETO (prjCodProjeto, prjDenominacao, prjHabilitado) VALUES ('P01', 'Obra Norte', 0), ('P02', 'Obra Sul', 0)")
         ' As the menu entry (Cadastros > Atividades dos Projetos) opens it.
-        Dim lForm As f77CadProjetoAtiv = Global.CadGer.My.MyProject.Forms.f77CadProjetoAtiv
-        lForm.Show()
+        Dim lForm As f77CadProjetoAtiv = Sessao.AbreMenu(Of f77CadProjetoAtiv)("mnuCadOpc_014")
         Application.DoEvents()
         ' The project picked from the list: the first, P01.
         Sessao.EscolheNaLista(0)
@@ -242,8 +240,7 @@ Public Class ProjetoTests
     <Fact>
     Public Sub Atividades_IncludeWithoutAProjectPicked_IsRefused()
         AbreComRateio()
-        Dim f As f77CadProjetoAtiv = Global.CadGer.My.MyProject.Forms.f77CadProjetoAtiv
-        f.Show()
+        Dim f As f77CadProjetoAtiv = Sessao.AbreMenu(Of f77CadProjetoAtiv)("mnuCadOpc_014")
         Application.DoEvents()
         Sessao.Clica(f.CRTBAR1, "INCLUI")
         Assert.Contains("Mensagem 13", Sessao.Mensagens)
@@ -254,8 +251,7 @@ Public Class ProjetoTests
     Private Function AbreTimes() As f77CadProjetoTime
         AbreComRateio()
         ' As the menu entry (Cadastros > Times dos Projetos) opens it.
-        Dim lForm As f77CadProjetoTime = Global.CadGer.My.MyProject.Forms.f77CadProjetoTime
-        lForm.Show()
+        Dim lForm As f77CadProjetoTime = Sessao.AbreMenu(Of f77CadProjetoTime)("mnuCadOpc_015")
         Application.DoEvents()
         Return lForm
     End Function
@@ -299,8 +295,7 @@ Public Class ProjetoTests
     Public Sub Times_ExistingCodeIsRefused_AndNotOverwritten()
         AbreComRateio()
         Sessao.Sql("INSERT INTO PROJETO_TIME (CodTime, Denominacao, Habilitado) VALUES ('T01', 'Time Azul', 0)")
-        Dim f As f77CadProjetoTime = Global.CadGer.My.MyProject.Forms.f77CadProjetoTime
-        f.Show()
+        Dim f As f77CadProjetoTime = Sessao.AbreMenu(Of f77CadProjetoTime)("mnuCadOpc_015")
         Application.DoEvents()
         Sessao.Clica(f.CRTBAR1, "INCLUI")
         f.txCodProjetoTime.Text = "T01"

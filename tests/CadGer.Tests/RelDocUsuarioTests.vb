@@ -10,8 +10,7 @@ Public Class RelDocUsuarioTests
         Sessao.Sql("DELETE FROM SEG_PERFIL")
         Sessao.Sql("INSERT INTO SEG_PERFIL VALUES ('FOLHA'), ('RH')")
         ' As the menu entry (Cadastros > Relatórios e Documentos de Usuário) opens it.
-        Dim lForm As f77RelDocUsuario = Global.CadGer.My.MyProject.Forms.f77RelDocUsuario
-        lForm.Show()
+        Dim lForm As f77RelDocUsuario = Sessao.AbreMenu(Of f77RelDocUsuario)("mnuCadOpc_021")
         Application.DoEvents()
         Return lForm
     End Function

@@ -17,8 +17,7 @@ Public Class SindicatoTests
         ' As the menu entry (Cadastros > Sindicatos) opens it, once the columns it checks exist.
         Assert.True(CR77Lib.oModObj.CR_f77ExisteColunaTabela("SINDICATO", "sinEstabilDirSindic"))
         Assert.True(CR77Lib.oModObj.CR_f77ExisteColunaTabela("SINDICATO_PARAM_GERAIS", "spgParametro"))
-        Dim lForm As f77SindicatoNew = Global.CadGer.My.MyProject.Forms.f77SindicatoNew
-        lForm.Show()
+        Dim lForm As f77SindicatoNew = Sessao.AbreMenu(Of f77SindicatoNew)("mnuCadOpc_017")
         Application.DoEvents()
         Return lForm
     End Function
