@@ -41,19 +41,19 @@ Namespace CROpcMgr80
                 lForm.Controls.Add(lGrade)
                 lForm.Controls.Add(lOK)
                 If lForm.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Return 0
+                For Each lLinha As System.Windows.Forms.DataGridViewRow In lGrade.Rows
+                    If lLinha.IsNewRow OrElse lLinha.Cells(0).Value Is Nothing Then Continue For
+                    Dim lSalva As New ADODB.Command
+                    lSalva.ActiveConnection = CR_Conexao
+                    lSalva.CommandText = "DELETE FROM OPCAO_MODULO WHERE NroModulo = ? AND NroOpcao = ?"
+                    lSalva.Parameters.Append(lSalva.CreateParameter("m", ADODB.DataTypeEnum.adInteger, , , CInt(CR_NroModulo)))
+                    lSalva.Parameters.Append(lSalva.CreateParameter("o", ADODB.DataTypeEnum.adInteger, , , CInt(lLinha.Cells(0).Value)))
+                    lSalva.Execute()
+                    lSalva.CommandText = "INSERT INTO OPCAO_MODULO (NroModulo, NroOpcao, Valor) VALUES (?, ?, ?)"
+                    lSalva.Parameters.Append(lSalva.CreateParameter("v", ADODB.DataTypeEnum.adVarChar, , , CStr(lLinha.Cells(1).Value & "")))
+                    lSalva.Execute()
+                Next
             End Using
-            For Each lLinha As System.Windows.Forms.DataGridViewRow In lGrade.Rows
-                If lLinha.IsNewRow OrElse lLinha.Cells(0).Value Is Nothing Then Continue For
-                Dim lSalva As New ADODB.Command
-                lSalva.ActiveConnection = CR_Conexao
-                lSalva.CommandText = "DELETE FROM OPCAO_MODULO WHERE NroModulo = ? AND NroOpcao = ?"
-                lSalva.Parameters.Append(lSalva.CreateParameter("m", ADODB.DataTypeEnum.adInteger, , , CInt(CR_NroModulo)))
-                lSalva.Parameters.Append(lSalva.CreateParameter("o", ADODB.DataTypeEnum.adInteger, , , CInt(lLinha.Cells(0).Value)))
-                lSalva.Execute()
-                lSalva.CommandText = "INSERT INTO OPCAO_MODULO (NroModulo, NroOpcao, Valor) VALUES (?, ?, ?)"
-                lSalva.Parameters.Append(lSalva.CreateParameter("v", ADODB.DataTypeEnum.adVarChar, , , CStr(lLinha.Cells(1).Value & "")))
-                lSalva.Execute()
-            Next
             Return 1
         End Function
     End Class

@@ -133,7 +133,7 @@ Namespace VBLibrary
 
         Public Event ButtonClick(ByVal Button As VB6Button)
 
-        Private WithEvents mStrip As ToolStrip
+        Private mStrip As ToolStrip
 
         Public Property ButtonHeight As Single
         Public Property ButtonWidth As Single
@@ -154,8 +154,9 @@ Namespace VBLibrary
             End Get
         End Property
 
-        Private Sub mStrip_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles mStrip.ItemClicked
-            RaiseEvent ButtonClick(New VB6Button(e.ClickedItem))
+        ''' <summary>A click on a button of the strip (by the mouse or PerformClick).</summary>
+        Private Sub Item_Click(sender As Object, e As EventArgs)
+            RaiseEvent ButtonClick(New VB6Button(CType(sender, ToolStripItem)))
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
@@ -163,6 +164,9 @@ Namespace VBLibrary
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
             Visible = False
+            For Each lItem As ToolStripItem In mStrip.Items
+                If TypeOf lItem Is ToolStripButton Then AddHandler lItem.Click, AddressOf Item_Click
+            Next
         End Sub
     End Class
 
