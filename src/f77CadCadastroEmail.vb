@@ -247,10 +247,8 @@ TratErro:
                     Exit Sub
                 End If
 
-                ' The sending account, picked from the corporate e-mails, is required and must still
-                ' exist.
-                If Trim(txCodEmailCorp.Text) <> "" Then oCadEmlCorpor.Carrega(Trim(txCodEmailCorp.Text))
-                If Trim(txCodEmailCorp.Text) = "" OrElse oCadEmlCorpor.EmailsCorpor.Count = 0 Then
+                ' The sending account, picked from the corporate e-mails, is required.
+                If Trim(txCodEmailCorp.Text) = "" Then
                     CR77Lib.oErr.CR_Msg(24, 64, "Crítica")
                     txCodEmailCorp.SetFocus()
                     Exit Sub
