@@ -10,7 +10,7 @@ Imports VBLibrary
 Friend Class o77CadCadastroEmail
   Implements IDisposable
   Const ctObj As String = "o77CadCadastroEmail:"
-  Const ctErr As String = "HUMANUS"
+  Const ctErr As String = ""
 
   Private mCodErro As Integer
 
