@@ -181,18 +181,8 @@ Namespace ADODB
             End Get
         End Property
 
-        Public ReadOnly Property BOF As Boolean
-            Get
-                Return _closed OrElse _rows.Count = 0 OrElse _pos < 0
-            End Get
-        End Property
-
         Public Sub MoveNext()
             If _pos < _rows.Count Then _pos += 1
-        End Sub
-
-        Public Sub MoveFirst()
-            _pos = 0
         End Sub
 
         Public Sub Close()

@@ -25,12 +25,6 @@ Namespace CRRegMgr80
             End Using
             Return 0
         End Function
-
-        Public Function CR_LeValor(ByVal pSecao As String, ByVal pNome As String) As String
-            Using lKey As Microsoft.Win32.RegistryKey = Chave().CreateSubKey(pSecao)
-                Return CStr(lKey.GetValue(pNome, ""))
-            End Using
-        End Function
     End Class
 
 End Namespace

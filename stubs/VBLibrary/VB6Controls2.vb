@@ -832,12 +832,12 @@ Namespace VBLibrary
             End Set
         End Property
 
-        Public Sub ShowOpen()
+        Private Sub ShowOpen()
             If OpenFileDialog Is Nothing Then OpenFileDialog = New OpenFileDialog()
             ShowFileDialog(OpenFileDialog)
         End Sub
 
-        Public Sub ShowSave()
+        Private Sub ShowSave()
             If SaveFileDialog Is Nothing Then SaveFileDialog = New SaveFileDialog()
             ShowFileDialog(SaveFileDialog)
         End Sub
