@@ -479,7 +479,8 @@ On Error GoTo Form_Load_Error
     iCtlCarac = 12
     cmbTipoDePara.AddItem((Strings.Left("LOTACAO" & Space(J), J)) & " - Lotação")
     cmbTipoDePara.ItemData(cmbTipoDePara.NewIndex) = iCtlCarac
-    ' sMontaGrid reads the combo text, which must contain " - ".
+    ' sMontaGrid reads the combo text, which must contain " - ": the first type is chosen.
+    cmbTipoDePara.ListIndex = 0
     sMontaGrid(msfDados)
 L00X:
     CRTBAR1.CR_SetBarra("122220000")

@@ -1,7 +1,7 @@
 ' Stand-in for CRToolBar80, the maker's form toolbar control: CRTBAR is a row of buttons in fixed
 ' places (Sair, Incluir, Editar, Excluir, Salvar, Cancelar, Selecionar, Imprimir and two spare ones),
-' set by a digit string (CR_SetBarra) or one by one (CR_SetBotao); a click on an enabled button, by
-' mouse or by CR_ClicaBotao, raises Clicado with a VB6Button whose Key names the button.
+' set by a digit string (CR_SetBarra) or one by one (CR_SetBotao); a mouse click on an enabled button,
+' or CR_ClicaBotao on any button, raises Clicado with a VB6Button whose Key names the button.
 Imports System.ComponentModel
 Imports System.Drawing
 Imports System.Windows.Forms
@@ -145,14 +145,14 @@ Namespace CRToolBar80
             Return lItem.Available AndAlso lItem.Enabled
         End Function
 
-        ''' <summary>Clicks the button as the user would: Clicado is raised only for a shown, enabled button
-        ''' whose own Clicado is not already running.</summary>
+        ''' <summary>Runs the button's work from code, whether it is shown or enabled: Clicado is raised unless
+        ''' the button's own Clicado is already running.</summary>
         Public Sub CR_ClicaBotao(ByVal Botao As Integer)
-            If CR_BotaoAtivo(Botao) Then Clica(Botao)
+            If Botao >= 1 AndAlso Botao <= 11 AndAlso Botao <> 2 Then Clica(Botao)
         End Sub
 
         Private Sub Clica(ByVal pIndice As Integer)
-            If Not CR_BotaoAtivo(pIndice) OrElse Not mEmCurso.Add(pIndice) Then Exit Sub
+            If Not mEmCurso.Add(pIndice) Then Exit Sub
             Try
                 RaiseEvent Clicado(New VBLibrary.VB6Button(mBarra.Items(pIndice - 1)))
             Finally

@@ -9,10 +9,22 @@ Public Class DeParaTests
         ' As the menu entry (Cadastros > De/Para) opens it.
         Dim f As frmCadDePara = Sessao.AbreMenu(Of frmCadDePara)("mnuCadOpc_049")
         ' The payment-type mapping.
-        For i As Integer = 0 To f.cmbTipoDePara.ListCount - 1
-            If f.cmbTipoDePara.ItemData(i) = 2 Then f.cmbTipoDePara.ListIndex = i
-        Next
+        EscolheTipo(f, 2)
         Return f
+    End Function
+
+    Private Sub EscolheTipo(ByVal f As frmCadDePara, ByVal pTipo As Integer)
+        For i As Integer = 0 To f.cmbTipoDePara.ListCount - 1
+            If f.cmbTipoDePara.ItemData(i) = pTipo Then f.cmbTipoDePara.ListIndex = i
+        Next
+        Application.DoEvents()
+    End Sub
+
+    Private Function Linha1(ByVal f As frmCadDePara) As String
+        f.msfDados.Row = 1
+        f.msfDados.Col = 0 : Dim lDe As String = f.msfDados.Text
+        f.msfDados.Col = 2
+        Return lDe & ">" & f.msfDados.Text
     End Function
 
     Private Sub Inclui(ByVal f As frmCadDePara, ByVal pLinha As Integer, ByVal pDestino As String)
@@ -40,8 +52,20 @@ Public Class DeParaTests
         Sessao.Responder(DialogResult.Yes)
         Sessao.Clica(f.CRTBAR1, "EXCLUI")
         Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM MGA_DEPARA")))
-        f.msfDados.Row = 1 : f.msfDados.Col = 2
-        Assert.Equal("19", f.msfDados.Text)
+        Assert.Equal("01>19", Linha1(f))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
+    Public Sub DePara_OpensWithoutErrorAndListsTheChosenType()
+        Sessao.Mensagens.Clear()
+        Dim f As frmCadDePara = AbreDePara()
+        Sessao.Sql("INSERT INTO MGA_DEPARA VALUES ('TIPO_RECEBIMENTO.01', '11'), ('TIPO_PESSOA.F', '1')")
+        Assert.Empty(Sessao.Mensagens)
+        EscolheTipo(f, 1)
+        Assert.Equal("F>1", Linha1(f))
+        EscolheTipo(f, 2)
+        Assert.Equal("01>11", Linha1(f))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 

@@ -363,6 +363,9 @@ Public Class LotacaoTests
                     v.cmdPLst(0).PerformClick()
                     Assert.Equal("Indireta", v.lblMDODenominacao.Caption)
                     Sessao.Clica(v.CRTBAR1, "SALVA")
+                    ' Back on the list, which shows what was saved.
+                    Assert.Equal("Indireta", Texto(v.grCot, 1, 3))
+                    Assert.False(v.frManut.Enabled)
                     Sessao.Clica(v.CRTBAR1, "SAI")
                 End Sub)
             Assert.Equal("I", Sessao.Valor("SELECT lmoCodMaoObra FROM LOTACAO_MDO WHERE lmoCodEmpresa = '1' AND lmoCodLotacao = '01'"))

@@ -229,6 +229,9 @@ Public Class ProjetoTests
         Dim lResumo As String = Sessao.Mensagens.Last()
         Assert.Contains("Atividade importada : A10", lResumo)
         Assert.Contains("Projeto P99 não cadastrado, Atividade não importada : A30", lResumo)
+        ' Back on the list, with no activity held.
+        Assert.Equal("", f.TxCodAtividade.Text)
+        Assert.Equal("", f.txCodProjeto.Text)
         ' Picked again, the project's tree shows what came in.
         Sessao.EscolheNaLista(0)
         f.cmdPLst.PerformClick()

@@ -96,9 +96,10 @@ Friend Module Sessao
     Private ReadOnly mPosicoes As New Dictionary(Of String, Integer)(StringComparer.OrdinalIgnoreCase) From {
         {"SAI", 1}, {"INCLUI", 3}, {"EDITA", 4}, {"EXCLUI", 5}, {"SALVA", 6}, {"CANCELA", 7}, {"SELECT", 8}, {"IMPRIME", 9}}
 
-    ''' <summary>Clicks the toolbar button with that key (a disabled or hidden button does nothing).</summary>
+    ''' <summary>Clicks the toolbar button with that key as a user does (a disabled or hidden button does nothing).</summary>
     Public Sub Clica(ByVal pBarra As CRToolBar80.CRTBAR, ByVal pChave As String)
-        pBarra.CR_ClicaBotao(mPosicoes(pChave))
+        Dim lBotao As Integer = mPosicoes(pChave)
+        If pBarra.CR_BotaoAtivo(lBotao) Then CType(pBarra.Controls(0), ToolStrip).Items(lBotao - 1).PerformClick()
         Application.DoEvents()
     End Sub
 
