@@ -499,7 +499,7 @@ Namespace VBLibrary
             End Try
         End Sub
 
-        ''' <summary>Removes an item; the other items keep their selection (Mono's list clears it all).</summary>
+        ''' <summary>Removes an item; the other items keep their selection (Mono's list keeps the old positions selected).</summary>
         Public Sub RemoveItem(ByVal Index As Integer)
             mQuiet = True
             Try
@@ -509,6 +509,7 @@ Namespace VBLibrary
                 Next
                 Items.RemoveAt(Index)
                 If SelectionMode <> SelectionMode.One Then
+                    ClearSelected()
                     For Each i As Integer In lSelecionados
                         SetSelected(i, True)
                     Next

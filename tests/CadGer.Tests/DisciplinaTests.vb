@@ -43,26 +43,27 @@ Public Class DisciplinaTests
         f.cmdTodDes(0).PerformClick()
         Assert.Equal(0, f.lstLotacao(0).SelCount)
         f.lstLotacao(0).Selected(0) = True
-        f.lstLotacao(0).Selected(2) = True
+        f.lstLotacao(0).Selected(1) = True
         f.cmdInclui.PerformClick()
         Assert.Equal(2, f.lstLotacao(1).ListCount)
+        Assert.Equal(1, f.lstLotacao(0).ListCount)
         Sessao.Clica(f.CRTBAR1, "SALVA")
 
         ' The second: only the lotação no discipline holds is offered; saved with none.
         Sessao.Clica(f.CRTBAR1, "INCLUI")
         Assert.Equal(1, f.lstLotacao(0).ListCount)
-        Assert.Equal("002               - Obra Norte", f.lstLotacao(0).List(0))
+        Assert.Equal("003               - Obra Sul", f.lstLotacao(0).List(0))
         f.txtCod.Text = "D02"
         f.txtDen.Text = "Física"
         Sessao.Clica(f.CRTBAR1, "SALVA")
         Assert.Empty(Sessao.Mensagens)
         Assert.Equal("D01/Matemática,D02/Física",
                      Sessao.Valor("SELECT string_agg(cadCodDetAssunto || '/' || cadDenominacao, ',' ORDER BY cadCodDetAssunto) FROM CST_DISCIPLINA"))
-        Assert.Equal("1/001/D01,1/003/D01", Links())
+        Assert.Equal("1/001/D01,1/002/D01", Links())
         Assert.Equal("D01", Celula(f.msfDados, 1, 0))
         Assert.Equal("Física", Celula(f.msfDados, 2, 1))
 
-        ' Edit D01: a new name, and lotação 003 given back.
+        ' Edit D01: a new name, and lotação 002 given back.
         Sessao.ClicaGrade(f.msfDados, 1)
         Assert.Equal("Matemática", f.txtDen.Text)
         Assert.Equal(2, f.lstLotacao(1).ListCount)

@@ -342,8 +342,8 @@ Public Class LinhaNegocioTests
         Assert.Equal(3, f.lstLotacao(0).SelCount)
         f.cmdTodDes(0).PerformClick()
         Assert.Equal(0, f.lstLotacao(0).SelCount)
+        f.lstLotacao(0).Selected(0) = True
         f.lstLotacao(0).Selected(1) = True
-        f.lstLotacao(0).Selected(2) = True
         f.cmdInclui.PerformClick()
         Assert.Equal(1, f.lstLotacao(0).ListCount)
         Sessao.Clica(f.CRTBAR1, "SALVA")
@@ -357,11 +357,11 @@ Public Class LinhaNegocioTests
         Sessao.Clica(f.CRTBAR1, "SALVA")
         Assert.Equal("1/UN1/Unidade Norte,1/UN2/Unidade Sede",
                      Sessao.Valor("SELECT string_agg(CodEmpresaLotacao || '/' || CodUnidade || '/' || Denominacao, ',' ORDER BY CodUnidade) FROM UNIDADE_NEGOCIO"))
-        Assert.Equal("001/UN2,002/UN1,003/UN1",
+        Assert.Equal("001/UN1,002/UN1,003/UN2",
                      Sessao.Valor("SELECT string_agg(CodLotacao || '/' || CodUnidade, ',' ORDER BY CodLotacao) FROM UNIDADE_NEGOCIO_X_LOTACAO WHERE CodEmpresaLotacao = '1' AND CodEmpresaLotacaoUnidade = '1'"))
         Assert.Equal("Unidade Sede", Celula(f.msfDados, LinhaDe(f.msfDados, "UN2", 1), 2))
 
-        ' Edit UN1: a new name, and lotação 003 given back.
+        ' Edit UN1: a new name, and lotação 002 given back.
         Sessao.ClicaGrade(f.msfDados, LinhaDe(f.msfDados, "UN1", 1))
         Assert.Equal(2, f.lstLotacao(1).ListCount)
         Sessao.Clica(f.CRTBAR1, "EDITA")
@@ -371,14 +371,14 @@ Public Class LinhaNegocioTests
         f.cmdRemove.PerformClick()
         Sessao.Clica(f.CRTBAR1, "SALVA")
         Assert.Equal("Unidade Norte e Sul", Sessao.Valor("SELECT Denominacao FROM UNIDADE_NEGOCIO WHERE CodUnidade = 'UN1'"))
-        Assert.Equal("001/UN2,002/UN1", Sessao.Valor("SELECT string_agg(CodLotacao || '/' || CodUnidade, ',' ORDER BY CodLotacao) FROM UNIDADE_NEGOCIO_X_LOTACAO"))
+        Assert.Equal("001/UN1,003/UN2", Sessao.Valor("SELECT string_agg(CodLotacao || '/' || CodUnidade, ',' ORDER BY CodLotacao) FROM UNIDADE_NEGOCIO_X_LOTACAO"))
         Assert.Equal("Unidade Norte e Sul", Celula(f.msfDados, LinhaDe(f.msfDados, "UN1", 1), 2))
 
         Sessao.ClicaGrade(f.msfDados, LinhaDe(f.msfDados, "UN2", 1))
         Sessao.Responder(DialogResult.Yes)
         Sessao.Clica(f.CRTBAR1, "EXCLUI")
         Assert.Equal("UN1", Sessao.Valor("SELECT string_agg(CodUnidade, ',') FROM UNIDADE_NEGOCIO"))
-        Assert.Equal("002/UN1", Sessao.Valor("SELECT string_agg(CodLotacao || '/' || CodUnidade, ',') FROM UNIDADE_NEGOCIO_X_LOTACAO"))
+        Assert.Equal("001/UN1", Sessao.Valor("SELECT string_agg(CodLotacao || '/' || CodUnidade, ',') FROM UNIDADE_NEGOCIO_X_LOTACAO"))
 
         Sessao.Clica(f.CRTBAR1, "IMPRIME")
         Dim lImp As F77CadUnidadeNegocioImprime = Global.CadGer.My.MyProject.Forms.F77CadUnidadeNegocioImprime
