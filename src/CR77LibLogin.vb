@@ -80,6 +80,7 @@ Module CR77LibLogin
 		If HConexLoginAtivo.FonteDados = "" Then HConexLoginAtivo.FonteDados = lSettings("FonteDados") & ""
 		If HConexLoginAtivo.UserID = "" Then HConexLoginAtivo.UserID = lSettings("Usuario") & ""
 		If HConexLoginAtivo.UsrNivel = "" Then HConexLoginAtivo.UsrNivel = "0" & lSettings("NivelUsuario")
+		If HConexLoginAtivo.NroEstacao = "" Then HConexLoginAtivo.NroEstacao = "0"
 
 		Dim lCnx As System.Configuration.ConnectionStringSettings = System.Configuration.ConfigurationManager.ConnectionStrings(HConexLoginAtivo.FonteDados)
 		If lCnx Is Nothing Then

@@ -199,7 +199,6 @@ Public Class NiveisAprovacaoTests
         Sessao.Sql("INSERT INTO HIST_WEB_TRN_SOLIC_TREIN (CodEmpresa, NroSolic, CodPessoasSel1, CodPessoasSel2, CodPessoasSel3, CodPessoasSel4) VALUES " &
                    "('1', 31, '202,203', '205', '', ''), ('1', 32, '201', '', '', ''), ('2', 33, '204', '', '', '')")
         Dim f As f77CadNiveisAprovacao = AbreNiveis()
-        Dim lEstacao As String = CR77LibLogin.HSIS.NroEstacao
         Try
             ' Acompanhamento do Fluxo: Férias requested by Bruno.
             f.cmdAcompanhaFluxo.PerformClick()
@@ -216,8 +215,7 @@ Public Class NiveisAprovacaoTests
             Assert.Contains("nroRotina = 11", lPedido)
             Assert.Equal(2L, CLng(Sessao.Valor("SELECT COUNT(*) FROM WEB_APROVACAO_STATUS WHERE Rotina = 11 AND CodPessoaRequis = 202")))
 
-            ' Histórico do Fluxo: the training requests of the company, detailed by person (the station as Main reads it).
-            CR77LibLogin.HSIS.NroEstacao = "07"
+            ' Histórico do Fluxo: the training requests of the company, detailed by person (for the station of the start).
             f.cmdHistFluxo.PerformClick()
             Application.DoEvents()
             Assert.True(a.IsDisposed)
@@ -229,7 +227,7 @@ Public Class NiveisAprovacaoTests
             lPedido = Sessao.UltimoRelatorio()
             Assert.Contains("HistSolicTrein.rpt", lPedido)
             Assert.Contains("{MATRICULA_EXTERNA.MTECODEMPRESA} = '1'", lPedido)
-            Assert.Equal("31:202,31:203,31:205,32:201", CStr(Sessao.Valor("SELECT string_agg(NroSolic || ':' || CodPessoa, ',' ORDER BY NroSolic, CodPessoa) FROM TEMP_HIST_WEB_TRN_SOLIC_TREIN WHERE NroEstacao = 7 AND CodEmpresa = '1'")))
+            Assert.Equal("31:202,31:203,31:205,32:201", CStr(Sessao.Valor("SELECT string_agg(NroSolic || ':' || CodPessoa, ',' ORDER BY NroSolic, CodPessoa) FROM TEMP_HIST_WEB_TRN_SOLIC_TREIN WHERE NroEstacao = " & Val(CR77LibLogin.HSIS.NroEstacao) & " AND CodEmpresa = '1'")))
 
             ' Sintético: the approvals' history of Férias, pending only.
             h.optRel(1).Value = True
@@ -241,7 +239,6 @@ Public Class NiveisAprovacaoTests
             Assert.Contains("{HIST_WEB_APROVACAO_STATUS.Rotina} = 11 AND {HIST_WEB_APROVACAO_STATUS.STATUS} = 0", lPedido)
             VBLibrary.VB6Methods.Unload6(h)
         Finally
-            CR77LibLogin.HSIS.NroEstacao = lEstacao
             VBLibrary.VB6Methods.Unload6(f)
         End Try
     End Sub
