@@ -502,7 +502,7 @@ LocalError:
                     .CodEmpresaChefia = HSIS.CodEmpresa
                     .Exclui(liModoInclui)
                     If .Retorno = 0 Then
-                        oAudit.CR_Registra("Cad. Chefias/Exclui/Lot.:" & lsCodLotac)
+                        oAudit.CR_Registra("Cad. Chefias/Exclui/Lot.:" & sCodLotac)
                         ' A successful delete triggers Cancel, which reloads the tree.
                         CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.btCancela)
                     End If
@@ -530,7 +530,7 @@ LocalError:
                     ' "03". With no "-" in the box, Left gets a negative length and the error goes
                     ' to LocalError.
                     .NroFilial = CStr(0) & Trim(Strings.Left(Me.txNroFilial.Text, InStr(Me.txNroFilial.Text, "-") - 1))
-                    .CodLotacao = lsCodLotac
+                    .CodLotacao = sCodLotac
                 End With
 
                 f77CadChefiaImp.Show(0, Nothing)

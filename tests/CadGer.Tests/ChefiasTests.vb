@@ -182,6 +182,17 @@ Public Class ChefiasTests
         Assert.Equal(0L, Conta("HIST_CHEFIAS WHERE hchCodPessoa = 102 AND hchDataAlteracao = '2020-02-01'"))
         Assert.Equal(2L, Conta("HIST_CHEFIAS WHERE hchCodPessoa = 102"))
 
+        ' Imprimir Ana's node: the print offers her lotação.
+        ClicaNo(f.TVChefias, "PES101")
+        Sessao.Clica(f.CRTBAR1, "IMPRIME")
+        Dim lImp As f77CadChefiaImp = Application.OpenForms.OfType(Of f77CadChefiaImp)().Single()
+        Assert.True(lImp.optOpc(2).Enabled)
+        lImp.optOpc(2).Value = True
+        lImp.lstTpPes.Selected(0) = True
+        Sessao.Clica(lImp.CRTBAR1, "IMPRIME")
+        Assert.Contains("{PESSOA_FUNC.pfuCodLotacao} = 'ADM'", Sessao.UltimoRelatorio())
+        VBLibrary.VB6Methods.Unload6(lImp)
+
         ' Excluir Ana: her lotações go and Carla is left without chief; closing then asks for a rebuild.
         ClicaNo(f.TVChefias, "PES101")
         Sessao.Responder(DialogResult.Yes)
@@ -197,7 +208,7 @@ Public Class ChefiasTests
         Assert.True(TemNo(f.TVChefias, "PES104"))
         Assert.False(TemNo(f.TVChefias, "PES101"))
         Assert.Equal(1, CInt(Sessao.Valor("SELECT echNivelChefia FROM ESTRUTURA_CHEFIAS WHERE echCodPessoa = 103")))
-        Assert.Equal(1L, Conta("AUDITORIA WHERE Texto LIKE 'Cad. Chefias/Exclui%'"))
+        Assert.Equal("Cad. Chefias/Exclui/Lot.:ADM", Sessao.Valor("SELECT string_agg(Texto, ',') FROM AUDITORIA WHERE Texto LIKE 'Cad. Chefias/Exclui%'"))
         VBLibrary.VB6Methods.Unload6(f)
         Assert.True(f.IsDisposed)
     End Sub
