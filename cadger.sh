@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # CadGer: `./cadger.sh test` builds and runs the tests; `./cadger.sh start [/DATASOURCE/STATION/USER/LEVEL]`
-# builds and starts the program. Each installs what it lacks (Mono, PostgreSQL, Xvfb) and starts
-# PostgreSQL on 127.0.0.1 with the databases made from db/schema.sql.
+# builds and starts the program. Each installs what it lacks (Mono, PostgreSQL, Xvfb, the X calculator)
+# and starts PostgreSQL on 127.0.0.1 with the databases made from db/schema.sql.
 set -euo pipefail
 cd "$(dirname "$0")"
 export LANG=pt_BR.UTF-8 MONO_IOMAP=all DOTNET_CLI_TELEMETRY_OPTOUT=1 DOTNET_NOLOGO=1
@@ -11,6 +11,7 @@ install_missing() {
   command -v mono >/dev/null || need+=(mono-complete)
   command -v xvfb-run >/dev/null || need+=(xvfb xauth)
   command -v pg_ctlcluster >/dev/null || need+=(postgresql)
+  command -v xcalc >/dev/null || need+=(x11-apps)
   if [ ${#need[@]} -gt 0 ]; then
     apt-get update -qq
     DEBIAN_FRONTEND=noninteractive apt-get install -y -qq "${need[@]}" >/dev/null
@@ -32,6 +33,12 @@ start_db() {
   fi
 }
 
+# The calculator stand-in (calc.exe, which the toolbar starts), built and put on the path.
+calculator() {
+  dotnet build stubs/calc/calc.vbproj -c Release -v q -nologo
+  export PATH="$PWD/stubs/calc/bin/Release/net48:$PATH"
+}
+
 with_display() {
   if [ -n "${DISPLAY:-}" ]; then "$@"; else xvfb-run -a -s "-screen 0 1280x1024x24" "$@"; fi
 }
@@ -40,6 +47,7 @@ case "${1:-}" in
   test)
     install_missing
     start_db cadger_teste fresh
+    calculator
     dotnet build tests/CadGer.Tests/CadGer.Tests.vbproj -c Release -v q -nologo
     runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net452 | head -1)
     cd tests/CadGer.Tests/bin/Release/net48
@@ -49,6 +57,7 @@ case "${1:-}" in
   start)
     install_missing
     start_db cadger
+    calculator
     dotnet build src/CadGer.vbproj -c Release -v q -nologo
     shift
     with_display mono src/bin/Release/net48/CadGer.exe "$@"
