@@ -18,8 +18,12 @@ Partial Friend Class MDICadastros
 
 	''' <summary>Toolbar GRAVATELA: records a picture of the main window in the temporary folder.</summary>
 	Private Sub sAbreGravador()
-		Dim lImagem As New System.Drawing.Bitmap(MyBase.Width \ 15, MyBase.Height \ 15)
-		Me.DrawToBitmap(lImagem, New System.Drawing.Rectangle(0, 0, lImagem.Width, lImagem.Height))
+		' What the screen shows inside the main window (DrawToBitmap draws nothing under Mono).
+		Dim lArea As System.Drawing.Rectangle = Me.RectangleToScreen(Me.ClientRectangle)
+		Dim lImagem As New System.Drawing.Bitmap(lArea.Width, lArea.Height)
+		Using lTela As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(lImagem)
+			lTela.CopyFromScreen(lArea.Location, System.Drawing.Point.Empty, lArea.Size)
+		End Using
 		Dim lArquivo As String = System.IO.Path.Combine(HSIS.DiretorioTemp, "Tela_" & Format(Now, "yyyyMMdd_HHmmss") & ".png")
 		lImagem.Save(lArquivo, System.Drawing.Imaging.ImageFormat.Png)
 		oAudit.CR_Registra("Gravação da tela: " & lArquivo)

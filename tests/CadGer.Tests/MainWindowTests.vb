@@ -42,7 +42,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub ToolbarButtons_OpenTheirRegisters_AndEmpresaShowsThePicker()
+    Public Sub ToolbarButtons_OpenTheirRegisters_GravaTelaPicturesTheScreen_AndEmpresaShowsThePicker()
         Dim lMDI As MDICadastros = Sessao.AbreEmpresa()
         Dim lBotoes As New Dictionary(Of String, Type) From {
             {"BANCO", GetType(f77BancoCadastro)}, {"CADEMPRESA", GetType(f77Empresas)}, {"LOTACAO", GetType(f77LotacaoCadastro)},
@@ -52,11 +52,31 @@ Public Class MainWindowTests
             Application.DoEvents()
             Dim lForm As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.GetType() Is lBotao.Value)
             Assert.True(lForm IsNot Nothing, lBotao.Key)
+            If lBotao.Key = "FORNECEDOR" Then GravaTela(lMDI)
             VBLibrary.VB6Methods.Unload6(lForm)
         Next
         Assert.False(lMDI.picSelEmp.Visible)
         lMDI.Toolbar.Buttons.Item("EMPRESA").Item.PerformClick()
         Assert.True(lMDI.picSelEmp.Visible)
+    End Sub
+
+    ''' <summary>Grava Tela over an open register: the picture holds what the screen shows, not one plain colour.</summary>
+    Private Shared Sub GravaTela(ByVal pMDI As MDICadastros)
+        For i As Integer = 1 To 5
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Next
+        pMDI.Toolbar.Buttons.Item("GRAVATELA").Item.PerformClick()
+        Using lTela As New Drawing.Bitmap(Sessao.Mensagens.Last().Replace("Tela gravada em ", ""))
+            Assert.Equal(pMDI.ClientSize, lTela.Size)
+            Dim lCores As New HashSet(Of Integer)
+            For x As Integer = 0 To lTela.Width - 1 Step 5
+                For y As Integer = 0 To lTela.Height - 1 Step 5
+                    lCores.Add(lTela.GetPixel(x, y).ToArgb())
+                Next
+            Next
+            Assert.True(lCores.Count > 10, lCores.Count & " colours")
+        End Using
     End Sub
 
     <Fact>
