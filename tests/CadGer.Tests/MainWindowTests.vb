@@ -134,29 +134,39 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub RestrictedHours_LockTheModule_AndTheInternalLoginUnlocks()
-        ' The user may not work now: the lock timer locks at once, and unlocks through the internal login.
+    Public Sub RestrictedHours_LockTheModule_UntilTheSignInIsAnswered()
+        ' The user may not work now: the lock timer locks at once; only a user named in the sign-in unlocks.
         Sessao.FechaMDI()
         Sessao.Conecta()
-        Sessao.Sql("DELETE FROM SEG_RESTRICAO_HORARIO")
+        Sessao.Sql("DELETE FROM SEG_RESTRICAO_HORARIO") : Sessao.Sql("DELETE FROM SEG_USUARIO_PERFIL WHERE CodUsuario = 'OUTRO'")
         Sessao.Sql("INSERT INTO SEG_RESTRICAO_HORARIO (CodUsuario, DiaSemana, HoraInicial, HoraFinal) VALUES ('ADMIN', " & Weekday(Now) & ", '00:00', '23:59')")
+        Sessao.Sql("INSERT INTO SEG_USUARIO_PERFIL (CodUsuario, CodPerfil) VALUES ('OUTRO', 'RH')")
         Try
             CR77LibLogin.HSIS.UsrNivel = 1
             Dim lMDI As MDICadastros = Sessao.AbreEmpresa()
             Assert.True(lMDI.Timer1.Enabled)
-            ' While a generation process runs the login waits: the module stays locked.
+            lMDI.Timer1.Enabled = False ' The test ticks it.
+            ' While a generation process runs the sign-in waits: the module stays locked.
             CR77LibLogin.I_ProcGeracaoAtivo = 1
             Tique(lMDI)
             Assert.True(CR77LibLogin.I_ModBloqInatRestAcesso)
             Assert.Equal("BLOQUEADO", lMDI.stBar.Panels.Item(3).Text)
             Assert.False(lMDI.mnuCadastros.Enabled)
             CR77LibLogin.I_ProcGeracaoAtivo = 0
-            Tique(lMDI)
+            ' Locked across the ticks while the sign-in is open, and after its Cancel.
+            Assert.Equal("BLOQUEADO", Entra(lMDI, Nothing))
+            Assert.Equal("BLOQUEADO", lMDI.stBar.Panels.Item(3).Text)
+            Assert.False(lMDI.mnuCadastros.Enabled)
+            ' Another user answers: the module is his.
+            Assert.Equal("BLOQUEADO", Entra(lMDI, "outro"))
             Assert.False(CR77LibLogin.I_ModBloqInatRestAcesso)
             Assert.Equal("ATIVO", lMDI.stBar.Panels.Item(3).Text)
+            Assert.Equal("OUTRO", CR77LibLogin.HSIS.UsrNome)
             Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM AUDITORIA WHERE Texto = 'Módulo desbloqueado'")))
+            Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM AUDITORIA WHERE Texto = 'Módulo desbloqueado' AND CodUsuario = 'OUTRO'")))
         Finally
-            Sessao.Sql("DELETE FROM SEG_RESTRICAO_HORARIO")
+            Sessao.Sql("DELETE FROM SEG_RESTRICAO_HORARIO") : Sessao.Sql("DELETE FROM SEG_USUARIO_PERFIL WHERE CodUsuario = 'OUTRO'")
+            CR77LibLogin.HSIS.UsrNome = "ADMIN"
             CR77LibLogin.HSIS.UsrNivel = 0
             CR77LibLogin.I_ProcGeracaoAtivo = 0
             Sessao.FechaMDI()
@@ -167,6 +177,29 @@ Public Class MainWindowTests
         GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(pMDI.Timer1, New Object() {EventArgs.Empty})
         Application.DoEvents()
     End Sub
+
+    ''' <summary>
+    ''' Ticks the lock timer; while its sign-in is open, ticks twice more, then answers it with the user
+    ''' (Nothing cancels). Returns the status the module showed just before the answer.
+    ''' </summary>
+    Private Shared Function Entra(ByVal pMDI As MDICadastros, ByVal pUsuario As String) As String
+        Dim lStatus As String = Nothing
+        Dim lVigia As New Timer With {.Interval = 100}
+        AddHandler lVigia.Tick, Sub()
+                                    Dim lLogin = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Text.StartsWith("Login") AndAlso f.Visible)
+                                    If lLogin Is Nothing Then Return
+                                    lVigia.Stop()
+                                    Tique(pMDI) : Tique(pMDI)
+                                    lStatus = pMDI.stBar.Panels.Item(3).Text
+                                    If pUsuario Is Nothing Then lLogin.CancelButton.PerformClick() : Return
+                                    lLogin.Controls.OfType(Of TextBox)().First().Text = pUsuario
+                                    lLogin.AcceptButton.PerformClick()
+                                End Sub
+        lVigia.Start()
+        Tique(pMDI)
+        lVigia.Dispose()
+        Return lStatus
+    End Function
 
     <Fact>
     Public Sub FirstShow_WarnsOfDismissedApproversWithPendencies()
