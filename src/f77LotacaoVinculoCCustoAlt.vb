@@ -1,6 +1,6 @@
 Partial Friend Class f77LotacaoVinculoCCustoAlt
     Inherits VBLibrary.VB6Form
-    Private oMapCusAlt As New o76MapaCustoAlt
+    Protected oMapCusAlt As Object = New o76MapaCustoAlt
     Dim ccustomask As String = ""
     Dim ccustoformat As String = ""
     Dim vtCodCC() As String
