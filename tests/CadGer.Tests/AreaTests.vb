@@ -23,9 +23,7 @@ Public Class AreaTests
     End Sub
 
     Private Shared Function Texto(ByVal pGrade As VBLibrary.VB6MSFlexGrid, ByVal pLinha As Integer, ByVal pColuna As Integer) As String
-        pGrade.Row = pLinha
-        pGrade.Col = pColuna
-        Return Trim(pGrade.Text)
+        Return Trim(Celula(pGrade, pLinha, pColuna))
     End Function
 
     <Fact>
@@ -47,7 +45,7 @@ Public Class AreaTests
 
             ' The area's lotações: the link screen lists the company's lotações and saves the marked ones.
             Sessao.ClicaGrade(f.grCot, 1)
-            LotacaoTests.NoModal(Of f77LotacaoVinculoArea)(Sub() f.cmdVincLotac.PerformClick(),
+            NaJanela(Of f77LotacaoVinculoArea)(Sub() f.cmdVincLotac.PerformClick(),
                 Sub(v)
                     Assert.Equal("ADM", v.txCodArea.Text)
                     Assert.Equal("Administração", v.txDenominacao.Text)

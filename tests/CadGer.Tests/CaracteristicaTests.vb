@@ -26,11 +26,6 @@ Public Class CaracteristicaTests
         Return 0
     End Function
 
-    Private Shared Function Celula(ByVal pGrade As VBLibrary.VB6MSFlexGrid, ByVal pLinha As Integer, ByVal pColuna As Integer) As String
-        pGrade.Row = pLinha : pGrade.Col = pColuna
-        Return pGrade.Text
-    End Function
-
     ''' <summary>
     ''' Picks the table pCodigo in the list and presses Características, which opens its items modally;
     ''' pAcao runs on that window, which is then closed.

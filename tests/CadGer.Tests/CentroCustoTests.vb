@@ -30,11 +30,6 @@ Public Class CentroCustoTests
         Sessao.Clica(f.CRTBAR1, "SALVA")
     End Sub
 
-    Private Function Celula(ByVal pGrade As VBLibrary.VB6MSFlexGrid, ByVal pLinha As Integer, ByVal pColuna As Integer) As String
-        pGrade.Row = pLinha : pGrade.Col = pColuna
-        Return pGrade.Text
-    End Function
-
     <Fact>
     Public Sub CentrosCusto_IncludeEditDeletePrint_UnderTheCodeMask()
         Dim f As f77CentroCustoCadastro = AbreCentrosCusto()

@@ -72,14 +72,6 @@ Public Class ChefiasTests
         Application.DoEvents()
     End Sub
 
-    ''' <summary>A click on the text of the tree's node with key pChave.</summary>
-    Private Shared Sub ClicaNo(ByVal pArvore As VBLibrary.VB6TreeView, ByVal pChave As String)
-        Dim lNo As VBLibrary.VB6Node = pArvore.Nodes(pChave)
-        Dim lMetodo = GetType(TreeView).GetMethod("OnNodeMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-        lMetodo.Invoke(pArvore, New Object() {New TreeNodeMouseClickEventArgs(lNo, MouseButtons.Left, 1, lNo.Bounds.Left + 2, lNo.Bounds.Top + 2)})
-        Application.DoEvents()
-    End Sub
-
     Private Shared Function TemNo(ByVal pArvore As VBLibrary.VB6TreeView, ByVal pChave As String) As Boolean
         Return pArvore.Nodes.Cast(Of VBLibrary.VB6Node)().Any(Function(n) n.Key = pChave)
     End Function

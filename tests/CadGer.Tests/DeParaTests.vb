@@ -21,10 +21,7 @@ Public Class DeParaTests
     End Sub
 
     Private Function Linha1(ByVal f As frmCadDePara) As String
-        f.msfDados.Row = 1
-        f.msfDados.Col = 0 : Dim lDe As String = f.msfDados.Text
-        f.msfDados.Col = 2
-        Return lDe & ">" & f.msfDados.Text
+        Return Celula(f.msfDados, 1, 0) & ">" & Celula(f.msfDados, 1, 2)
     End Function
 
     Private Sub Inclui(ByVal f As frmCadDePara, ByVal pLinha As Integer, ByVal pDestino As String)

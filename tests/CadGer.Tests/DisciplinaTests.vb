@@ -18,11 +18,6 @@ Public Class DisciplinaTests
         Return f
     End Function
 
-    Private Function Celula(ByVal pGrade As VBLibrary.VB6MSFlexGrid, ByVal pLinha As Integer, ByVal pColuna As Integer) As String
-        pGrade.Row = pLinha : pGrade.Col = pColuna
-        Return pGrade.Text
-    End Function
-
     Private Function Links() As Object
         Return Sessao.Valor("SELECT string_agg(CodEmpresaLotacao || '/' || CodLotacao || '/' || cadCodDetAssunto, ',' ORDER BY CodLotacao) FROM CST_DISCIPLINA_X_LOTACAO")
     End Function

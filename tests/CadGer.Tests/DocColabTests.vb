@@ -114,7 +114,7 @@ Public Class DocColabTests
 
         Sessao.ClicaGrade(f.grCot, 1)
         Assert.True(f.cmdRelat.Enabled)
-        RelDocUsuarioTests.NaJanela(Of f77DocColabDetalhe)(
+        NaJanela(Of f77DocColabDetalhe)(
             Sub() f.cmdRelat.PerformClick(),
             Sub(d)
                 Assert.Equal("ADM", d.stBar.Panels(1).Text)

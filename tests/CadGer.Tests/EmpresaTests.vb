@@ -23,11 +23,6 @@ Public Class EmpresaTests
         If Not f.IsDisposed Then VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
-    Private Function Celula(ByVal pGrade As VBLibrary.VB6MSFlexGrid, ByVal pLinha As Integer, ByVal pColuna As Integer) As String
-        pGrade.Row = pLinha : pGrade.Col = pColuna
-        Return pGrade.Text
-    End Function
-
     <Fact>
     Public Sub Empresas_EditLoadsSeededCompany_SaveStopsAtActivationKey_ManagerSavesWhenCalled()
         Dim f As f77Empresas = AbreEmpresas()

@@ -49,11 +49,8 @@ Public Class FornecedorTests
 
     ''' <summary>A click on a supplier of the tree, by code.</summary>
     Private Sub ClicaNo(ByVal f As f77FornecedorCadastro, ByVal pCodigo As String)
-        Dim lNo As VBLibrary.VB6Node = f.TVPrest.Nodes("P" & pCodigo)
-        lNo.EnsureVisible()
-        Dim lMetodo = GetType(TreeView).GetMethod("OnNodeMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-        lMetodo.Invoke(f.TVPrest, New Object() {New TreeNodeMouseClickEventArgs(lNo, MouseButtons.Left, 1, lNo.Bounds.Left + 2, lNo.Bounds.Top + 2)})
-        Application.DoEvents()
+        f.TVPrest.Nodes("P" & pCodigo).EnsureVisible()
+        Sessao.ClicaNo(f.TVPrest, "P" & pCodigo)
     End Sub
 
     Private Function Fornecedores(ByVal f As f77FornecedorCadastro) As String

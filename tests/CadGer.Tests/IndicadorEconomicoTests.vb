@@ -17,11 +17,6 @@ Public Class IndicadorEconomicoTests
         Return lForm
     End Function
 
-    Private Function Celula(ByVal pGrade As VBLibrary.VB6MSFlexGrid, ByVal pLinha As Integer, ByVal pColuna As Integer) As String
-        pGrade.Row = pLinha : pGrade.Col = pColuna
-        Return pGrade.Text
-    End Function
-
     Private Sub IncluiIndicador(ByVal f As f77IndicEconCadastro, ByVal pCodigo As String, ByVal pNome As String, ByVal pTipo As Integer, ByVal pMoeda As Short)
         Sessao.Clica(f.CRTBAR1, "INCLUI")
         f.txCodIndic.Text = pCodigo

@@ -43,35 +43,6 @@ Public Class LinhaNegocioTests
                    "('1', '001', 'Sede', 0), ('1', '002', 'Obra Norte', 0), ('1', '003', 'Obra Sul', 0), ('2', '009', 'Outra empresa', 0)")
     End Sub
 
-    Private Function Celula(ByVal pGrade As VBLibrary.VB6MSFlexGrid, ByVal pLinha As Integer, ByVal pColuna As Integer) As String
-        pGrade.Row = pLinha : pGrade.Col = pColuna
-        Return pGrade.Text
-    End Function
-
-    ''' <summary>Runs pAbre, which shows a modal T, and pAcao on that window once it is open.</summary>
-    Private Sub NaJanelaModal(Of T As Form)(ByVal pAbre As Action, ByVal pAcao As Action(Of T))
-        Dim lFeito As Boolean = False
-        Dim lErro As Exception = Nothing
-        Dim lTimer As New Timer With {.Interval = 100}
-        AddHandler lTimer.Tick, Sub()
-                                    Dim lJanela As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
-                                    If lJanela Is Nothing OrElse Not lJanela.Visible Then Return
-                                    lTimer.Stop()
-                                    Try
-                                        pAcao(lJanela)
-                                    Catch ex As Exception
-                                        lErro = ex
-                                        lJanela.Close()
-                                    End Try
-                                    lFeito = True
-                                End Sub
-        lTimer.Start()
-        pAbre()
-        lTimer.Dispose()
-        If lErro IsNot Nothing Then Throw New Exception("Na janela modal: " & lErro.Message, lErro)
-        Assert.True(lFeito, GetType(T).Name & " não abriu: " & String.Join(" | ", Sessao.Mensagens))
-    End Sub
-
     Private Function AbreLinhas() As F77LinhaNegocio
         AbreComLotacoes()
         ' As the menu entry (Cadastros > Linhas de Negócio) opens it.
@@ -137,7 +108,7 @@ Public Class LinhaNegocioTests
         Assert.True(f.cmdVincLinha.Enabled)
 
         ' The company's active lotações are listed; two are marked, then kept on exit.
-        NaJanelaModal(Of f77LotacaoVinculoLinhaNeg)(Sub() f.cmdVincLinha.PerformClick(),
+        NaJanela(Of f77LotacaoVinculoLinhaNeg)(Sub() f.cmdVincLinha.PerformClick(),
             Sub(v)
                 Assert.Equal("L01", v.txCodLinha.Text)
                 Assert.Equal("001", Celula(v.grCot, 1, 0))
@@ -152,7 +123,7 @@ Public Class LinhaNegocioTests
 
         ' Opened again, it shows the links; unmarking one deletes it at once.
         Sessao.ClicaGrade(f.grCot, 1)
-        NaJanelaModal(Of f77LotacaoVinculoLinhaNeg)(Sub() f.cmdVincLinha.PerformClick(),
+        NaJanela(Of f77LotacaoVinculoLinhaNeg)(Sub() f.cmdVincLinha.PerformClick(),
             Sub(v)
                 Assert.Equal("X", Celula(v.grCot, 1, 2))
                 Assert.Equal("", Celula(v.grCot, 2, 2))
@@ -259,7 +230,7 @@ Public Class LinhaNegocioTests
         Assert.Equal("", Celula(f.grCot, 2, 0))
 
         ' The layout of the import file, in a modal window.
-        NaJanelaModal(Of f77LayoutLinhNegProj)(Sub() f.cmdLayout.PerformClick(),
+        NaJanela(Of f77LayoutLinhNegProj)(Sub() f.cmdLayout.PerformClick(),
             Sub(l)
                 Assert.Equal(9, l.Grid1.Rows)
                 Assert.Equal("Código Centro de Custo(Novo)", Celula(l.Grid1, 6, 2))

@@ -23,11 +23,6 @@ Public Class LotacaoSindicatoMOTests
         Return f
     End Function
 
-    Private Function Celula(ByVal pGrade As VBLibrary.VB6MSFlexGrid, ByVal pLinha As Integer, ByVal pColuna As Integer) As String
-        pGrade.Row = pLinha : pGrade.Col = pColuna
-        Return pGrade.Text
-    End Function
-
     Private Function Vinculos() As Object
         Return Sessao.Valor("SELECT string_agg(CodEmpresaLotacao || '/' || CodLotacao || '/' || CodSindicato || '/' || CodMO, ',' ORDER BY CodLotacao) FROM LOTACAO_X_SINDICATO_X_MO")
     End Function

@@ -41,34 +41,6 @@ Public Class LotacaoTests
         Application.DoEvents()
     End Sub
 
-    ''' <summary>
-    ''' Runs pAcao on the modal form T once it is on screen, while pAbre, which opens it, waits for
-    ''' it to close; a failure inside closes the form and is raised here.
-    ''' </summary>
-    Friend Shared Sub NoModal(Of T As Form)(ByVal pAbre As Action, ByVal pAcao As Action(Of T))
-        Dim lErro As Exception = Nothing
-        Dim lVisto As Boolean = False
-        Dim lTimer As New Timer With {.Interval = 100}
-        AddHandler lTimer.Tick, Sub()
-                                    Dim lForm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
-                                    If lForm Is Nothing OrElse Not lForm.Visible Then Return
-                                    lTimer.Stop()
-                                    lVisto = True
-                                    Try
-                                        pAcao(lForm)
-                                    Catch ex As Exception
-                                        lErro = ex
-                                        If Not lForm.IsDisposed Then lForm.Hide()
-                                    End Try
-                                End Sub
-        lTimer.Start()
-        pAbre()
-        lTimer.Stop()
-        lTimer.Dispose()
-        Assert.True(lVisto, GetType(T).Name & " did not open. " & String.Join(" | ", Sessao.Mensagens))
-        If lErro IsNot Nothing Then Throw New Exception(GetType(T).Name & ": " & lErro.Message, lErro)
-    End Sub
-
     ''' <summary>The next pick list that opens is closed without a pick, as Esc does.</summary>
     Friend Shared Sub FechaALista()
         Dim lHandler As CRPLst80.PLLista.AbertaEventHandler = Nothing
@@ -91,9 +63,7 @@ Public Class LotacaoTests
     End Sub
 
     Private Shared Function Texto(ByVal pGrade As VBLibrary.VB6MSFlexGrid, ByVal pLinha As Integer, ByVal pColuna As Integer) As String
-        pGrade.Row = pLinha
-        pGrade.Col = pColuna
-        Return Trim(pGrade.Text)
+        Return Trim(Celula(pGrade, pLinha, pColuna))
     End Function
 
     <Fact>
@@ -269,7 +239,7 @@ Public Class LotacaoTests
         Dim lVinculados As Long, lParticipacao As Object = Nothing, lRecusas As Integer
         Try
             Sessao.ClicaGrade(f.grCot, 1)
-            NoModal(Of f77LotacaoVinculoCCusto)(Sub() f.cmdVcCCusto.PerformClick(),
+            NaJanela(Of f77LotacaoVinculoCCusto)(Sub() f.cmdVcCCusto.PerformClick(),
                 Sub(v)
                     Sessao.Clica(v.CRTBAR1, "INCLUI")
                     Sessao.EscolheNaLista(0)
@@ -318,7 +288,7 @@ Public Class LotacaoTests
             f = AbreLotacoes()
             Assert.True(f.cmdVcCCustoAlt.Visible)
             Sessao.ClicaGrade(f.grCot, 1)
-            NoModal(Of f77LotacaoVinculoCCustoAlt)(Sub() f.cmdVcCCustoAlt.PerformClick(),
+            NaJanela(Of f77LotacaoVinculoCCustoAlt)(Sub() f.cmdVcCCustoAlt.PerformClick(),
                 Sub(v)
                     For i As Integer = 0 To 1
                         Sessao.Clica(v.CRTBAR1, "INCLUI")
@@ -355,7 +325,7 @@ Public Class LotacaoTests
         Dim f As f77LotacaoCadastro = AbreLotacoes()
         Try
             Sessao.ClicaGrade(f.grCot, 1)
-            NoModal(Of f77LotacaoVinculoMDO)(Sub() f.cmdVincMDO.PerformClick(),
+            NaJanela(Of f77LotacaoVinculoMDO)(Sub() f.cmdVincMDO.PerformClick(),
                 Sub(v)
                     Assert.Equal("01.", Texto(v.grCot, 1, 0))
                     Sessao.ClicaGrade(v.grCot, 1)
@@ -369,7 +339,7 @@ Public Class LotacaoTests
                     Sessao.Clica(v.CRTBAR1, "SAI")
                 End Sub)
             Assert.Equal("I", Sessao.Valor("SELECT lmoCodMaoObra FROM LOTACAO_MDO WHERE lmoCodEmpresa = '1' AND lmoCodLotacao = '01'"))
-            NoModal(Of f77LotacaoVinculoMDO)(Sub() f.cmdVincMDO.PerformClick(),
+            NaJanela(Of f77LotacaoVinculoMDO)(Sub() f.cmdVincMDO.PerformClick(),
                 Sub(v)
                     Assert.Equal("Indireta", Texto(v.grCot, 1, 3))
                     Sessao.ClicaGrade(v.grCot, 1)
@@ -393,14 +363,14 @@ Public Class LotacaoTests
         Dim f As f77LotacaoCadastro = AbreLotacoes()
         Try
             Sessao.ClicaGrade(f.grCot, 1)
-            NoModal(Of f77LotacaoVinculoMDOMulti)(Sub() f.cmdVincMDO.PerformClick(),
+            NaJanela(Of f77LotacaoVinculoMDOMulti)(Sub() f.cmdVincMDO.PerformClick(),
                 Sub(v)
                     Sessao.ClicaGrade(v.grCot, 1)
                     Sessao.ClicaGrade(v.grCot, 2)
                     Sessao.Clica(v.CRTBAR1, "SAI")
                 End Sub)
             Assert.Equal(2L, CLng(Sessao.Valor("SELECT COUNT(*) FROM LOTACAO_MDO WHERE lmoCodLotacao = '01'")))
-            NoModal(Of f77LotacaoVinculoMDOMulti)(Sub() f.cmdVincMDO.PerformClick(),
+            NaJanela(Of f77LotacaoVinculoMDOMulti)(Sub() f.cmdVincMDO.PerformClick(),
                 Sub(v)
                     Assert.Equal("X", Texto(v.grCot, 2, 2))
                     Sessao.ClicaGrade(v.grCot, 1)
@@ -422,7 +392,7 @@ Public Class LotacaoTests
         Try
             Assert.True(f.cmdVincTime.Visible)
             Sessao.ClicaGrade(f.grCot, 1)
-            NoModal(Of f77LotacaoVinculoTimeMulti)(Sub() f.cmdVincTime.PerformClick(),
+            NaJanela(Of f77LotacaoVinculoTimeMulti)(Sub() f.cmdVincTime.PerformClick(),
                 Sub(v)
                     ' Only the enabled teams, until asked for all.
                     Assert.Equal("", Texto(v.grCot, 2, 0))
@@ -432,7 +402,7 @@ Public Class LotacaoTests
                     Sessao.Clica(v.CRTBAR1, "SAI")
                 End Sub)
             Assert.Equal("T1", Sessao.Valor("SELECT ltmCodTime FROM LOTACAO_TIME WHERE ltmCodEmpresa = '1' AND ltmCodLotacao = '01'"))
-            NoModal(Of f77LotacaoVinculoTimeMulti)(Sub() f.cmdVincTime.PerformClick(),
+            NaJanela(Of f77LotacaoVinculoTimeMulti)(Sub() f.cmdVincTime.PerformClick(),
                 Sub(v)
                     Assert.Equal("X", Texto(v.grCot, 1, 3))
                     Sessao.ClicaGrade(v.grCot, 1)
@@ -455,7 +425,7 @@ Public Class LotacaoTests
         Try
             f = AbreLotacoes()
             Sessao.ClicaGrade(f.grCot, 1)
-            NoModal(Of f77WLotacaoMetas)(Sub() f.cmdCst86MetasLotacao.PerformClick(),
+            NaJanela(Of f77WLotacaoMetas)(Sub() f.cmdCst86MetasLotacao.PerformClick(),
                 Sub(v)
                     lTitulo = v.lblLotacao.Caption
                     v.txMetas.Text = "Reduzir as horas extras em 10%."

@@ -35,12 +35,6 @@ Public Class NiveisAprovacaoTests
         Return Enumerable.Range(0, f.cbRotina.ListCount).First(Function(i) f.cbRotina.List(i).StartsWith(pRotina & " - "))
     End Function
 
-    Private Shared Function Celula(ByVal pGrade As VBLibrary.VB6MSFlexGrid, ByVal pLinha As Integer, ByVal pColuna As Integer) As String
-        pGrade.Row = pLinha
-        pGrade.Col = pColuna
-        Return pGrade.Text
-    End Function
-
     Private Shared Function Campo(ByVal pCampo As String, ByVal pRotina As Integer) As Integer
         Return CInt(Sessao.Valor("SELECT " & pCampo & " FROM WEB_APROVACAO WHERE Rotina = " & pRotina))
     End Function

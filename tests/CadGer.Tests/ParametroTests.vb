@@ -58,11 +58,6 @@ Public Class ParametroTests
         Assert.Equal(0, JanelasModais.Pendentes)
     End Sub
 
-    Private Function Celula(ByVal pGrade As VBLibrary.VB6MSFlexGrid, ByVal pLinha As Integer, ByVal pColuna As Integer) As String
-        pGrade.Row = pLinha : pGrade.Col = pColuna
-        Return pGrade.Text
-    End Function
-
     ' ---- Globais ----
 
     ''' <summary>Includes through f77ParametroGlobalEdita, the number picked in the list form.</summary>

@@ -35,11 +35,6 @@ Public Class ProjetoTests
         Sessao.Clica(f.CRTBAR1, "SALVA")
     End Sub
 
-    Private Function Celula(ByVal pGrade As VBLibrary.VB6MSFlexGrid, ByVal pLinha As Integer, ByVal pColuna As Integer) As String
-        pGrade.Row = pLinha : pGrade.Col = pColuna
-        Return pGrade.Text
-    End Function
-
     Private Function Arquivo(ParamArray pLinhas As String()) As String
         Dim lCaminho As String = IO.Path.Combine(IO.Path.GetTempPath(), "cadger_proj_" & Guid.NewGuid().ToString("N") & ".txt")
         IO.File.WriteAllLines(lCaminho, pLinhas)
@@ -155,15 +150,6 @@ Public Class ProjetoTests
         f.TxCodAtividade.Text = pCodigo
         f.TxDenominacaoAtv.Text = pNome
         Sessao.Clica(f.CRTBAR1, "SALVA")
-    End Sub
-
-    ''' <summary>A click on the text of the tree's node with that key.</summary>
-    Private Sub ClicaNo(ByVal pArvore As VBLibrary.VB6TreeView, ByVal pChave As String)
-        Dim lNo As VBLibrary.VB6Node = pArvore.Nodes(pChave)
-        Dim lArgs As New TreeNodeMouseClickEventArgs(lNo, MouseButtons.Left, 1, lNo.Bounds.Left + 5, lNo.Bounds.Top + 2)
-        Dim lMetodo = GetType(TreeView).GetMethod("OnNodeMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-        lMetodo.Invoke(pArvore, New Object() {lArgs})
-        Application.DoEvents()
     End Sub
 
     <Fact>

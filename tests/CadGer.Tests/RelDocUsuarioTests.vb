@@ -15,31 +15,6 @@ Public Class RelDocUsuarioTests
         Return lForm
     End Function
 
-    ''' <summary>Opens a modal form of type T by pAbre (which blocks until the form closes) and runs pAcao on it
-    ''' once it shows; a failure inside closes the form and is thrown here.</summary>
-    Friend Shared Sub NaJanela(Of T As Form)(ByVal pAbre As Action, ByVal pAcao As Action(Of T))
-        Dim lFalha As Exception = Nothing
-        Dim lVista As Boolean = False
-        Dim lTimer As New Timer With {.Interval = 50}
-        AddHandler lTimer.Tick, Sub()
-                                    Dim lForm = Application.OpenForms.OfType(Of T)().FirstOrDefault()
-                                    If lForm Is Nothing OrElse Not lForm.Visible Then Return
-                                    lTimer.Stop()
-                                    lTimer.Dispose()
-                                    lVista = True
-                                    Try
-                                        pAcao(lForm)
-                                    Catch ex As Exception
-                                        lFalha = ex
-                                        If Not lForm.IsDisposed Then lForm.Close()
-                                    End Try
-                                End Sub
-        lTimer.Start()
-        pAbre()
-        If lFalha IsNot Nothing Then Throw New Exception(GetType(T).Name & ": " & lFalha.Message, lFalha)
-        Assert.True(lVista, GetType(T).Name & " did not open")
-    End Sub
-
     Private Sub IncluiCabecalho(ByVal f As f77RelDocUsuario, ByVal pCodigo As String, ByVal pNome As String)
         Sessao.Clica(f.CRTBAR1, "INCLUI")
         f.txCodIdent.Text = pCodigo

@@ -103,6 +103,34 @@ Friend Module Sessao
         Application.DoEvents()
     End Sub
 
+    ''' <summary>
+    ''' Runs pAcao on the modal form T once it is on screen, while pAbre, which opens it, waits for
+    ''' it to close; a failure inside hides the form and is raised here.
+    ''' </summary>
+    Public Sub NaJanela(Of T As Form)(ByVal pAbre As Action, ByVal pAcao As Action(Of T))
+        Dim lErro As Exception = Nothing
+        Dim lVisto As Boolean = False
+        Dim lTimer As New Timer With {.Interval = 100}
+        AddHandler lTimer.Tick, Sub()
+                                    Dim lForm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                    If lForm Is Nothing OrElse Not lForm.Visible Then Return
+                                    lTimer.Stop()
+                                    lVisto = True
+                                    Try
+                                        pAcao(lForm)
+                                    Catch ex As Exception
+                                        lErro = ex
+                                        If Not lForm.IsDisposed Then lForm.Hide()
+                                    End Try
+                                End Sub
+        lTimer.Start()
+        pAbre()
+        lTimer.Stop()
+        lTimer.Dispose()
+        Assert.True(lVisto, GetType(T).Name & " did not open. " & String.Join(" | ", Mensagens))
+        If lErro IsNot Nothing Then Throw New Exception(GetType(T).Name & ": " & lErro.Message, lErro)
+    End Sub
+
     ''' <summary>The next pick list that opens picks row pLinha (0-based, in the order shown).</summary>
     Public Sub EscolheNaLista(ByVal pLinha As Integer)
         Dim lHandler As CRPLst80.PLLista.AbertaEventHandler = Nothing
@@ -126,6 +154,20 @@ Friend Module Sessao
         lMetodo.Invoke(pGrade, New Object() {EventArgs.Empty})
         Application.DoEvents()
     End Sub
+
+    ''' <summary>A click on the text of the tree's node with key pChave.</summary>
+    Public Sub ClicaNo(ByVal pArvore As VBLibrary.VB6TreeView, ByVal pChave As String)
+        Dim lNo As VBLibrary.VB6Node = pArvore.Nodes(pChave)
+        Dim lMetodo = GetType(TreeView).GetMethod("OnNodeMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        lMetodo.Invoke(pArvore, New Object() {New TreeNodeMouseClickEventArgs(lNo, MouseButtons.Left, 1, lNo.Bounds.Left + 2, lNo.Bounds.Top + 2)})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The text of a grid's cell.</summary>
+    Public Function Celula(ByVal pGrade As VBLibrary.VB6MSFlexGrid, ByVal pLinha As Integer, ByVal pColuna As Integer) As String
+        pGrade.Row = pLinha : pGrade.Col = pColuna
+        Return pGrade.Text
+    End Function
 
     ''' <summary>The single value a query returns.</summary>
     Public Function Valor(ByVal pSql As String) As Object
