@@ -268,6 +268,8 @@ TrataErro:
                         Else
                             oAudit.CR_Registra("Módulo bloqueado por limite do tempo de inatividade")
                         End If
+                    Else
+                        Exit Sub
                     End If
                 Else
                     ' CR_f77VerificaRestrHorario returning True means the current time is

@@ -152,6 +152,7 @@ Public Class MainWindowTests
             Assert.True(CR77LibLogin.I_ModBloqInatRestAcesso)
             Assert.Equal("BLOQUEADO", lMDI.stBar.Panels.Item(3).Text)
             Assert.False(lMDI.mnuCadastros.Enabled)
+            Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM AUDITORIA WHERE Texto = 'Módulo bloqueado por entrada em horário restrito'")))
             CR77LibLogin.I_ProcGeracaoAtivo = 0
             ' Locked across the ticks while the sign-in is open, and after its Cancel.
             Assert.Equal("BLOQUEADO", Entra(lMDI, Nothing))
@@ -164,11 +165,38 @@ Public Class MainWindowTests
             Assert.Equal("OUTRO", CR77LibLogin.HSIS.UsrNome)
             Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM AUDITORIA WHERE Texto = 'Módulo desbloqueado'")))
             Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM AUDITORIA WHERE Texto = 'Módulo desbloqueado' AND CodUsuario = 'OUTRO'")))
+            ' The next ticks leave it his: no sign-in, no lock.
+            Assert.Null(Entra(lMDI, Nothing))
+            Assert.Equal("ATIVO", lMDI.stBar.Panels.Item(3).Text)
         Finally
             Sessao.Sql("DELETE FROM SEG_RESTRICAO_HORARIO") : Sessao.Sql("DELETE FROM SEG_USUARIO_PERFIL WHERE CodUsuario = 'OUTRO'")
             CR77LibLogin.HSIS.UsrNome = "ADMIN"
             CR77LibLogin.HSIS.UsrNivel = 0
             CR77LibLogin.I_ProcGeracaoAtivo = 0
+            Sessao.FechaMDI()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RestrictedOnAnotherWeekday_TheModuleStaysUnlocked()
+        Sessao.FechaMDI()
+        Sessao.Conecta()
+        Sessao.Sql("DELETE FROM SEG_RESTRICAO_HORARIO")
+        Sessao.Sql("INSERT INTO SEG_RESTRICAO_HORARIO (CodUsuario, DiaSemana, HoraInicial, HoraFinal) VALUES ('ADMIN', " & (Weekday(Now) Mod 7) + 1 & ", '00:00', '23:59')")
+        Dim lPrivilegio As String = CR77LibLogin.HSIS.UsrPrivilegioNivel
+        Try
+            CR77LibLogin.HSIS.UsrNivel = 1 : CR77LibLogin.HSIS.UsrPrivilegioNivel = "111111111"
+            Dim lMDI As MDICadastros = Sessao.AbreEmpresa()
+            Assert.True(lMDI.Timer1.Enabled)
+            lMDI.Timer1.Enabled = False ' The test ticks it.
+            Assert.Null(Entra(lMDI, Nothing))
+            Assert.Null(Entra(lMDI, Nothing))
+            Assert.False(CR77LibLogin.I_ModBloqInatRestAcesso)
+            Assert.Equal("ATIVO", lMDI.stBar.Panels.Item(3).Text)
+            Assert.True(lMDI.mnuCadastros.Enabled)
+        Finally
+            Sessao.Sql("DELETE FROM SEG_RESTRICAO_HORARIO")
+            CR77LibLogin.HSIS.UsrNivel = 0 : CR77LibLogin.HSIS.UsrPrivilegioNivel = lPrivilegio
             Sessao.FechaMDI()
         End Try
     End Sub
