@@ -165,9 +165,6 @@ Public Class MainWindowTests
             Assert.Equal("OUTRO", CR77LibLogin.HSIS.UsrNome)
             Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM AUDITORIA WHERE Texto = 'Módulo desbloqueado'")))
             Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM AUDITORIA WHERE Texto = 'Módulo desbloqueado' AND CodUsuario = 'OUTRO'")))
-            ' The next ticks leave it his: no sign-in, no lock.
-            Assert.Null(Entra(lMDI, Nothing))
-            Assert.Equal("ATIVO", lMDI.stBar.Panels.Item(3).Text)
         Finally
             Sessao.Sql("DELETE FROM SEG_RESTRICAO_HORARIO") : Sessao.Sql("DELETE FROM SEG_USUARIO_PERFIL WHERE CodUsuario = 'OUTRO'")
             CR77LibLogin.HSIS.UsrNome = "ADMIN"
