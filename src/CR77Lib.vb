@@ -40,6 +40,9 @@ Module CR77Lib
 
     Exit Sub
 ErrorCtrl:
+    If Not oHS Is Nothing Then
+      If oHS.State = ADODB.ObjectStateEnum.adStateOpen Then oHS.Close()
+    End If
     MsgBox("Não é possível encontrar codigo helpcontextid da tela selecionada")
     Exit Sub
   End Sub
