@@ -182,7 +182,7 @@ Trata_Erros:
         grCot.Rows = grCot.Height / 230
         grCot.set_FixedAlignment(0, MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter)
         grCot.set_FixedAlignment(1, MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter)
-        grCot.set_FixedAlignment(1, MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter)
+        grCot.set_FixedAlignment(2, MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter)
         grCot.set_ColWidth(0, 1800)
         grCot.set_ColWidth(1, 3350)
         grCot.set_ColWidth(2, 1140)
@@ -211,6 +211,7 @@ Trata_Erros:
         With grCot
             .Col = 0
             If .Text = "" Then
+                cmdVincLinha.Enabled = False
                 CRTBAR1.CR_SetBarra("1222201")
                 Exit Sub
             End If
