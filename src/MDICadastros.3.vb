@@ -55,10 +55,12 @@ Partial Friend Class MDICadastros
                 ' services have been run.
                 If Not oModObj.CR_f77ExisteColunaTabela("SINDICATO", "sinEstabilDirSindic") Then
                     MsgBox("Por favor, execute o serviço de atualização 704", vbCritical + vbOKOnly, "Crítica")
+                    Me.Cursor = System.Windows.Forms.Cursors.Default
                     Exit Sub
                 End If
                 If Not oModObj.CR_f77ExisteColunaTabela("SINDICATO_PARAM_GERAIS", "spgParametro") Then
                     MsgBox("Por favor, execute o serviço de atualização 716", vbCritical + vbOKOnly, "Crítica")
+                    Me.Cursor = System.Windows.Forms.Cursors.Default
                     Exit Sub
                 End If
                 f77SindicatoNew.Show()
@@ -96,6 +98,7 @@ Partial Friend Class MDICadastros
                 If oModObj.CR_f77ExisteColunaTabela("SIS_CONTROLE_SERVICO", "*") Then
                     If Not oModObj.CR_f77ExecutouServico("7770", 620) Then
                         MsgBox("Para utilizar esta funcionalidade, por favor, rodar o serviço 620", vbCritical + vbOKOnly, "Crítica")
+                        Me.Cursor = System.Windows.Forms.Cursors.Default
                         Exit Sub
                     End If
                     CadGer.F77CadLOT_SDT_MO.Show()
@@ -243,7 +246,7 @@ TrataErro:
     ''' </summary>
     Private Sub Timer1_Timer() Handles Timer1.Timer
         Dim li As LASTINPUTINFO
-        Dim lTick As Short
+        Dim lTick As Integer
         Dim X As VBLibrary.VB6Form
         Dim proid As CRLgnMgr80.CRPerfil
 
@@ -455,7 +458,7 @@ TrataErro:
     Private Function fRelacaoAprovadoresDemitidosComPend() As List(Of Integer)
 
         Dim ssql As String = ""
-        Dim tmpRec As ADODB.Recordset
+        Dim tmpRec As ADODB.Recordset = Nothing
         Dim tmpLista As List(Of Integer)
 
         tmpLista = New List(Of Integer)
@@ -476,6 +479,10 @@ TrataErro:
         Catch e As Exception
             ' The error is shown and the rows read so far are still returned.
             oErr.CR_ExibeErros(Err.Number, Err.Description, 0, "fRelacaoAprovadoresDemitidosComPend", 0)
+        Finally
+            If tmpRec IsNot Nothing AndAlso tmpRec.State = ADODB.ObjectStateEnum.adStateOpen Then
+                tmpRec.Close()
+            End If
         End Try
 
         Return tmpLista
