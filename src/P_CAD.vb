@@ -635,7 +635,7 @@ Function P_fVerificaAcesso() As Boolean
                 Case "RELESP"
                     If fPrivado = 0 Then
                         P_Priv.RelatEsp = P_Rec(Conta).Privilegio
-                        If Not CR77Lib.CR_f76ChecaUsrPriv(P_Priv.RelatEsp, CRSegMgr80.crEnumPrivilegios.critem, 1) Then
+                        If Not CR77Lib.CR_f76ChecaUsrPriv(P_Priv.RelatEsp, CRSegMgr80.crEnumPrivilegios.crPermissaoLeitura, 1) Then
                             CR77LibView.FMDI.Controls6("mnuRelOpc", 0).Enabled = False
                         End If
                     End If

@@ -57,7 +57,6 @@ Namespace CRSegMgr80
         priImprime = 5
         crPrivExportar = 6
         crETAcessAll = 7
-        critem = 8
         msTraduz = 9
     End Enum
 
