@@ -39,7 +39,7 @@ Sub Main()
 	If Not IsNothing(svCommand) Then
 		' Part 0 is whatever precedes the first separator and is ignored. Parts 1 to 4 hold data
 		' source, station, user and level.
-		If UBound(svCommand) > 0 Then
+		If UBound(svCommand) >= 4 Then
 			HConexLoginAtivo.FonteDados = CStr(svCommand(1) & "")
 			' Prefixing 0 turns an empty part into "0" instead of an empty string, and "5" becomes
 			' "05".
@@ -57,6 +57,7 @@ Sub Main()
 			If Not CR_f77AbreConexao(0, False, 0, False, "", "") Then Exit Sub
 		Catch ex As TypeInitializationException
 			System.Windows.Forms.MessageBox.Show(ex.Message)
+			Exit Sub
 		End Try
 
 		' *** Faz o processo de Login do Usuário do Sistema
