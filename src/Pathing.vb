@@ -37,7 +37,7 @@ Module Pathing
                     folder = New System.IO.DirectoryInfo(originalPath)
                     ' Adds the part after the drive root, e.g. Z:\dados\a.txt with Z mapped to
                     ' \\server\share gives \\server\share\dados\a.txt.
-                    relativePath = IO.Path.GetFullPath(originalPath).Substring(IO.Path.GetPathRoot(originalPath).Length)
+                    relativePath = IO.Path.GetFullPath(originalPath).Substring(2)
                     Return pathRoot.ToString.Trim & relativePath
                 End If
 				
