@@ -391,8 +391,8 @@ logErr1:
                 ' TipoBancoAgencia is 1-based: 1 selects opTpBanco(0) and 2 selects opTpBanco(1).
                 ' Any other value raises an error and goes to logErr1.
                 opTpBanco(.TipoBancoAgencia - 1).Value = True
-                ' frBanco is enabled here whatever the type.
-                Me.frBanco.Enabled = True
+                ' frBanco is enabled here only for the bank type.
+                Me.frBanco.Enabled = opTpBanco(0).Value
                 ' Masks are looked up only when the type is not 2. A nonzero return means the
                 ' lookup for this code failed, so the "global" mask is tried next. If that also
                 ' fails, a message is shown and no field is filled.
