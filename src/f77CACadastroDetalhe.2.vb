@@ -85,7 +85,7 @@ Partial Friend Class f77CACadastroDetalhe
                         Me.cmdPlstPr(1).Visible = False
                         Me.cmdPlstPr(2).Visible = False
                         Me.cmdPlstPr(3).Visible = False
-                    ElseIf P_CAD.P_cahIdTab = "TPPAISES" Then
+                    ElseIf P_CAD.P_cahIdTab = "TBPAISES" Then
                         Me.txCodRAIS.MaxLength = 3
                     ElseIf P_CAD.P_cahIdTab = "TPEQUIP" Or P_CAD.P_cahIdTab = "HSTSALAR" Then
                         Me.txCodRAIS.MaxLength = 1
