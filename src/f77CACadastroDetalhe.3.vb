@@ -584,8 +584,8 @@ Partial Class f77CACadastroDetalhe
                 End With
         End Select
 
-        ' This 30 and the txDenom values in the Select below are all overwritten by the If that
-        ' follows. Only the txCodCaract and txCodRAIS limits set here reach the user.
+        ' This 30 is always overwritten by the If that follows. The txDenom values in the Select
+        ' below are overwritten only for the tables that If lists.
         txDenom.MaxLength = 30
         Select Case P_CAD.P_cahIdTab
             ' For TPOCDISC, the 50 set below is the same value the final If assigns to any table
@@ -766,10 +766,10 @@ Partial Class f77CACadastroDetalhe
                 txCodCaract.MaxLength = 10
         End Select
 
-        ' This If always assigns txDenom.MaxLength, so it replaces the 30 set before the Select
-        ' and every txDenom value set inside it. For example, GRCHEFIA gets 40 in the Select but
-        ' ends at 50 here, and TPAFHNET's 100 survives only because it is also listed below. A new
-        ' description length therefore has to be set in this block.
+        ' This If replaces the 30 set before the Select, and the txDenom value set inside it for
+        ' the tables it lists. For example, GRCHEFIA keeps its 40 from the Select, and TPAFHNET's
+        ' 100 is also listed below. A description length for a listed table therefore has to be
+        ' set in this block.
         If P_CAD.P_cahIdTab = "SUBCONTR" Or P_CAD.P_cahIdTab = "PROCPED" Or _
            P_CAD.P_cahIdTab = "TPAFHNET" Or P_CAD.P_cahIdTab = "TPCTTRCT" Or _
            P_CAD.P_cahIdTab = "TPRSESOC" Or P_CAD.P_cahIdTab = "RBSOCIAL" Or _
@@ -787,7 +787,7 @@ Partial Class f77CACadastroDetalhe
         ElseIf P_CAD.P_cahIdTab = "FTRSMATR" Or P_CAD.P_cahIdTab = "TPACTRAB" Or _
                P_CAD.P_cahIdTab = "TPBNPRPP" Or P_CAD.P_cahIdTab = "TPCTRPRZ" Then
             txDenom.MaxLength = 250
-        Else
+        ElseIf txDenom.MaxLength = 30 Then
             txDenom.MaxLength = 50
         End If
 
