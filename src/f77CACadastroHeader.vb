@@ -420,6 +420,8 @@ ERRO_MONTA_GRID:
 	
     Private Sub grCot_DblClick() Handles grCot.DblClick
         ' A double click behaves like the Características button.
+        grCot.Col = 0
+        If Trim(grCot.Text) = "" Then Exit Sub
         Call cmdCaract_Click()
     End Sub
 	
