@@ -24,6 +24,7 @@ Friend Class f77CadBranch
 	''' sLimpaTela clear it.
 	''' </summary>
 	Private lfLoading As Boolean '// Controla quando esta carregando dados no grid
+	Private lfBuscandoGrid As Boolean '// True enquanto sBuscaBranch preenche o grid
 	Private lsUsrPrivInd As String = ""
 	Private tabela As String = ""
 	Private Sql As String = ""
@@ -38,6 +39,7 @@ Friend Class f77CadBranch
 
 		On Error GoTo SysErro
 		MousePointer = VBRUN.MousePointerConstants.vbHourglass
+		lfBuscandoGrid = True
 
 		With grFilial
 			' Dropping to one row clears the data rows of a previous load before the grid is
@@ -84,6 +86,7 @@ Friend Class f77CadBranch
 		End With
 
 SysSai:
+		lfBuscandoGrid = False
 		MousePointer = VBRUN.MousePointerConstants.vbDefault
 		Exit Sub
 
@@ -381,6 +384,8 @@ SysErro:
 	' Carrega detalhes da Branch selecionado no grid
 	'=========================================================
 	Private Sub grFilial_Click() Handles grFilial.Click
+		' The grid is still being filled from oCadBranch.
+		If lfBuscandoGrid Then Exit Sub
 		With grFilial
 			.Col = 0
 			' An empty code cell is one of the blank padding rows below the last branch.
