@@ -51,10 +51,11 @@ Friend Class f77CadCadastroEmail
     Private Sub cmbTipoEmail_Click() Handles cmbTipoEmail.Click
 
         ' Every selection first re-enables these fields, so a type chosen earlier cannot leave
-        ' them disabled. Only cases 10 and 12 to 14 turn them off again.
+        ' them disabled. Only the cases below turn some of them off again.
         Me.txAnexoEmail.Enabled = True
         Me.cmdAnexo.Enabled = True
         Me.txTextoEmail1.Enabled = True
+        Me.chkAutomatico.Enabled = True
 
         ' ListIndex is zero-based and equals TipoEmail minus 1, so cases 0, 2, 3, 4, 5, 9 and 15
         ' are types 1, 3, 4, 5, 6, 10 and 16. Case 1 is type 2, case 10 is type 11, and cases 12
@@ -337,6 +338,7 @@ TratErro:
         CR77Lib.CR_s77SetLeftPos(Me, 0)
 
         ' Carrega as configuraes de impressao do formulario
+        Report1 = New CRRelMgr80.CRGerenciadorRelatorios
         CR77LibRelats.CR_s77SetRPreviewDim(Report1, lblTitulo.Caption)
 
         ' The designer opens on tab 1. This forces the grid tab and keeps the detail tab disabled
@@ -347,8 +349,6 @@ TratErro:
 
         ' Pega o privilegio de seguranca de acesso
         sUsrPrivInd = P_CAD.P_Priv.CadEmail
-
-        Report1 = New CRRelMgr80.CRGerenciadorRelatorios
 
         Me.cmbTipoEmail.AddItem("1-Aviso de admissão", -1)
         Me.cmbTipoEmail.set_ItemData(Me.cmbTipoEmail.NewIndex, 1)
