@@ -137,6 +137,9 @@ SelErro:
 					If .CodChefe > 0 Then
 						txMatrChefe.Text = CStr(oModObj.CR_fGetMatrExterna(.CodChefe))
 						lblChefe.Caption = oModObj.CR_fGetNomePessoa(.CodChefe)
+					Else
+						txMatrChefe.Text = ""
+						lblChefe.Caption = ""
 					End If
 					
 					txMatrSubord.Text = CStr(.Matricula)
