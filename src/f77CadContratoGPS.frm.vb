@@ -17,9 +17,9 @@ Partial Friend Class f77CadContratoGPS
 		fExcluiContrato = False
 		With CR77Lib.oErr
 			If .CR_Msg(12, 292, "Exclusão") = MsgBoxResult.Yes Then
-				' From here errors are ignored. The audit entry and the grid refresh happen only
+				' From here errors go to TrataErro. The audit entry and the grid refresh happen only
 				' when Exclui leaves Retorno at 0.
-				On Error Resume Next
+				On Error GoTo TrataErro
 				MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
 				With oContratoGPS
 					.CodContrato = sCodContrato
@@ -27,6 +27,7 @@ Partial Friend Class f77CadContratoGPS
 					If .Retorno = 0 Then
 						CR77Lib.oAudit.CR_Registra("Cad. Contratos/Exclui: " & sCodContrato)
 						smostragrid()
+						fExcluiContrato = True
 					End If
 				End With
 				MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
@@ -40,6 +41,8 @@ Saida:
 		Exit Function
 TrataErro: 
 		fExcluiContrato = False
+		Select Case CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "fExcluiContrato", 0)
+		End Select
 		Resume Saida
 		
 	End Function
@@ -446,6 +449,7 @@ TrataErro:
 		End If
 		
 Saida: 
+		If Not rs Is Nothing AndAlso rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
 		MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 		Exit Function
 TrataErro: 
