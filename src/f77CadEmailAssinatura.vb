@@ -18,6 +18,10 @@ Friend Class f77CadEmailAssinatura
     Dim fLoading As Boolean
     Dim fInclusao As Boolean
     Dim fModoExibe As Boolean
+    ''' <summary>
+    ''' True only when the last PreencheFormCadastroAssinatura call filled the fields.
+    ''' </summary>
+    Dim fPreenchido As Boolean
 
     ''' <summary>
     ''' Path of the image picked since the last LimpaTela. Empty means no new image was chosen.
@@ -84,6 +88,7 @@ Friend Class f77CadEmailAssinatura
 
                 Case "EDITA"
                     PreencheFormCadastroAssinatura()
+                    If Not fPreenchido Then Exit Sub
                     fInclusao = False
                     SSTab1.Tab = 1
                     SSTab1.TabCaption(1) = "Edição"
@@ -251,7 +256,7 @@ Friend Class f77CadEmailAssinatura
                     SSTab1.Enabled = True
 
                     If fModoExibe Then
-                        Dim fIdxSave As Short
+                        Dim fIdxSave As Short = 1
                         .Row = fIdxSave
                         .Col = 0
                         .ColSel = .Cols - 1
@@ -305,6 +310,7 @@ Friend Class f77CadEmailAssinatura
     End Sub
 
     Private Sub PreencheFormCadastroAssinatura()
+        fPreenchido = False
         Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
         Try
             Dim oAssinaturaEditar As oEmailAssinatura = oCadEmailAssinatura.Buscar(txtId.Text)
@@ -318,6 +324,7 @@ Friend Class f77CadEmailAssinatura
             txtDescricao.Text = oAssinaturaEditar.Descricao
             txtLinkHrefImagem.Text = oAssinaturaEditar.LinkHrefImagem
             picAssinatura.Image = SetImagemPictureBox(oAssinaturaEditar.ImagemBytes)
+            fPreenchido = True
 
         Catch ex As Exception
             MsgBox($"Erro ao buscar o cadastro da assinatura: {ex.Message}", MsgBoxStyle.Critical, "Erro ao buscar assinatura")
@@ -441,7 +448,7 @@ Friend Class f77CadEmailAssinatura
     End Sub
 
     Private Function ValidaURL(ByVal URL As String) As Boolean
-        Dim regexUrl As String = "(http(s)?://)?([\w-]+\.)+[\w-]+[\w-]+[\.]+[\][a-z.]{2,3}$+([./?%&=]*)?"
+        Dim regexUrl As String = "(http(s)?://)?([\w-]+\.)+[\w-]{2,}(:\d+)?([/?#]\S*)?$"
         Dim r As New Regex(regexUrl, RegexOptions.IgnoreCase Or RegexOptions.Compiled)
         Return r.IsMatch(URL)
     End Function
