@@ -157,7 +157,7 @@ Partial Friend Class f77CadEmailCorpor
                     oCadEcr.Edita(oEcr)
                 End If
 
-                oAudit.CR_Registra("Cad. Escr. Adv/" & If(fInclusao, "Inclui/", "Edita/") & "Código: " & sCodigo)
+                oAudit.CR_Registra("Cad. Escr. Adv/" & If(fInclusao, "Inclui/", "Edita/") & "Código: " & txCodEmailCorp.Text)
 
                 CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.tbBtnCancel)
 
