@@ -106,7 +106,7 @@ L1:
         On Error Resume Next
 
         Me.MousePointer = vbHourglass
-        My.Forms.f77AgenteIntegracao = Nothing
+        My.Forms.f77CadNiveisAprovacao = Nothing
         Me.MousePointer = vbDefault
     End sub
 
