@@ -89,7 +89,7 @@ Friend Class f77CadNiveisAprovacaoImp
             mCodPessoa = 0
             CRMATR.CR_Inicializa()
         End If
-        If Not lfLoading Then Me.CRTBAR1.CR_SetBarra("0000001")
+        If Not lfLoading And cbRotina.ListIndex > 0 Then Me.CRTBAR1.CR_SetBarra("0000001")
     End Sub
 
     Private Sub CRTBAR1_Clicado(ByVal Button As VBLibrary.VB6Button) Handles CRTBAR1.Clicado
@@ -101,6 +101,7 @@ Friend Class f77CadNiveisAprovacaoImp
         Dim iRet As Short
 
         Dim SQLCmd As String = ""
+        Dim rs As ADODB.Recordset = Nothing
 
 
         WHERE = ""
@@ -459,6 +460,7 @@ Friend Class f77CadNiveisAprovacaoImp
                         Case 22 'Rotina de "Solicitações / Treinamentos"
 
                             Dim lstCodPessoas As List(Of Long)
+                            Dim lstTodasPessoas As New List(Of Long)
 
                             ChaveTMP = "HIST_WEB_TRN_SOLIC_TREIN"
 
@@ -475,7 +477,7 @@ Friend Class f77CadNiveisAprovacaoImp
                             ' Every training request of the company is read, with no person or
                             ' status restriction.
                             SQLCmd = String.Format(" SELECT NroSolic, CodPessoasSel1, CodPessoasSel2, CodPessoasSel3, CodPessoasSel4 FROM HIST_WEB_TRN_SOLIC_TREIN WHERE CodEmpresa = '{0}'", Replace(CStr(CR77LibLogin.HSIS.CodEmpresa), "'", "''"))
-                            Dim rs As ADODB.Recordset = CR77LibLogin.HSIS.BDConexao.Execute(SQLCmd, , 0)
+                            rs = CR77LibLogin.HSIS.BDConexao.Execute(SQLCmd, , 0)
 
                             lstCodPessoas = New List(Of Long)
 
@@ -521,9 +523,11 @@ Friend Class f77CadNiveisAprovacaoImp
                                              VALUES ('{0}', {1}, {2}, {3})", Replace(CStr(CR77LibLogin.HSIS.CodEmpresa), "'", "''"), GetDBValue(rs.Fields("NroSolic")), CR77LibLogin.HSIS.NroEstacao, cod)
                                     CR77LibLogin.HSIS.BDConexao.Execute(SQLCmd)
                                 Next
+                                lstTodasPessoas.AddRange(lstCodPessoas)
 
                                 rs.MoveNext()
                             Loop
+                            rs.Close()
 
 
                             If mCodPessoa <> 0 And mCodPessoaRequisitado <> 0 Then
@@ -543,9 +547,11 @@ Friend Class f77CadNiveisAprovacaoImp
                             If Trim(WHERE) <> "" Then WHERE = WHERE & " AND"
                             WHERE = WHERE & " {MATRICULA_EXTERNA.MTECODEMPRESA} = '" & CR77LibLogin.HSIS.CodEmpresa & "' "
 
-                            If Trim(WHERE) <> "" Then WHERE = WHERE & " AND"
-                            ' The codes are written as a Crystal array, for example [12, 34].
-                            WHERE = WHERE & " {MATRICULA_EXTERNA.MTECODPESSOA} IN [" & String.Join(", ", lstCodPessoas) & "] "
+                            If lstTodasPessoas.Count > 0 Then
+                                If Trim(WHERE) <> "" Then WHERE = WHERE & " AND"
+                                ' The codes are written as a Crystal array, for example [12, 34].
+                                WHERE = WHERE & " {MATRICULA_EXTERNA.MTECODPESSOA} IN [" & String.Join(", ", lstTodasPessoas) & "] "
+                            End If
 
                             RptName = CR77Lib.CR_f76MontaNomeExterno("HistSolicTrein.rpt", True, 0)
                         Case 23 'Rotina de "Solicitações / Estado Civil"
@@ -628,6 +634,7 @@ LOCAL_Erro:
         ' Any runtime error, including one from the SQL of routine 22, is shown, and execution
         ' resumes at LOCAL_Sai to restore the pointer.
         iRet = CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, "Operação", 0)
+        If rs IsNot Nothing AndAlso (rs.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then rs.Close()
         Resume LOCAL_Sai
         Resume
 
@@ -744,7 +751,7 @@ LOCAL_Sai:
             mCodPessoaRequisitado = 0
         End If
 
-        If Not lfLoading Then Me.CRTBAR1.CR_SetBarra("0000001")
+        If Not lfLoading And cbRotina.ListIndex > 0 Then Me.CRTBAR1.CR_SetBarra("0000001")
 
     End Sub
 End Class
