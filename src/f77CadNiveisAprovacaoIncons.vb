@@ -139,9 +139,9 @@ ErrP:
                         .Col = 3         'Nivel pendência(para não perder o max)
                         oWebAprovStatus.Nivel = CShort(grGrid.Text)
                         .Col = 8         'CodPessoaRequis
-                        oWebAprovStatus.CodPessoaRequis = CShort(grGrid.Text)
+                        oWebAprovStatus.CodPessoaRequis = CInt(grGrid.Text)
                         .Col = 9         'CodPessoaRequisitado
-                        oWebAprovStatus.CodPessoaRequisitado = CShort(grGrid.Text)
+                        oWebAprovStatus.CodPessoaRequisitado = CInt(grGrid.Text)
                         .Col = 10        'NroReq
                         oWebAprovStatus.NroReq = CInt(grGrid.Text)
 

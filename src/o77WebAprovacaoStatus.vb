@@ -111,22 +111,22 @@ Friend Class o77WebAprovacaoStatus
         End Set
     End Property
 
-    Public Property CodPessoaRequis() As Short
+    Public Property CodPessoaRequis() As Integer
         Get
             CodPessoaRequis = mCodPessoaRequis
         End Get
 
-        Set(ByVal Valor As Short)
+        Set(ByVal Valor As Integer)
             mCodPessoaRequis = Valor
         End Set
     End Property
 
-    Public Property CodPessoaRequisitado() As Short
+    Public Property CodPessoaRequisitado() As Integer
         Get
             CodPessoaRequisitado = mCodPessoaRequisitado
         End Get
 
-        Set(ByVal Valor As Short)
+        Set(ByVal Valor As Integer)
             mCodPessoaRequisitado = Valor
         End Set
     End Property
