@@ -325,7 +325,7 @@
         Me.AutoSize = True
         Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.FixedSingle
-        Me.CancelButton = Me.CmdImporta
+        Me.CancelButton = Nothing
         Me.ClientSize = New System.Drawing.Size(541, 563)
         Me.Controls.Add(Me.CRTBAR1)
         Me.Controls.Add(Me.Picture1)
