@@ -39,7 +39,7 @@ Friend Class f77CadProjeto
 
 
         If CR77Lib.oErr.CR_Msg(12, 292, "Exclusão") = MsgBoxResult.Yes Then
-            On Error Resume Next
+            On Error GoTo ErrorHandler
             Me.MousePointer = 11
             With oProj
                 .CodProjeto = sCodProjeto
@@ -299,6 +299,7 @@ ErrorHandler:
                         oResumo.CR_GravaTexto("Projeto Atualizado (Confirmado pelo usuário): " & Nx_CodProjeto)
                     Else
                         oResumo.CR_GravaTexto("Projeto Não Atualizado (Confirmado pelo usuário): " & Nx_CodProjeto)
+                        Continue Do
                     End If
                 Else
                     .Salva(2)
