@@ -474,6 +474,7 @@ TrataErro:
                             Me.oResumo.CR_GravaTexto("Atividade Atualizada (Confirmado pelo usuário): " & sCodAtv)
                         Else
                             Me.oResumo.CR_GravaTexto("Atividade Não Atualizada (Confirmado pelo usuário): " & sCodAtv)
+                            Continue Do
                         End If
                     Else
                         'Atualiza os dados
