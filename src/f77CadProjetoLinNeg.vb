@@ -20,7 +20,7 @@ Friend Class f77CadProjetoLinNeg
         fExcluiProjeto = True
         ' The delete runs only when the confirmation returns 6.
         If CR77Lib.oErr.CR_Msg(12, 292, "Exclusão") = 6 Then
-            On Error Resume Next
+            On Error GoTo ptph
             MousePointer = VBRUN.MousePointerConstants.vbHourglass
 
             With oProj
@@ -32,6 +32,8 @@ Friend Class f77CadProjetoLinNeg
                 If .Retorno = 0 Then
                     CR77Lib.oAudit.CR_Registra("Cad. Projetos Linha Negócio/Exclui: " & sCodProjeto)
                     smostragrid()
+                Else
+                    fExcluiProjeto = False
                 End If
             End With
             MousePointer = VBRUN.MousePointerConstants.vbDefault
@@ -40,6 +42,7 @@ toperror:
         MousePointer = VBRUN.MousePointerConstants.vbDefault
         Exit Function
 ptph:
+        Dim xix As Short = CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Exclusão", 0)
         fExcluiProjeto = False
         Resume toperror
     End Function
