@@ -71,6 +71,7 @@ Friend Class f77CadProjetoTime
                 ' any other result, nothing is logged and the grid keeps the old row.
                 If .Retorno = 0 Then
                     CR77Lib.oAudit.CR_Registra("Cad. Times de Projetos/Exclui: " & sCodProjetoTime)
+                    fExcluiProjeto = True
                     smostragrid()
                 End If
             End With
@@ -256,7 +257,7 @@ L0:
         Exit Sub
 
 L1:
-
+        CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Exibição da Tela", 0)
         Resume L0
     End Sub
 
