@@ -413,6 +413,7 @@ TrataErro:
     chkHabilitado.Value = 0
     txSMTP.Text = ""
     txPorta.Text = ""
+    chkSSL.Value = 0
 
 lblSai:
       fLoading = False
