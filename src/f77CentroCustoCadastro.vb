@@ -629,7 +629,7 @@ fim_sBuscaestrut:
     End Sub
 
     ''' <summary>
-    ''' Reads with P_EmpLotac as the company, while the list and the delete use P_EmpCCusto. The
+    ''' Reads with P_EmpCCusto as the company, the same one the list and the delete use. The
     ''' patrimônio and checkbox values are only loaded when allocation is on.
     ''' </summary>
     Private Sub sBuscaCCusto()
@@ -640,7 +640,7 @@ fim_sBuscaestrut:
         fLoading = True
         'busca as informações referentes ao centro de custo
         With oCCusto
-            .CodEmpresa = P_EmpLotac
+            .CodEmpresa = P_EmpCCusto
             .CodCentroCusto = sCodCCusto
             .TotalSet = False
             .MontaSet(crEnumCCustoSelectSet.cr0CCusto)
