@@ -90,6 +90,7 @@ Partial Friend Class f77CentroResultadoCadastro
                 Me.SSTab1.TabCaption(1) = "Edição"
                 Me.SSTab1.TabEnabled(1) = True
                 liModoEdicao = 0
+                Me.txCodCentroResultado.Enabled = False
                 sBuscaDados()
                 Me.CRTBAR1.CR_SetBarra("2222101")
 
