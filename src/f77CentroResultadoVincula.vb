@@ -184,7 +184,6 @@ errobar:
 errop:
         Dim db2 As Short
         db2 = oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Exibição da Tela")
-        Resume
         If db2 = 5 Then Resume Next
         Me.MousePointer = MousePointerConstants.vbDefault
     End Sub
