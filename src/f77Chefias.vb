@@ -91,9 +91,11 @@ Friend Class f77Chefias
         cbFilialLot.Enabled = True
 		cmdPlist(1).Enabled = True
 		'GrauChefia e StatusChefia
+		lfLoading = True
 		txGrauChefia.Text = ""
 		opStatusChefia(0).Value = False
         opStatusChefia(1).Value = False
+		lfLoading = False
 
 	End Sub
 
@@ -399,7 +401,7 @@ TrataErro:
 				If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, 2, 0) Then
 					Exit Sub
 				Else
-					If lCodPessoa = 0 Then
+					If lCodPessoa <= 0 Then
 						Call oErr.CR_Msg(24, 64, "Crítica")
 						Exit Sub
 					End If
