@@ -144,9 +144,11 @@ TrataErro:
 		lfChefiaSetada = False
 		cbFilialLot.Enabled = True
 		cmdPlist(1).Enabled = True
+		lfLoading = True
 		txGrauChefia.Text = ""
 		opStatusChefia(0).Value = False
 		opStatusChefia(1).Value = False
+		lfLoading = False
 	End Sub
 
 	''' <summary>
@@ -493,7 +495,7 @@ TrataErro:
 
 					Exit Sub
 				End If
-				If lCodPessoa = 0 Then
+				If lCodPessoa = 0 Or lCodPessoa = -1 Then
 					oErr.CR_Msg(24, 64, "Crítica")
 					Exit Sub
 				End If
