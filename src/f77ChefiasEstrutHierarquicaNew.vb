@@ -199,6 +199,7 @@ ErrorHandler:
         Dim sTipoPessoa As String = ""
         Dim sEstrutNav As String = ""
         Dim lfFuncInat As Boolean
+        Dim iNivelInat As Short
 
         Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
         sLimpaTela()
@@ -251,10 +252,14 @@ Proximo:
                     ' The active check runs only below level 1, only when the supervisor code is
                     ' positive, and only when it differs from the previous supervisor, which
                     ' avoids repeating the same warning.
+                    If .CodPessoaSuperv <> iSupAnt And iNivel <= iNivelInat Then
+                        lfFuncInat = False
+                    End If
                     If iNivel > 1 And .CodPessoaSuperv <> iSupAnt And .CodPessoaSuperv > 0 Then
                         If CR_f77VerificaSeColabAtivo(.CodPessoaSuperv) = False Then
                             VB6Methods.MsgBox6("Colaborador " & .Matricula & " - " & .NomePessoa & " sem chefia ativa!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Aviso")
                             lfFuncInat = True
+                            iNivelInat = iNivel
                         End If
                     End If
 
@@ -295,9 +300,7 @@ Proximo:
                     End If
 
                     iNivelAnt = .NivelChefia
-                    If iNivelAnt < iNivel Then
-                        iSupAnt = .CodPessoa
-                    End If
+                    iSupAnt = .CodPessoaSuperv
                     If iNivel = 1 Then
                         iSupAnt = 0
                     End If
