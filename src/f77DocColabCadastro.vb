@@ -43,13 +43,13 @@ Partial Class f77DocColabCadastro
                 CRTBAR1.CR_SetBarra("2221102")
                 lfLoading = False
             Case "EDITA"   'Pede Alteracao
-                If Not CR77Lib.CR_f76ChecaUsrPriv(P_CAD.P_Priv.CadProjeto, CRSegMgr80.crEnumPrivilegios.crPrivInclui, 0) Then Exit Sub
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivInclui, 0) Then Exit Sub
                 frEdicao.Enabled = True
                 frEdicao.Caption = "Edição"
                 liModoEdicao = 0
                 CRTBAR1.CR_SetBarra("2221101")
             Case "EXCLUI" 'Pede Exclusao
-                If Not CR77Lib.CR_f76ChecaUsrPriv(P_CAD.P_Priv.CadProjeto, CRSegMgr80.crEnumPrivilegios.crPrivExclui, 0) Then Exit Sub 'Tem privilegio para excluir ?
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivExclui, 0) Then Exit Sub 'Tem privilegio para excluir ?
                 'Não pode ser exluido se estiver associado na tabela do cadastro de documentos
                 lssql = "SELECT CodGrupo FROM DOCUMENTO_DETALHE WHERE "
                 ' Single quotes in the code are doubled so a code containing a quote stays inside
@@ -59,9 +59,9 @@ Partial Class f77DocColabCadastro
                 ' the delete stops before oDCGrp is touched.
                 If CR77Lib.oModObj.CR_fNaoPodeExcluir(lssql, "Colaborador") <> 0 Then Exit Sub
                 If CR77Lib.oErr.CR_Msg(12, 292, "Exclusão") = vbYes Then
-                    ' From here on, errors in the delete no longer jump to Trata_Erro; when
+                    ' Errors in the delete still jump to Trata_Erro; when
                     ' Retorno is non-zero the fields stay filled and only Sai resets the pointer.
-                    On Error Resume Next
+                    On Error GoTo Trata_Erro
                     MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
                     With oDCGrp
                         .CodGrupo = txCodIdent.Text
@@ -77,7 +77,7 @@ Partial Class f77DocColabCadastro
                     End With
                 End If
             Case "SALVA"   'Pede para salvar
-                If Not CR77Lib.CR_f76ChecaUsrPriv(P_CAD.P_Priv.CadProjeto, CRSegMgr80.crEnumPrivilegios.crPrivInclui, 0) Then Exit Sub
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivInclui, 0) Then Exit Sub
                 ' Whitespace-only codes are rejected, but the untrimmed text is what gets saved.
                 If Trim(txCodIdent.Text) = "" Then
                     CR77Lib.oErr.CR_Msg(13, vbInformation, "Crítica")
@@ -166,7 +166,7 @@ Trata_Erro:
     Private Sub Form_Unload(ByRef Cancel As Short) Handles MyBase.Unload
         MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
         On Error Resume Next
-        My.Forms.f77RelDocUsuario = Nothing
+        My.Forms.f77DocColabCadastro = Nothing
         MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
     End Sub
     Private Sub grCot_Click() Handles grCot.Click
