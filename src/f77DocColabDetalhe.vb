@@ -247,7 +247,6 @@ L7:
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
 
         On Error Resume Next
-        My.Forms.f77RelDocUsuarioDetalhe = Nothing
 
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
     End Sub
