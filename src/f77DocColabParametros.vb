@@ -250,7 +250,7 @@ L7:
         On Error Resume Next
 
         'Liberação da memória, apagando o form da memória
-        My.Forms.f77RelDocUsuarioDetalhe = Nothing
+        My.Forms.f77DocColabParametros = Nothing
 
         MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
     End Sub
