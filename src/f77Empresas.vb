@@ -407,6 +407,7 @@ L1:
                 .Salva(1)
                 If .Retorno > 2 Then
                     Call oErr.CR_Msg(.Retorno, 16, "Salva")
+                    If p_Trd.IsAlive = True Then p_Trd.Abort()
                     MousePointer = VBRUN.MousePointerConstants.vbDefault
                     Exit Sub
                 Else
@@ -434,6 +435,9 @@ L1:
         Exit Sub
 
 L0:
+        If Not p_Trd Is Nothing Then
+            If p_Trd.IsAlive = True Then p_Trd.Abort()
+        End If
         oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Transporte Parâmetros Empresa")
         MousePointer = VBRUN.MousePointerConstants.vbDefault
 
@@ -994,8 +998,8 @@ L1:
     Private Sub txtHolding_KeyDown(ByRef KeyCode As Short, ByRef Shift As Short) Handles txtHolding.KeyDown
 
         If KeyCode = 13 Then
-            txtHolding.Text = CR77Lib.oModObj.CR_fBuscaEmpNome(txtHolding.Text)
-            If txtHolding.Text = "" Then
+            txtNomeHolding.Text = CR77Lib.oModObj.CR_fBuscaEmpNome(txtHolding.Text)
+            If txtNomeHolding.Text = "" Then
                 Call oErr.CR_Msg(17, 16, "Empresa Líder") '"O Código da Empresa Líder não é Válido!")
             End If
         End If
