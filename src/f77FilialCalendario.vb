@@ -699,7 +699,7 @@ L_Err:
     Private Sub txMes_KeyPress(ByRef KeyAscii As Short) Handles txMes.KeyPress
         If KeyAscii = 13 Then
             If VB6Methods.IsNumeric6(txMes.Text) Then
-                PMonth = CShort(txAno.Text)
+                PMonth = CShort(txMes.Text)
                 CRCalendar1.Data = VB6Methods.Format6(DiaCorr & "/" & PMonth & "/" & PYear, "dd/mm/yyyy", 0, 0)
                 CRCalendar1.Refresh()
             Else
