@@ -106,9 +106,8 @@ Partial Friend Class f77ImpLinhaNegProj
                 CR77Lib.oProgresso.CR_SetProgresso("", lRegProc * impProgresso)
                 sLinha = FileLineInput6(fsFile)
                 Reg_Estrutura = Split6(sLinha, ";", -1, CompareMethod.Binary)
-                ' A valid line has exactly eight fields, so UBound must be 7. With seven fields or
-                ' more than eight, the remaining checks and the blank separator line are skipped.
-                ' With six or fewer, the code goes on to the field reads below.
+                ' A valid line has exactly eight fields, so UBound must be 7. With any other
+                ' number of fields, the remaining checks and the blank separator line are skipped.
                 If UBound6(Reg_Estrutura, 1) <> 7 Then
                     If Not PriErro Then
                         oResumos.CR_GravaTexto("Linha Processada: " & lRegProc)
@@ -118,7 +117,7 @@ Partial Friend Class f77ImpLinhaNegProj
                     ' lReg_Erro is never reset inside the loop, so one bad line marks the whole
                     ' file as failed and keeps Importa disabled.
                     lReg_Erro = True
-                    If UBound6(Reg_Estrutura, 1) > 5 Then GoTo Prox_Arquivo
+                    GoTo Prox_Arquivo
                 End If
                 ' Field layout: C001 is the project company, C002 the staffing unit, C003 to C005
                 ' the current cost center, business line and project, and C006 to C008 the new
@@ -155,6 +154,7 @@ Partial Friend Class f77ImpLinhaNegProj
                     tSQL = tSQL & " AND CodLinha = '" & fSqlTexto(TP_LinhaNegProj.C004) & "'"
                     tSQL = tSQL & " AND CodEmpProjeto = '" & fSqlTexto(TP_LinhaNegProj.C001) & "'"
                     tSQL = tSQL & " AND CodProjeto = '" & fSqlTexto(TP_LinhaNegProj.C005) & "'"
+                    If objRSTemp IsNot Nothing Then objRSTemp.Close() : objRSTemp = Nothing
                     objRSTemp = CR77LibLogin.HSIS.BDConexao.Execute(tSQL, , 0)
 
                     If objRSTemp.EOF Then
@@ -170,6 +170,7 @@ Partial Friend Class f77ImpLinhaNegProj
                     If TP_LinhaNegProj.C006 <> "" Then
                         tSQL = "SELECT * FROM CENTRO_CUSTO WHERE ccuCodCentroCusto = '" & fSqlTexto(TP_LinhaNegProj.C006) & "'"
                         tSQL = tSQL & " AND ccuCodEmpresa = '" & CR77Lib.P_EmpCCusto & "'"
+                        If objRSTemp IsNot Nothing Then objRSTemp.Close() : objRSTemp = Nothing
                         objRSTemp = CR77LibLogin.HSIS.BDConexao.Execute(tSQL, , 0)
 
                         If Not objRSTemp.EOF Then
@@ -198,6 +199,7 @@ Partial Friend Class f77ImpLinhaNegProj
                         ' CodEmpLinha.
                         tSQL = "SELECT * FROM LINHA_NEGOCIO WHERE CodLinha = '" & fSqlTexto(TP_LinhaNegProj.C007) & "'"
                         tSQL = tSQL & " AND CodEmpresa = '000'"
+                        If objRSTemp IsNot Nothing Then objRSTemp.Close() : objRSTemp = Nothing
                         objRSTemp = CR77LibLogin.HSIS.BDConexao.Execute(tSQL, , 0)
 
                         If Not objRSTemp.EOF Then
@@ -225,6 +227,7 @@ Partial Friend Class f77ImpLinhaNegProj
                         ' The new project must exist under the project company from C001.
                         tSQL = "SELECT * FROM PROJETO_LINHA_NEGOCIO WHERE CodEmpresa = '" & fSqlTexto(TP_LinhaNegProj.C001) & "'"
                         tSQL = tSQL & " AND CodProjeto = '" & fSqlTexto(TP_LinhaNegProj.C008) & "'"
+                        If objRSTemp IsNot Nothing Then objRSTemp.Close() : objRSTemp = Nothing
                         objRSTemp = CR77LibLogin.HSIS.BDConexao.Execute(tSQL, , 0)
 
                         If Not objRSTemp.EOF Then
@@ -258,6 +261,7 @@ Partial Friend Class f77ImpLinhaNegProj
                     tSQL = tSQL & " AND CodEmpProjeto = '" & fSqlTexto(TP_LinhaNegProj.C001) & "'"
                     tSQL = tSQL & " AND CodProjeto = '" & fSqlTexto(TP_LinhaNegProj.C005) & "'"
 
+                    If objRSTemp IsNot Nothing Then objRSTemp.Close() : objRSTemp = Nothing
                     objRSTemp = CR77LibLogin.HSIS.BDConexao.Execute(tSQL, , 0)
 
                     ' The current assignment exists, so the code builds the key the row would have
@@ -288,6 +292,7 @@ Partial Friend Class f77ImpLinhaNegProj
                             tSQL = tSQL & " AND CodProjeto = '" & fSqlTexto(TP_LinhaNegProj.C008) & "'"
                         End If
 
+                        If objRSTemp IsNot Nothing Then objRSTemp.Close() : objRSTemp = Nothing
                         objRSTemp = CR77LibLogin.HSIS.BDConexao.Execute(tSQL, , 0)
 
                         If Not objRSTemp.EOF Then
@@ -373,6 +378,7 @@ ErrorHandler:
         Dim lRegProc As Integer 'Conta os registro que foram processados
         Dim objRSTemp As ADODB.Recordset
         Dim objRSRegistro As ADODB.Recordset
+        Dim bTrans As Boolean
 
         fsFile = FreeFile6(0)
         FileOpen6(fsFile, TxtCaminho.Text & "LinhaNegProj.TXT", OpenMode.Input, OpenAccess.Default, OpenShare.Default, -1)
@@ -424,11 +430,14 @@ ErrorHandler:
                 tSQL = tSQL & " AND CodEmpProjeto = '" & fSqlTexto(TP_LinhaNegProj.C001) & "'"
                 tSQL = tSQL & " AND CodProjeto = '" & fSqlTexto(TP_LinhaNegProj.C005) & "'"
 
+                If objRSTemp IsNot Nothing Then objRSTemp.Close() : objRSTemp = Nothing
                 objRSTemp = CR77LibLogin.HSIS.BDConexao.Execute(tSQL, , 0)
 
                 ' Replaces the row by deleting the old key and inserting the new one, because the
                 ' codes being changed are all part of the row key.
                 If Not objRSTemp.EOF Then
+                    CR77LibLogin.HSIS.BDConexao.BeginTrans()
+                    bTrans = True
                     tSQL = "DELETE FROM LINHA_NEGOCIO_PROJETO WHERE CodEmpLotac = '" & CR77Lib.P_EmpLotac & "'"
                     tSQL = tSQL & " AND Codlotacao = '" & fSqlTexto(TP_LinhaNegProj.C002) & "'"
                     tSQL = tSQL & " AND CodEmpCCusto = '" & CR77Lib.P_EmpCCusto & "'"
@@ -476,6 +485,8 @@ ErrorHandler:
                     tSQL = tSQL & ")"
 
                     Call CR77LibLogin.HSIS.BDConexao.Execute(tSQL)
+                    CR77LibLogin.HSIS.BDConexao.CommitTrans()
+                    bTrans = False
                 Else
                     ' No row matches the current codes, so the row is inserted with the new codes,
                     ' falling back to the current ones where the new field is empty.
@@ -555,6 +566,7 @@ Prox_Arquivo:
 ' Any failure on a line is logged together with the SQL text that was last built. Processing then
 ' continues with the next line, so later lines are still applied.
 ErrorHandlerNovaImportação:
+        If bTrans Then CR77LibLogin.HSIS.BDConexao.RollbackTrans() : bTrans = False
         If Not PriErro Then
             oResumos.CR_GravaTexto("Linha Processada: " & lRegProc)
             PriErro = True
@@ -683,6 +695,7 @@ ERRO_Goto:
                     Case 1 ' Importa
 
                         Call sImportaLinhaNegProj()
+                        cmdComando(1).Enabled = False
 
                 End Select
             End If
