@@ -769,7 +769,7 @@ PROC_ERR:
 
     liTabAtiva = SSTab1.Tab
 
-    If PreviousTab > 0 Then lblIECotacao.Caption = ""
+    If PreviousTab > 0 AndAlso liTabAtiva = 0 Then lblIECotacao.Caption = ""
 
     If liTabAtiva = 0 Then
       CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.btManuNovo) 'novo
