@@ -36,7 +36,7 @@ Partial Class F77LinhaNegocioxProj
     ''' <summary>
     ''' Index picks the lookup. 0 is cost centre, 1 is business line, 2 is project and 3 is lotação.
     ''' It is stored in PL1.Indice so PL1_Change knows which field to fill. The hourglass set here
-    ''' is reset in PL1_Change or PL1_TrapError, not in this method.
+    ''' is reset in PL1_Change or PL1_TrapError, or in this method when the lookup cannot run.
     ''' </summary>
     Private Sub cmdPLst_Click(ByRef Index As Short)
 
@@ -58,6 +58,7 @@ Partial Class F77LinhaNegocioxProj
                 ' built without one.
                 If Trim(txLotacao.Text) = "" Then
                     VBLibrary.VB6Methods.MsgBox6("Informe a lotação", MsgBoxStyle.Information, "AVISO")
+                    Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
                     Exit Sub
                 Else
                     lssql = "MAPA_CUSTO, CENTRO_CUSTO Where mapCodCentroCusto = ccuCodCentroCusto "
@@ -187,7 +188,9 @@ Partial Class F77LinhaNegocioxProj
                         .CodProjeto = txProjeto.Text
                         .Exclui()
                         ' The audit entry and the close happen only when the delete returned 0.
-                        If .Retorno = 0 Then
+                        If Err.Number <> 0 Then
+                            oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Exclusão", 0)
+                        ElseIf .Retorno = 0 Then
                             oAudit.CR_Registra("C.Custo/Linha Negócio/Projeto/Exclui/Cód.:" & txCentroCusto.Text & "/" & txCodLinha.Text & "/" & txProjeto.Text)
                             CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.cadfechar)
                         End If
@@ -246,9 +249,9 @@ Partial Class F77LinhaNegocioxProj
                     ElseIf .Retorno = 0 Then
                         oAudit.CR_Registra("Lotação/C.Custo/Linha Negócio/Projeto/" & If(liModoEdicao = 1, "Inclui/", "Edita/") & "Cód.:" & txLotacao.Text & "/" & txCentroCusto.Text & "/" & txCodLinha.Text & "/" & txProjeto.Text)
                         CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.cadfechar)
+                        ' This click runs only when the save returned 0.
+                        CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.cadIncluir)
                     End If
-                    ' This click runs whatever the save returned.
-                    CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.cadIncluir)
                 End With
 
 
@@ -609,6 +612,8 @@ trata_erro:
                         Loop
 
                     End If
+
+                    RsLot.Close()
 
                     ' Only when the cost centre was filled on its own does the chain go on to the
                     ' business line list. Picking a business line then opens the project list.
