@@ -157,6 +157,7 @@ Friend Class f77LotacaoImprime
 
         Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
         Report1.SetFormula("maskImpLot= '" & NomPImpLot & "'", 1)
+        Report1.SetFormula("", 3)
 
         If optOpc(0).Value = True Then
             Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rpLota", False, 0)
@@ -171,11 +172,13 @@ Friend Class f77LotacaoImprime
             Report1.SetFormula("SemVinc= 'Lotações sem Vínculo'", 3)
             Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rpvccc", False, 0)
         ElseIf optOpc(3).Value = True Then
+            Report1.SetFormula("", 2)
             Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rpvcmo", False, 0)
         ElseIf optOpc(4).Value = True Then
             Report1.SetFormula("SemVinc= 'Lotações sem Vínculo'", 2)
             Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rpvcmo", False, 0)
         ElseIf optOpc(5).Value = True Then
+            Report1.SetFormula("", 2)
             Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rpvctm", False, 0)
         ElseIf optOpc(6).Value = True Then
             Report1.SetFormula("SemVinc= 'Lotações sem Vínculo'", 2)
