@@ -27,7 +27,7 @@ Friend Class f77LotacaoVinculoMDOMulti
                         .CodLotacao = P_lotCodLotac
                         .TotalSet = True
                         ' Every old tie is cleared first, so after exit the saved set is exactly
-                        ' the rows marked "X" in column 2.
+                        ' the rows with a labour code that are marked "X" in column 2.
                         .ExcluiMDO()
                         ' Row 0 is the header, so data rows start at 1; column 0 holds the labour
                         ' code that gets saved.
@@ -38,8 +38,10 @@ Friend Class f77LotacaoVinculoMDOMulti
                                 .CodEmpresa = P_EmpLotac
                                 .CodLotacao = P_lotCodLotac
                                 grCot.Col = 0
-                                .CodMaoObra = grCot.Text
-                                .SalvaMDO()
+                                If grCot.Text <> "" Then
+                                    .CodMaoObra = grCot.Text
+                                    .SalvaMDO()
+                                End If
                             End If
                         Next i
                     End With
