@@ -88,6 +88,7 @@ Friend Class f77MascaraEdicaoCadastro
                 Me.cbCmpEdicao.Enabled = True
                 Me.frAbrang.Enabled = True
                 Me.opAbrang(0).Value = True
+                lsAbrangencia = "global"
                 liModoEdicao = 1
                 CRTBAR1.CR_SetBarra("2222102")
 
@@ -162,7 +163,7 @@ Friend Class f77MascaraEdicaoCadastro
                             If .Retorno > 2 Then
                                 oErr.CR_Msg(.Retorno, 16, "Salva")
                             ElseIf .Retorno = 0 Then
-                                oAudit.CR_Registra("Máscaras de Edição/Inclui/" & txDenom.Text)
+                                oAudit.CR_Registra("Máscaras de Edição/" & IIf(liModoEdicao = 1, "Inclui", "Edita") & "/" & txDenom.Text)
                                 CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crTBRecarrega)
                             End If
                         End With
@@ -184,7 +185,7 @@ Friend Class f77MascaraEdicaoCadastro
 
                 Report1.LogOnServer(CR_oRegConexao.FonteDados, CR_oRegConexao.UserID, CR_oRegConexao.UserPWD)
                 ' The company name is embedded in single quotes as a report formula.
-                Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 1)
+                Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 1)
                 Report1.ReportFileName = CR_f76MontaNomeExterno("rpMasc", False, 0)
                 If Not Report1.Action(1) Then oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, 16, "Impressão", 0)
 
@@ -406,6 +407,7 @@ trata_erro:
                 ' The literal must match the value opAbrang_Click stores. When editing, the option
                 ' for the other scope is disabled, so the scope cannot be changed.
                 If .CampoDesemp = "global" Then
+                    opAbrang(0).Enabled = True
                     opAbrang(0).Value = True
                     opAbrang(1).Enabled = False
                     Label2.Caption = ""
@@ -591,6 +593,7 @@ trata_erro:
         lfLoading = True
         Me.cbCmpEdicao.Enabled = False
         Me.frAbrang.Enabled = False
+        Me.opAbrang(0).Enabled = True
         Me.txMascara.Text = ""
         Me.opAbrang(0).Value = True
         lfLoading = False
