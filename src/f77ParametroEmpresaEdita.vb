@@ -82,6 +82,7 @@ Friend Class f77ParametroEmpresaEdita
                     End If
                 End If
 
+                lfCancela = False
                 Call p_Criticas()
                 ' p_Criticas unloads the form itself when the value is valid, so nothing else runs
                 ' here.
@@ -221,7 +222,7 @@ L3:
         ' The text is compared numerically, so "06" matches Case 6. The form closes only when the
         ' value passes its rule. On failure, focus returns to the value box and the dialog stays
         ' open.
-        Select Case txNroParam.Text
+        Select Case Val(txNroParam.Text)
             Case 6, 13, 34, 52, 57, 59
                 If Not IsNumeric6(Trim(txContParam.Text)) Then
                     MsgBox6("Parâmetro inválido!", MsgBoxStyle.Information, Nothing)
@@ -247,32 +248,32 @@ L3:
                 End If
             Case 3, 15
                 ' The trimmed text is compared as a number, so "01" is accepted as 1.
-                If Not Trim(txContParam.Text) = 1 And Not Trim(txContParam.Text) = 2 Then
+                If Not IsNumeric6(Trim(txContParam.Text)) OrElse (Not Trim(txContParam.Text) = 1 And Not Trim(txContParam.Text) = 2) Then
                     MsgBox6("Parâmetro inválido!", MsgBoxStyle.Information, Nothing)
                     txContParam.SetFocus()
                     Exit Sub
                 End If
             Case 11
-                If Not Trim(txContParam.Text) = 1 And Not Trim(txContParam.Text) = 2 And Not Trim(txContParam.Text) = 3 And Not Trim(txContParam.Text) = 4 And Not Trim(txContParam.Text) = 5 And Not Trim(txContParam.Text) = 6 Then
+                If Not IsNumeric6(Trim(txContParam.Text)) OrElse (Not Trim(txContParam.Text) = 1 And Not Trim(txContParam.Text) = 2 And Not Trim(txContParam.Text) = 3 And Not Trim(txContParam.Text) = 4 And Not Trim(txContParam.Text) = 5 And Not Trim(txContParam.Text) = 6) Then
                     MsgBox6("Parâmetro inválido!", MsgBoxStyle.Information, Nothing)
                     txContParam.SetFocus()
                     Exit Sub
                 End If
             Case 18
-                If Not Trim(txContParam.Text) = 1 And Not Trim(txContParam.Text) = 2 And Not Trim(txContParam.Text) = 3 And Not Trim(txContParam.Text) = 4 Then
+                If Not IsNumeric6(Trim(txContParam.Text)) OrElse (Not Trim(txContParam.Text) = 1 And Not Trim(txContParam.Text) = 2 And Not Trim(txContParam.Text) = 3 And Not Trim(txContParam.Text) = 4) Then
                     MsgBox6("Parâmetro inválido!", MsgBoxStyle.Information, Nothing)
                     txContParam.SetFocus()
                     Exit Sub
                 End If
             Case 12
-                If Not Trim(txContParam.Text) = 1 And Not Trim(txContParam.Text) = 2 And Not Trim(txContParam.Text) = 3 Then
+                If Not IsNumeric6(Trim(txContParam.Text)) OrElse (Not Trim(txContParam.Text) = 1 And Not Trim(txContParam.Text) = 2 And Not Trim(txContParam.Text) = 3) Then
                     MsgBox6("Parâmetro inválido!", MsgBoxStyle.Information, Nothing)
                     txContParam.SetFocus()
                     Exit Sub
                 End If
             Case 88
                 ' Parameter 88 accepts only 0 or 1.
-                If Not Trim(txContParam.Text) = 0 And Not Trim(txContParam.Text) = 1 Then
+                If Not IsNumeric6(Trim(txContParam.Text)) OrElse (Not Trim(txContParam.Text) = 0 And Not Trim(txContParam.Text) = 1) Then
                     MsgBox6("Parâmetro inválido!", MsgBoxStyle.Information, Nothing)
                     txContParam.SetFocus()
                     Exit Sub
