@@ -67,37 +67,38 @@ Friend Class f77ParametroFilialEdita
                 End If
 
             Case "7", "24", "28", "29", "30", "31", "32", "33", "35", "68"
-                If Trim(txContParam.Text) = "" And Trim(txContParam.Text) <> "S" And Trim(txContParam.Text) <> "s" And Trim(txContParam.Text) <> "N" And Trim(txContParam.Text) <> "n" Then
+                If Trim(txContParam.Text) <> "S" And Trim(txContParam.Text) <> "s" And Trim(txContParam.Text) <> "N" And Trim(txContParam.Text) <> "n" Then
                     VB6Methods.MsgBox6("Parâmetro inválido!", MsgBoxStyle.Information, Nothing)
                     txContParam.SetFocus()
                     Exit Sub
                 End If
 
             Case "8"
-                If Trim(txContParam.Text) = "" And Trim(txContParam.Text) <> "S" And Trim(txContParam.Text) <> "s" And Trim(txContParam.Text) <> "N" And Trim(txContParam.Text) <> "n" And Trim(txContParam.Text) <> "A" And Trim(txContParam.Text) <> "a" And Trim(txContParam.Text) <> "P" And Trim(txContParam.Text) <> "p" Then
+                If Trim(txContParam.Text) <> "S" And Trim(txContParam.Text) <> "s" And Trim(txContParam.Text) <> "N" And Trim(txContParam.Text) <> "n" And Trim(txContParam.Text) <> "A" And Trim(txContParam.Text) <> "a" And Trim(txContParam.Text) <> "P" And Trim(txContParam.Text) <> "p" Then
                     VB6Methods.MsgBox6("Parâmetro inválido!", MsgBoxStyle.Information, Nothing)
                     txContParam.SetFocus()
                     Exit Sub
                 End If
 
             Case "10", "12", "27"
-                If Trim(txContParam.Text) = "" And Trim(txContParam.Text) <> 1 And Trim(txContParam.Text) <> 2 Then
+                If Not VB6Methods.IsNumeric6(Trim(txContParam.Text)) OrElse (Trim(txContParam.Text) <> 1 And Trim(txContParam.Text) <> 2) Then
                     VB6Methods.MsgBox6("Parâmetro inválido!", MsgBoxStyle.Information, Nothing)
                     txContParam.SetFocus()
                     Exit Sub
                 End If
 
             Case "11"
-                If Trim(txContParam.Text) = "" And Trim(txContParam.Text) <> 0 And Trim(txContParam.Text) <> 1 Then
+                If Not VB6Methods.IsNumeric6(Trim(txContParam.Text)) OrElse (Trim(txContParam.Text) <> 0 And Trim(txContParam.Text) <> 1) Then
                     VB6Methods.MsgBox6("Parâmetro inválido!", MsgBoxStyle.Information, Nothing)
                     txContParam.SetFocus()
                     Exit Sub
                 End If
 
             Case "14"
-                If Trim(txContParam.Text) = "" And Not (VB6Methods.Len6(Trim(txContParam.Text)) = 4) Then
+                If Not (VB6Methods.Len6(Trim(txContParam.Text)) = 4) Then
                     VB6Methods.MsgBox6("Parâmetro inválido!", MsgBoxStyle.Information, Nothing)
                     txContParam.SetFocus()
+                    Exit Sub
                 End If
                 ' For setting 14 the content must be numeric, and this branch stops the save when
                 ' it is not.
@@ -108,7 +109,7 @@ Friend Class f77ParametroFilialEdita
                 End If
 
             Case "15"
-                If Trim(txContParam.Text) = "" And Trim(txContParam.Text) <> "O" And Trim(txContParam.Text) <> "R" And Trim(txContParam.Text) <> "E" And Trim(txContParam.Text) <> "N" And Trim(txContParam.Text) <> "o" And Trim(txContParam.Text) <> "r" And Trim(txContParam.Text) <> "e" And Trim(txContParam.Text) <> "n" Then
+                If Trim(txContParam.Text) <> "O" And Trim(txContParam.Text) <> "R" And Trim(txContParam.Text) <> "E" And Trim(txContParam.Text) <> "N" And Trim(txContParam.Text) <> "o" And Trim(txContParam.Text) <> "r" And Trim(txContParam.Text) <> "e" And Trim(txContParam.Text) <> "n" Then
                     VB6Methods.MsgBox6("Parâmetro inválido!", MsgBoxStyle.Information, Nothing)
                     txContParam.SetFocus()
                     Exit Sub
@@ -170,7 +171,7 @@ Friend Class f77ParametroFilialEdita
             Case "23"
                 ' For setting 23 an empty value is accepted with no further check.
                 If Trim(txContParam.Text) <> "" Then
-                    If Not (VB6Methods.Len6(Trim(txContParam.Text)) = 2) Or (Trim(txContParam.Text) > 12) Or (Trim(txContParam.Text) < 1) Then
+                    If Not (VB6Methods.Len6(Trim(txContParam.Text)) = 2) OrElse Not VB6Methods.IsNumeric6(Trim(txContParam.Text)) OrElse (Trim(txContParam.Text) > 12) OrElse (Trim(txContParam.Text) < 1) Then
                         VB6Methods.MsgBox6("Parâmetro inválido!", MsgBoxStyle.Information, Nothing)
                         txContParam.SetFocus()
                         Exit Sub
@@ -190,7 +191,7 @@ Friend Class f77ParametroFilialEdita
                     Exit Sub
                 End If
 
-                If Trim(txContParam.Text) <> 0 And Trim(txContParam.Text) <> 1 And Trim(txContParam.Text) <> 2 Then
+                If Not VB6Methods.IsNumeric6(Trim(txContParam.Text)) OrElse (Trim(txContParam.Text) <> 0 And Trim(txContParam.Text) <> 1 And Trim(txContParam.Text) <> 2) Then
                     VB6Methods.MsgBox6("Parâmetro inválido!", MsgBoxStyle.Information, Nothing)
                     txContParam.SetFocus()
                     Exit Sub
@@ -222,6 +223,7 @@ Friend Class f77ParametroFilialEdita
             Case "SALVA"
                 ' Saving needs a number and a name before the content's format is checked. Each
                 ' message stops the save and puts focus on the empty field.
+                lfCancela = False
                 If Trim(txNroParam.Text) = "" Then
                     CR77Lib.oErr.CR_Msg(13, 64, "Crítica")
                     txNroParam.SetFocus()
