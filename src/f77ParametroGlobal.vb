@@ -46,6 +46,7 @@ Partial Friend Class f77ParametroGlobal
                     CR77Lib.fVerificaChaveCripto()
                 End If
             Case Is = "EDITA"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPriv_Inclui, 0) Then Exit Sub
                 CRTBAR1.CR_SetBarra("2112102")
                 P_CAD.P_ModoOperacao = 0
                 f77ParametroGlobalEdita.Show(1, Nothing)
@@ -236,7 +237,7 @@ trataErro:
                 Exit Sub
             Else
                 ' A double-click requires the insert privilege and then raises EDITA through the
-                ' toolbar. The EDITA branch checks no privilege itself.
+                ' toolbar. The EDITA branch checks the same privilege itself.
                 If CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPriv_Inclui, 0) Then
                     Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
                     P_CAD.P_GloNroSeql = .Text
