@@ -11,6 +11,10 @@ Partial Friend Class f77ParametroGlobalEdita
 	''' True only while Form_Load fills the fields of an existing parameter.
 	''' </summary>
 	Dim lfLoading As Boolean
+	''' <summary>
+	''' True only once p_Criticas has accepted the values and unloads the form.
+	''' </summary>
+	Dim lfConfirma As Boolean
 	
     ''' <summary>
     ''' Fills parameter 84 with the current station as "number-name". Station 3 named ABC gives
@@ -202,6 +206,7 @@ Partial Friend Class f77ParametroGlobalEdita
         End Select
         ' Reached on success and for every number without a rule here, including 1 to 4, 15 and
         ' 50.
+        lfConfirma = True
         VB6Methods.Unload6(Me)
     End Sub
 
@@ -268,6 +273,7 @@ Partial Friend Class f77ParametroGlobalEdita
                 End If
                 Call p_Criticas()
             Case "SALVA"
+                lfCancela = 0
                 ' The blank test must come first. Val("") is 0 and would slip past the
                 ' reserved-number check below.
                 If Trim(txNroParam.Text) = "" Then
@@ -435,20 +441,22 @@ Process_Err:
             txContParam.Text = ""
         End If
         lfCancela = 0
+        lfConfirma = False
         lfLoading = False
     End Sub
 	
 	Private Sub Form_Unload(ByRef Cancel As Short) Handles Me.Unload
 
-        ' lfCancela is nonzero only after CANCELA, or after SAI in include mode. Then P_CodRetorno
-        ' is 0 and no P_Glo value is touched. The caller tells the two outcomes apart by
-        ' P_CodRetorno: 0 here, True below.
-        If lfCancela Then
+        ' lfCancela is nonzero only after CANCELA, or after SAI in include mode, and lfConfirma is
+        ' True only when p_Criticas accepted the values. Otherwise P_CodRetorno is 0 and no P_Glo
+        ' value is touched. The caller tells the two outcomes apart by P_CodRetorno: 0 here, True
+        ' below.
+        If lfCancela <> 0 Or Not lfConfirma Then
             P_CodRetorno = 0
             Exit Sub
         End If
-        ' Runs on every unload that is not a cancel, including SAI in edit mode, so txNroParam
-        ' must then hold a whole number that CShort accepts. The Select below must encode each
+        ' Runs only on an unload from p_Criticas that is not a cancel, including SAI in edit mode,
+        ' so txNroParam must then hold a whole number that CShort accepts. The Select below must encode each
         ' frame exactly as Form_Load decodes it, or a value changes on a plain open and close.
         P_GloNroSeql = CShort(txNroParam.Text)
         P_GloNomeParam = txDenom.Text
