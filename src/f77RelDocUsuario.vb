@@ -53,13 +53,14 @@ Friend Class f77RelDocUsuario
         lfLoading = False
 
       Case "EDITA"
-        If Not CR_f76ChecaUsrPriv(P_Priv.CadProjeto, CRSegMgr80.crEnumPrivilegios.Inclui, 0) Then Exit Sub
+        If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.Inclui, 0) Then Exit Sub
         frEdicao.Enabled = True
         frEdicao.Caption = "Edição"
         liModoEdicao = 0
         CRTBAR1.CR_SetBarra("2221101")
 
       Case "EXCLUI"
+        If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivExclui, 0) Then Exit Sub
 
         lsSQL = "SELECT rldCodIdent FROM RELDOC_DETAL WHERE "
         lsSQL = lsSQL & " rldCodIdent='" & Replace(txCodIdent.Text, "'", "''") & "'"
