@@ -83,6 +83,8 @@ Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button) Handles CRTBAR1
             ' from the loaded record instead.
             P_rldEscopo = 0
             P_rldNivel = HSIS.UsrNivel
+            P_rldModulo = HSIS.NroModulo
+            P_rldIdDono = HSIS.UsrNome
 
             CRTBAR1.CR_SetBarra("2221100")
 
@@ -100,6 +102,8 @@ Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button) Handles CRTBAR1
             CRTBAR1.CR_SetBarra("2221100")
 
         Case "EXCLUI"
+
+            If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crETAcessAll, 0) Then Exit Sub
 
             If oErr.CR_Msg(12, 292, "Exclusão") = vbYes Then
 
