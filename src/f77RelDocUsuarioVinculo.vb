@@ -91,8 +91,11 @@ Partial Friend Class f77RelDocUsuarioVinculo
                 VB6Methods.Unload6(Me)
                 Exit Sub
             Case "CANCELA"
+                lfCancela = True
                 P_rldAlterou = False
                 CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crtbCancela)
+                VB6Methods.Unload6(Me)
+                Exit Sub
         End Select
 TerminaTratamento:
         Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
