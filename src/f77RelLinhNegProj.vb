@@ -118,7 +118,7 @@ Erro:
 
     Private Sub Form_Unload(ByRef Cancel As Short) Handles Me.Unload
 
-        My.Forms.f77RelDocUsuarioImprime = Nothing
+        My.Forms.f77RelLinhNegProj = Nothing
 
     End Sub
 
