@@ -219,6 +219,7 @@ Trata_Erro:
 		' tratar a mascara do CPF / CNPJ
 		If CR77Lib.oModObj.CR_fGetMascEdicao(4, "global", cgcmask, CGCFormat) > 0  Then
 			Call CR77Lib.oErr.CR_Msg(30, 64, "Crítica")
+			lfLoading = False
 			Exit Sub
 		End If
 		
@@ -229,6 +230,7 @@ Trata_Erro:
 		Exit Sub
 		
 Err_Form_Load: 
+		lfLoading = False
 		CR77Lib.oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Carga Sindicato")
 		MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 	End Sub
@@ -439,8 +441,8 @@ Trata_Erro:
 		txRamal.Text = ""
 		txFax.Text = ""
 		txCodSindical.Text = ""
-		lfLoading = False 
 		chkHabilitado.Value = VBLibrary.VBRUN.CheckBoxConstants.vbUnchecked
+		lfLoading = False 
 	End Sub
 	
 	Private Sub SSTab1_Click(ByRef PreviousTab As Short) Handles SSTab1.Click
@@ -573,11 +575,11 @@ Trata_Erro:
 	
 	Private Sub txMesContrib_KeyPress(ByRef KeyAscii As Short) Handles txMesContrib.KeyPress
 		
-		' Only the digits 0 to 9 (codes 48 to 57) pass without a beep.
-		If KeyAscii < 48 Or KeyAscii > 57 Then
+		' Only the digits 0 to 9 (codes 48 to 57) and backspace (code 8) pass without a beep.
+		If (KeyAscii < 48 Or KeyAscii > 57) And KeyAscii <> 8 Then
 			Beep()
 			Beep()
-			My.Computer.Keyboard.SendKeys("{DEL}", True)
+			KeyAscii = 0
 		End If
 		
 	End Sub
