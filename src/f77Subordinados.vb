@@ -139,8 +139,8 @@ Partial Friend Class f77Subordinados
 
         Me.MousePointer = vbHourglass
 
-        ' The list is cleared first; if SetSupervisor returns False it stays empty until the next
-        ' reload.
+        ' The list is cleared first; if SetSupervisor returns False it is rebuilt for the current
+        ' chief.
         List1.Clear()
 
         With oChefias
@@ -163,6 +163,8 @@ Partial Friend Class f77Subordinados
                     lblSuperv.Caption = .Matricula & "-" & .NomePessoa
                     Call sBuscaSubordinados()
                 End With
+            Else
+                Call sBuscaSubordinados()
             End If
         End With
 
