@@ -35,6 +35,8 @@ Partial Class f77SubordinadosNew
     ''' Set by a cell click. It triggers the unsaved-changes prompt before refiltering.
     ''' </summary>
     Dim bAlterou As Boolean
+    Dim mFormCarregado As Boolean
+    Dim msChefiasVisitadas As String = ""
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New()
@@ -437,14 +439,14 @@ Erros:
                 ldLoading = True
 
                 If CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crAlteracao, 0) = False Then
-                    Exit Sub
+                    GoTo Fim
                 End If
                 Me.MousePointer = MousePointerConstants.vbHourglass
                 lbModific = False
                 If mCodPessoa <= 0 Then
                     VB6Methods.MsgBox6("Nenhuma chefia selecionada!", MsgBoxStyle.Critical, "Aviso")
                     Me.MousePointer = MousePointerConstants.vbDefault
-                    Exit Sub
+                    GoTo Fim
                 End If
 
                 grSubordinados.Col = 0
@@ -567,6 +569,7 @@ Erros:
         End Select
 
 Fim:
+        ldLoading = False
         Exit Sub
 
 Erro_Operacao:
@@ -578,6 +581,11 @@ Erro_Operacao:
 
     Private Sub Form_Load() Handles MyBase.Load
         Dim i As Short
+
+        If mFormCarregado Then
+            Exit Sub
+        End If
+        mFormCarregado = True
 
         'inclui nomes dos fontes para modulo de help - 18/03/2003
         Call CR77Lib.setaHelpContextID(Me)
@@ -642,6 +650,7 @@ Erro_Operacao:
             ' selected.
             If Microsoft.VisualBasic.Left(cbEmpresas.List(i), 3) = oModObj.CR_fGetEmpresaPessoa(mCodPessoa) Then
                 cbEmpresas.ListIndex = i
+                I_EmprSelec = Microsoft.VisualBasic.Left(cbEmpresas.List(i), 3)
                 Exit For
             End If
 
@@ -699,9 +708,12 @@ Erro_Operacao:
             Dim liAux As Short = pCbEmp.NewIndex()
             lResultSet.MoveNext()
         Loop
-        lResultSet = Nothing
 
 Fim_Carga_Empresa:
+        If Not lResultSet Is Nothing Then
+            lResultSet.Close()
+        End If
+        lResultSet = Nothing
         Exit Sub
 
 Erro_Carga_Empresa:
@@ -845,7 +857,7 @@ Erro_Carga_Empresa:
             Do While lResultSet.EOF = False
 
                 If Trim(lsParam) = "CST0007" Then
-                    liRetParam = InStr(liPar103, lResultSet.Fields("tppCodTipoPessoa").Value)
+                    liRetParam = InStr(liPar103, lResultSet.Fields("pesTipoPessoa").Value)
                     If liRetParam = 0 Then GoTo Proximo
                 End If
 
@@ -969,6 +981,7 @@ Erro_ListaT:
         Dim lCodPessoa As String = CStr(pCodPessoa)
 
         Try
+            msChefiasVisitadas = msChefiasVisitadas & "," & lCodPessoa & ","
             sSql = "SELECT pfuCodPessoaSuperv FROM PESSOA_FUNC WHERE pfuCodPessoa = " & pCodPessoa
 
             lrs = CR77LibLogin.HSIS.BDConexao.Execute(sSql)
@@ -979,7 +992,7 @@ Erro_ListaT:
                     ' the row for pCodPessoa. The -1 it writes ends the chain on later calls.
                     sSql = "UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = -1 WHERE pfuCodPessoa = pfuCodPessoaSuperv"
                     CR77LibLogin.HSIS.BDConexao.Execute(sSql)
-                Else
+                ElseIf InStr(msChefiasVisitadas, "," & CStr(lrs.Fields("pfuCodPessoaSuperv").Value) & ",") = 0 Then
                     'recursividade para achar seu superior
                     fBuscaChefiasRecursiva = lCodPessoa & "," & fBuscaChefiasRecursiva(lrs.Fields("pfuCodPessoaSuperv").Value)
                     Exit Function
@@ -1019,6 +1032,7 @@ Erro_ListaT:
         bAlterou = False
 
         ' This chain of mCodPessoa and its supervisors is passed to BuscaSubordinadosNovo.
+        msChefiasVisitadas = ""
         sCodPessoas = fBuscaChefiasRecursiva(mCodPessoa)
         ' Reset so the indexes match the rows about to be filled. Grid rows and vSubAlterados grow
         ' together below.
@@ -1158,6 +1172,7 @@ Erro_Subordinados:
         ' I_AdmRecr controls whether the selected company is passed to CRMATR1. It is on only
         ' while this form is loaded.
         I_AdmRecr = False
+        mFormCarregado = False
         VB6ArrayMethods.Erase6(vSubAlterados)
 
     End Sub
@@ -1167,7 +1182,7 @@ Erro_Subordinados:
 
         grSubordinados.Col = 1
         ' Spare blank rows have an empty column 1 and are ignored.
-        If grSubordinados.Text <> "" Then
+        If grSubordinados.Text <> "" AndAlso grSubordinados.Row <= UBound(vSubAlterados) Then
             grSubordinados.Col = 0
             If grSubordinados.CellPicture Is picOk.Picture Then
                 grSubordinados.CellPicture = VB6Methods.LoadPicture6()
