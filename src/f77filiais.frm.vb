@@ -49,7 +49,7 @@ Private Sub sBuscaFiliais()
                .ColAlignment(1) = MSFlexGridLib.AlignmentSettings.flexAlignLeftBottom
                .Text = Me.oFilial.NomeFilial
                .Col = 2
-               .ColAlignment(1) = MSFlexGridLib.AlignmentSettings.flexAlignLeftBottom
+               .ColAlignment(2) = MSFlexGridLib.AlignmentSettings.flexAlignLeftBottom
                ' Habilitado = 1 marks the branch as disabled, so the "Habilitada" column shows
                ' "Não" for 1 and "Sim" for anything else. The "Desabilitada" checkbox loads this
                ' same value, so a checked box means disabled.
