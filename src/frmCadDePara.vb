@@ -718,7 +718,7 @@ Dim I As Short
                     Case 0
                         txGrupoFator.Text = PL1.Retorno1
                         lblGrupofator.Caption = PL1.Retorno2
-                        frHabilidades.Caption = frHabilidades.Caption & Space(70) & "*** Origem Cadastro de Competências"
+                        If InStr(frHabilidades.Caption, "*** Origem Cadastro de Competências") = 0 Then frHabilidades.Caption = frHabilidades.Caption & Space(70) & "*** Origem Cadastro de Competências"
                         With oFator
                             .CR_ModoOperacao = CRFatorMgr80.crEnumFATORModo.FATORConsulta
                             .CR_CodGrupoFator = txGrupoFator.Text
@@ -809,6 +809,14 @@ Private Sub sLimpaTela()
     txtDenDestino.Text = ""
     txtCodCCustoHumanus.Text = ""
     txtDenCCustoHumanus.Text = ""
+    txGrupoFator.Text = ""
+    lblGrupofator.Caption = ""
+    txCodHabil.Text = ""
+    txDenom.Text = ""
+    txCodNivel.Text = ""
+    lblNivel.Caption = ""
+    txtCodDestFator.Text = ""
+    cmdPLst(0).Enabled = True
 
 L00: 
     fLoad = False
