@@ -149,9 +149,16 @@ Friend Class frmCadGrupo
 
                 With oBancoAgrupamento
                     .TotalSet = True
-                    ' The proposed code is the group count plus one: with 7 groups stored, txtCod
-                    ' shows "8". TotalSet is set True first so CalcNroRegs counts every group.
-                    txtCod.Text = CStr(.CalcNroRegs + 1)
+                    ' The proposed code is the highest stored group code plus one: with 8 as the
+                    ' highest code, txtCod shows "9". TotalSet is set True first so every group is read.
+                    .OrdemSet = 1
+                    .MontaSet()
+                    Dim lMaiorCod As Integer = 0
+                    Do While .Retorno = 0
+                        If .bcaCodAgrup > lMaiorCod Then lMaiorCod = .bcaCodAgrup
+                        .LeProximo()
+                    Loop
+                    txtCod.Text = CStr(lMaiorCod + 1)
                 End With
                 txtCod.SetFocus()
                 ' lstBancoVincGrupo starts from whatever links already exist for this code, and
