@@ -159,6 +159,7 @@ Friend Class o76AreaLot
 		End If
 
 		'Torna nulo o recordset
+		If Not mDset Is Nothing AndAlso mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
 		mDset = Nothing
 
 		mDset = New ADODB.Recordset
@@ -261,9 +262,10 @@ MontaSet_Error:
 
 		mBuscaChave = True
 
-		BuscaChave = True
+		BuscaChave = mChaveExiste
 
 BuscaChave_Exit:
+		If Not vDset Is Nothing AndAlso vDset.State <> ADODB.ObjectStateEnum.adStateClosed Then vDset.Close()
 		vDset = Nothing
 		Exit Function
 
@@ -293,6 +295,7 @@ BuscaChave_Error:
 
 		Dim vDset As ADODB.Recordset
 		Dim vExiste As Short
+		Dim vVazio As Boolean
 		Dim i As Short
 
 
@@ -306,13 +309,16 @@ BuscaChave_Error:
 			vDset = mCnx.Execute(uSQL.CR_SQLGerado, , 0)
 		Else
 			i = oErr.CR_ExibeErros(1019, uSQL.CR_MsgErro, MsgBoxStyle.Critical, "Método: Salva", 0)
+			mRetorno = 2
 			Exit Sub
 		End If
 
 		uSQL = Nothing
 
+		vVazio = vDset.EOF
+		vDset.Close()
 
-		If vDset.EOF = True Then
+		If vVazio = True Then
 			If pModo = 1 Then
 				vExiste = 1
 			Else
@@ -354,6 +360,7 @@ Salva_Grava:
 			mCnx.Execute(uSQL.CR_SQLGerado, , ADODB.ExecuteOptionEnum.adOptionUnspecified)
 		Else
 			i = oErr.CR_ExibeErros(1019, uSQL.CR_MsgErro & vbCrLf & uSQL.CR_SQLGerado, MsgBoxStyle.Critical, "Método: Salva", 0)
+			mRetorno = 2
 			Exit Sub
 		End If
 
@@ -490,6 +497,7 @@ Exclui_Error:
 
 		If Err.Number <> 0 Then
 			mRetorno = oErr.CR_ExibeErros(Err.Number, Err.Description, MsgBoxStyle.Critical, "Método: LeProximo", 0)
+			mRetorno = 2
 			Exit Sub
 		End If
 
