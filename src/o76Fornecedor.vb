@@ -411,7 +411,10 @@ Friend Class o76Fornecedor
 10275:
 trata_sai:
 
-10280:  rs = Nothing
+10280:  If Not rs Is Nothing Then
+            rs.Close()
+        End If
+        rs = Nothing
 
 10285:  Exit Sub
 
@@ -446,9 +449,9 @@ trata_erro:
 
         mvarCn.Execute(xSQL, , -1)
 
-        Ajusta_HFornecedorBnfs77(3)
-
         mvarRetorno = 0
+
+        Ajusta_HFornecedorBnfs77(3)
 
 trata_sai:
         Exit Sub
