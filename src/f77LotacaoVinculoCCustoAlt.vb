@@ -255,6 +255,7 @@ trata_erro:
                     .CodLotacao = P_CAD.P_lotCodLotac
                     .CodCentroCusto = sCodCCus
                     .Participacao = txParticipacao.Text
+                    If liModoEdicao = 1 Then .Reserva = ""
                     .Salva(liModoEdicao)
                     ' A non-zero Retorno from Salva leaves the edit frame open so the user can
                     ' correct the entry.

@@ -152,6 +152,9 @@ Friend Class o76MapaCusto
 
 
         ' Cleared first, so a failed query leaves no recordset and LeProximo then returns 1.
+        If Not mvarDset Is Nothing AndAlso mvarDset.State <> ObjectStateEnum.adStateClosed Then
+            mvarDset.Close()
+        End If
         mvarDset = Nothing
 
 
@@ -204,6 +207,7 @@ Method_Error:
         sSQL = sSQL & " WHERE mapCodEmpresa = '" & fTextoSQL(mmapCodEmpresa) & "'"
         sSQL = sSQL & " AND mapCodLotacao = '" & fTextoSQL(mmapCodlotacao) & "'"
         sSQL = sSQL & " AND mapCodCentroCusto=ccuCodCentroCusto"
+        sSQL = sSQL & " AND ccuCodEmpresa = '" & fTextoSQL(mccuCodEmpresa) & "'"
 
         rs = mvarCn.Execute(sSQL, , 0)
 
@@ -213,6 +217,9 @@ Method_Error:
         End If
 
 Method_Exit:
+        If Not rs Is Nothing Then
+            rs.Close()
+        End If
         rs = Nothing
 
         Exit Function
@@ -355,9 +362,11 @@ Method_Error:
             mmapParticipacao = oLib.CR_fFormataValor(mvarDset.Fields("mapParticipacao").Value)
         End If
 
-        ' Reserve is never read from the row, so a Salva after MontaSet writes an empty reserve
-        ' unless the caller sets it.
-        mmapReserva = ""
+        If IsDBNull(mvarDset.Fields("mapReserva").Value) Then
+            mmapReserva = ""
+        Else
+            mmapReserva = mvarDset.Fields("mapReserva").Value
+        End If
 
         If IsDBNull(mvarDset.Fields("ccuDenominacao").Value) Then
             mmapDenominacao = ""
