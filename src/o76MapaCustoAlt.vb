@@ -136,6 +136,11 @@ Friend Class o76MapaCustoAlt
             Exit Sub
         End If
 
+        If Not mvarDset Is Nothing Then
+            If mvarDset.State = ADODB.ObjectStateEnum.adStateOpen Then
+                mvarDset.Close()
+            End If
+        End If
         mvarDset = Nothing
 
         ' The inner join drops map rows whose centre has no CENTRO_CUSTO row for CCuCodEmpresa.
@@ -178,8 +183,6 @@ Erro_MontaSet:
 
         On Error GoTo Erro_NumeroRegistro
 
-        ' Unlike MontaSet, this join is not limited by CCuCodEmpresa, so each CENTRO_CUSTO row
-        ' that shares a centre code adds one to the count.
         sSql = "SELECT count(*) as C FROM MAPA_CUSTOALT, CENTRO_CUSTO "
         ' The result stays 0 when the query finds nothing or fails, since the handler resumes past
         ' the assignment.
@@ -188,6 +191,7 @@ Erro_MontaSet:
         sSql = sSql & " WHERE mapCodEmpresa = '" & Replace(mmapCodEmpresa, "'", "''") & "'"
         sSql = sSql & " AND mapCodLotacao = '" & Replace(mmapCodlotacao, "'", "''") & "'"
         sSql = sSql & " AND mapCodCentroCusto=ccuCodCentroCusto"
+        sSql = sSql & " AND ccuCodEmpresa = '" & Replace(mccuCodEmpresa, "'", "''") & "'"
 
         dSet = mvarCn.Execute(sSql, , 0)
         If dSet.EOF = False Then
@@ -197,6 +201,9 @@ Erro_MontaSet:
 Fim_NumeroRegistro:
 
         ' Fecha o dataset
+        If Not dSet Is Nothing Then
+            dSet.Close()
+        End If
         dSet = Nothing
 
         Exit Function
@@ -333,9 +340,11 @@ Erro_Salva:
             mmapParticipacao = CR77Lib.oLib.CR_fFormataValor(mvarDset.Fields("mapParticipacao").Value)
         End If
 
-        ' Reserva is never loaded from the row and is cleared on every read. A Salva after a read
-        ' therefore writes an empty mapReserva unless Reserva is set again.
-        mmapReserva = ""
+        If IsDBNull(mvarDset.Fields("mapReserva").Value) Then
+            mmapReserva = ""
+        Else
+            mmapReserva = mvarDset.Fields("mapReserva").Value
+        End If
 
         If IsDBNull(mvarDset.Fields("ccuDenominacao").Value) Then
             mmapDenominacao = ""
