@@ -109,23 +109,25 @@ Friend Class o76VersaoPrograma
 			Exit Sub
 		End If
 		
+		If Not mvarDset Is Nothing AndAlso mvarDset.State = ADODB.ObjectStateEnum.adStateOpen Then mvarDset.Close()
 		mvarDset = Nothing
 		
 		mvarDset = New ADODB.Recordset
 		
 		SQL = "SELECT * FROM SIS_VERSAO_PROGRAMA"
-		' Unlike Salva, this filter uses the full name, so a name longer than 8 characters is
-		' looked up as typed, not as Salva stored it.
-		SQL = SQL & " WHERE vpgNomePrograma ='" & Replace(mvpgNomePrograma, "'", "''") & "'"
+		' As in Salva, only the first 8 characters of the name are used as the key.
+		SQL = SQL & " WHERE vpgNomePrograma ='" & Replace(Left(mvpgNomePrograma, 8), "'", "''") & "'"
 		
 		mvarDset = mvarCn.Execute(SQL)
 		If mvarDset.EOF Then
 			mvarRetorno = 1
+			mvarDset.Close()
 			Exit Sub
 		End If
 		
 		
 		sMoveDados()
+		If mvarDset.State = ADODB.ObjectStateEnum.adStateOpen Then mvarDset.Close()
 		
 L_Sair: 
 		Exit Sub
