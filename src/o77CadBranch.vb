@@ -231,6 +231,7 @@ Public Sub MontaSet()
         Exit Sub
     End If
 
+    If Not mDset Is Nothing AndAlso mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
     mDset = Nothing
     mDset = New ADODB.Recordset
 
@@ -313,6 +314,7 @@ Public Function BuscaChave() As Boolean
 
    mBuscaChave = True
 Termina:
+   If Not rst Is Nothing AndAlso rst.State <> ADODB.ObjectStateEnum.adStateClosed Then rst.Close()
    rst = Nothing
 
    Exit Function
@@ -423,6 +425,7 @@ Monta_SQL:
       mCnx.Execute(oSQL.CR_SQLGerado)
    Else
       oErr.CR_ExibeErros(1019, oSQL.CR_MsgErro & vbCrLf & oSQL.CR_SQLGerado, 16, "Método: Salva", 0)
+      mRetorno = 2
       Exit Sub
    End If
    oSQL = Nothing
@@ -596,6 +599,7 @@ End Sub
 Private Sub Class_Terminate_VB6()
    'Finalizando
    On Error Resume Next
+   If Not mDset Is Nothing AndAlso mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
    mDset = Nothing         'fecha o recordset
    mCnx = Nothing
 End Sub
