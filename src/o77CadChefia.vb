@@ -258,6 +258,7 @@ Friend Class o77CadChefia
       BuscaChave = TRUE
     End If
 
+    mDset.Close()
     mDset = Nothing
 	End Function
 
@@ -476,6 +477,7 @@ Friend Class o77CadChefia
       mDset.MoveNext()
     End While
 
+    mDset.Close()
     mDset = Nothing
     Return mCol
   End Function
