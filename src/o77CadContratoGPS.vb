@@ -213,9 +213,10 @@ Friend Class o77CadContratoGPS
 
     mBuscaChave = True
 
-' Both the success path and the error handler come here, so the recordset reference is dropped
-' either way.
+' Both the success path and the error handler come here, so the recordset is closed and its
+' reference dropped either way.
 Sai:
+    If Not mdSet Is Nothing AndAlso mdSet.State = ADODB.ObjectStateEnum.adStateOpen Then mdSet.Close()
     mdSet = Nothing
 
     Exit Function
