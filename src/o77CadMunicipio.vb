@@ -248,6 +248,7 @@ Friend Class o77CadMunicipio
       BuscaChave = True
     End If
 
+    mdSet.Close()
     mdSet = Nothing
 
   End Function
@@ -320,6 +321,7 @@ Friend Class o77CadMunicipio
       End If
     End If
 
+    mdSet.Close()
     mdSet = Nothing
 
   End Function
