@@ -144,6 +144,9 @@ TrataErro:
     Resume TrataFim
 
 TrataFim:
+    If Not oDset Is Nothing Then
+      oDset.Close()
+    End If
     oDset = Nothing
 
   End Function
@@ -167,6 +170,7 @@ TrataFim:
     ' The previous set is closed before it is replaced, so a repeated call starts a fresh read.
     If Not mvarDset Is Nothing Then
       mvarDset.Close()
+      mvarDset = Nothing
     End If
 
     sSQL = "SELECT * FROM PROJETO"
