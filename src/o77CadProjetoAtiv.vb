@@ -120,6 +120,7 @@ Friend Class o77CadProjetoAtiv
       End If
     End If
 
+    If Not mDset Is Nothing AndAlso mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
     mDset = Nothing
     mDset = New ADODB.Recordset
 
@@ -211,6 +212,7 @@ TrataErro:
 
 TrataFim:
 
+    If Not oDset Is Nothing AndAlso oDset.State = ADODB.ObjectStateEnum.adStateOpen Then oDset.Close()
     oDset = Nothing
     Exit Function
 
@@ -300,6 +302,7 @@ MontaSQL:
         mCnx.Execute(.CR_SQLGerado)
       Else
         Dim oVErr4 As Short = oErr.CR_ExibeErros(1019, .CR_MsgErro & Chr(13) & Chr(10) & .CR_SQLGerado, 16, "Método: Salva", 0)
+        mRetorno = 2
         Exit Sub
       End If
     End With
