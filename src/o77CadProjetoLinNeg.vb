@@ -147,6 +147,9 @@ Friend Class o77CadProjetoLinNeg
         mBuscaChave = True
 
 Saida:
+        If Not rs Is Nothing Then
+            rs.Close()
+        End If
         rs = Nothing
         Exit Function
 
