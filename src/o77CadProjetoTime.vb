@@ -111,8 +111,8 @@ Friend Class o77CadProjetoTime
         End If
 
 
-        ' A fresh recordset is made on each call, and the previous one is dropped, not closed.
-        mDset = Nothing
+        ' A fresh recordset is made on each call, and the previous one is closed first.
+        sFechaRs(mDset)
         mDset = New ADODB.Recordset
 
         SQL = "SELECT * FROM PROJETO_TIME"
@@ -194,7 +194,7 @@ MontaSet_Erro:
         mBuscaChave = True
 
 Saida:
-        rs = Nothing
+        sFechaRs(rs)
         Exit Function
 
 TrataErro:
@@ -213,11 +213,13 @@ TrataErro:
 
         Dim SQL As String
         Dim sqlInsert As Boolean
+        Dim sqlVerificado As Boolean
         Dim rs As ADODB.Recordset
 
         On Error GoTo Salva_Erro
         ' This check builds a plain quoted literal with quotes doubled, while the write below goes
         ' through CR_Traduz markers.
+Verifica:
         SQL = "SELECT * FROM PROJETO_TIME WHERE CodTime = '" & Replace(mCodTime, "'", "''") & "'"
 
         rs = mCnx.Execute(SQL)
@@ -236,9 +238,10 @@ TrataErro:
                 sqlInsert = False
             End If
         End If
+        sqlVerificado = True
 
-' Salva_Erro resumes here when CR_ExibeErros returns 4, so the statement is rebuilt from the
-' current properties and run again. Any other answer sets Retorno to 2.
+' Salva_Erro resumes here when CR_ExibeErros returns 4 after the key check, so the statement is
+' rebuilt from the current properties and run again. Any other answer sets Retorno to 2.
 MontaSQL:
         If sqlInsert Then
             SQL = "INSERT INTO PROJETO_TIME("
@@ -263,7 +266,8 @@ MontaSQL:
         With oSQL
             If Not .CR_Traduz(SQL, False) Then
                 Call oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
-                Exit Sub
+                mRetorno = 2
+                GoTo Saida
             End If
             mCnx.Execute(.CR_SQLGerado)
         End With
@@ -271,11 +275,13 @@ MontaSQL:
         mRetorno = 0
 
 Saida:
+        sFechaRs(rs)
         Exit Sub
 
 Salva_Erro:
 
         If oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Método: Salva", 0) = 4 Then
+            If Not sqlVerificado Then Resume Verifica
             Resume MontaSQL
         End If
 
@@ -323,6 +329,13 @@ Salva_Erro:
 MoveDados_Erro:
         oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Método: MoveDados", 0)
         mRetorno = 2
+    End Sub
+
+    Private Sub sFechaRs(ByRef rs As ADODB.Recordset)
+        On Error Resume Next
+        If rs Is Nothing Then Exit Sub
+        If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
+        rs = Nothing
     End Sub
 
     Public Sub Exclui()
@@ -391,7 +404,7 @@ Exclui_Erro:
 
     Private Sub Class_Terminate_VB6()
         On Error Resume Next
-        mDset = Nothing
+        sFechaRs(mDset)
         mCnx = Nothing
     End Sub
 
@@ -403,7 +416,7 @@ Exclui_Erro:
 #End Region
 
     ''' <summary>
-    ''' Only the references are dropped. The connection is not closed, since it came from the
+    ''' The recordset is closed and the references are dropped. The connection is not closed, since it came from the
     ''' caller.
     ''' </summary>
     Protected Overridable Overloads Sub Dispose(ByVal disposing As Boolean)
