@@ -126,10 +126,10 @@ End Sub
         mvarSql = mvarSql & " AND cceValorFacial = " & oLib.CR_DesformatVlr(mcceValorFacial)
         mvarDset = mvarCn.Execute(mvarSql)
         If mvarDset.EOF Then
-            ' The Exit Sub belongs to the Else part of this one-line If.
-            If pModo = 1 Then mvarTipoTransacao = 1 Else mvarRetorno = 45 : Exit Sub
+            ' The GoTo belongs to the Else part of this one-line If.
+            If pModo = 1 Then mvarTipoTransacao = 1 Else mvarRetorno = 45 : GoTo Sai_salva
         Else
-            If pModo <> 1 Then mvarTipoTransacao = 0 Else mvarRetorno = 15 : Exit Sub
+            If pModo <> 1 Then mvarTipoTransacao = 0 Else mvarRetorno = 15 : GoTo Sai_salva
         End If
         If mvarTipoTransacao = 1 Then
             mvarSql = "INSERT INTO COMPOSICAO_CEDULAR("
