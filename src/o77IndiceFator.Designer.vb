@@ -125,6 +125,7 @@ Friend Class o77IndiceFator
 		' Verifica se já montou algum recordset anteriormente e fecha-o
 		If Not mvarDset Is Nothing Then
 			mvarDset.Close()
+			mvarDset = Nothing
 		End If
 		
 		vSQL = "SELECT * FROM INDICE_FATOR "
