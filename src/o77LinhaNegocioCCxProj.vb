@@ -190,6 +190,10 @@ Friend Class o77LinhaNegocioCCxProj
 			Exit Sub
 		End If
 		
+		If Not mDset Is Nothing Then
+			If mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
+		End If
+		
 		mDset = Nothing
 		
 		
@@ -311,9 +315,12 @@ Trata_Erro:
 		
 		mBuscaChave = True
 		
-		BuscaChave = True
+		BuscaChave = mChaveExiste
 		
 Sai_Funcao: 
+		If Not mExec Is Nothing Then
+			If mExec.State <> ADODB.ObjectStateEnum.adStateClosed Then mExec.Close()
+		End If
 		mExec = Nothing
 		
 		Exit Function
@@ -364,16 +371,22 @@ Trata_Erro:
 			mRS = mCnx.Execute(oSQL.CR_SQLGerado, , 0)
 		Else
 			Call CR77Lib.oErr.CR_ExibeErros(1019, oSQL.CR_MsgErro, vbCritical, "Método: Salva", 0)
+			mRetorno = 2
 			Exit Sub
 		End If
 		
 		oSQL = Nothing
 		
 		If Not mRS.EOF Then
+			mRS.Close()
+			mRS = Nothing
 			Call CR77Lib.oErr.CR_ExibeErros(15, "", vbCritical, "Método: Salva", 1)
 			mRetorno = 2
 			Exit Sub
 		End If
+		
+		mRS.Close()
+		mRS = Nothing
 		
 		'=========================================================================================
 		'   INIFINI - INSERCAO DO VO
@@ -405,6 +418,7 @@ Insert_Vo:
 			Call mCnx.Execute(oSQL.CR_SQLGerado, , -1)
 		Else
 			Call CR77Lib.oErr.CR_ExibeErros(1019, oSQL.CR_MsgErro & vbNewLine & oSQL.CR_SQLGerado, vbCritical, "Método: Salva", 0)
+			mRetorno = 2
 			Exit Sub
 		End If
 		
@@ -583,6 +597,8 @@ Trata_Erro:
 		
 		On Error Resume Next
 		
+		
+		If Not mDset Is Nothing Then mDset.Close()
 		
 		mDset = Nothing
 		
