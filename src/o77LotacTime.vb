@@ -140,7 +140,7 @@ NroRegs_Erro:
 
     Public WriteOnly Property BDEsquema() As String
         Set(ByVal Value As String)
-            mvarBDEsquema = ""
+            mvarBDEsquema = Value
         End Set
     End Property
 
