@@ -161,6 +161,7 @@ Friend Class o77MascaraEdicao
     ' one open set.
     If Not (mvarDset Is Nothing) Then
       mvarDset.Close()
+      mvarDset = Nothing
     End If
     wSQL = "SELECT * FROM MASCARA_EDICAO"
     If (mvarTotalSet = False) Then
