@@ -98,6 +98,7 @@ Friend Class o77MgaDePara
             mRetorno = 2
             Exit Sub
         End If
+        If mDset IsNot Nothing AndAlso mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
         mDset = Nothing
         mDset = New ADODB.Recordset
         slSQL = "SELECT * FROM MGA_DEPARA"
@@ -179,6 +180,7 @@ Trata_erro:
         ' This is set only when the query ran, so an error leaves Salva blocked.
         mBuscaChave = True
 TerminaBusca:
+        If rstBusca IsNot Nothing AndAlso rstBusca.State = ADODB.ObjectStateEnum.adStateOpen Then rstBusca.Close()
         rstBusca = Nothing
         Exit Function
 
@@ -245,6 +247,7 @@ Monta_comando:
                 End If
             Else
                 Call oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
             End If
         End With
