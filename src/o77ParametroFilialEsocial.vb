@@ -266,11 +266,14 @@ Trata_Erro:
         wSQL = wSQL & " AND parFILNroSequencial= " & CStr(pNroPar)
         wT = HSIS.BDConexao.Execute(wSQL, , 0)
         If wT.EOF = False Then
-            CR_f77GetParamFilESocial = Trim$(wT.Fields("parFilConteudoParam").Value)
+            If IsDBNull(wT.Fields("parFilConteudoParam").Value) Then CR_f77GetParamFilESocial = "" Else CR_f77GetParamFilESocial = Trim$(wT.Fields("parFilConteudoParam").Value)
         Else
             CR_f77GetParamFilESocial = ""
         End If
 Zera:
+        If Not wT Is Nothing Then
+            wT.Close()
+        End If
         wT = Nothing
         Exit Function
 TrataErro:
