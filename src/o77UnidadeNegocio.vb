@@ -159,6 +159,7 @@ Friend Class o77UnidadeNegocio
 		CalcNroRegs = CInt(0 & pRs.Fields("TotReg").Value)
 		
 L1: 
+		If Not pRs Is Nothing AndAlso pRs.State <> ObjectStateEnum.adStateClosed Then pRs.Close()
 		pRs = Nothing
 		Exit Function
 		
@@ -223,12 +224,13 @@ L2:
 		Else
 			iRet = CR77Lib.oErr.CR_ExibeErros(1019, oSQL.CR_MsgErro & vbNewLine & oSQL.CR_SQLGerado, 16, "Método: Edita", 0)
 			mRetorno = 2
-			Exit Sub
+			GoTo L0
 		End If
 		oSQL = Nothing
 		mRetorno = 0
 		
 L0: 
+		If Not pRs Is Nothing AndAlso pRs.State <> ObjectStateEnum.adStateClosed Then pRs.Close()
 		pRs = Nothing
 		Exit Sub
 		
@@ -342,12 +344,13 @@ L1:
 		Else
 			iRet = CR77Lib.oErr.CR_ExibeErros(1019, oSQL.CR_MsgErro & vbNewLine & oSQL.CR_SQLGerado, 16, "Método: Inclui", 0)
 			mRetorno = 2
-			Exit Sub
+			GoTo L0
 		End If
 		oSQL = Nothing
 		mRetorno = 0
 		
 L0: 
+		If Not pRs Is Nothing AndAlso pRs.State <> ObjectStateEnum.adStateClosed Then pRs.Close()
 		pRs = Nothing
 		Exit Sub
 		
@@ -407,6 +410,7 @@ L1:
 		'-Monta o SQL necessario para campos SELECT------------------
 		
 		'- Cria uma Instância do Objeto de RecordSet
+		If Not mRst Is Nothing AndAlso mRst.State <> ObjectStateEnum.adStateClosed Then mRst.Close()
 		mRst = Nothing
 		' The previous result set is dropped, so any ongoing LeProximo walk ends here.
 		mRst = New Recordset
@@ -495,6 +499,7 @@ L1:
 	Private Sub Class_Terminate_VB6()
 		'- Libera Recordsets
 		On Error Resume Next
+		If Not mRst Is Nothing AndAlso mRst.State <> ObjectStateEnum.adStateClosed Then mRst.Close()
 		mRst = Nothing
 		mCnx = Nothing
 	End Sub
@@ -510,8 +515,8 @@ L1:
 	End Sub
 	
 	Protected Overridable Overloads Sub Dispose(ByVal disposing As Boolean)
-		' The disposing flag is ignored. Both paths only drop the recordset and connection
-		' references.
+		' The disposing flag is ignored. Both paths close the recordset and drop the recordset
+		' and connection references.
 		Class_Terminate_VB6()
 	End Sub
 End Class
