@@ -173,12 +173,15 @@ Friend Class o77UnidadeNegocioxLotacao
 		Else
 			iRet = CR77Lib.oErr.CR_ExibeErros(1019, oSQL.CR_MsgErro & vbNewLine & oSQL.CR_SQLGerado, 16, "Método: Edita", 0)
 			mRetorno = 2
-			Exit Sub
+			GoTo L0
 		End If
 		oSQL = Nothing
 		mRetorno = 0
 		
 L0: 
+		If Not pRs Is Nothing Then
+			If pRs.State <> ObjectStateEnum.adStateClosed Then pRs.Close()
+		End If
 		pRs = Nothing
 		Exit Sub
 		
@@ -300,18 +303,22 @@ L1:
 		Else
 			iRet = CR77Lib.oErr.CR_ExibeErros(1019, oSQL.CR_MsgErro & vbNewLine & oSQL.CR_SQLGerado, 16, "Método: Inclui", 0)
 			mRetorno = 2
-			Exit Sub
+			GoTo L0
 		End If
 		oSQL = Nothing
 		mRetorno = 0
 		
 L0: 
+		If Not pRs Is Nothing Then
+			If pRs.State <> ObjectStateEnum.adStateClosed Then pRs.Close()
+		End If
+		pRs = Nothing
 		Exit Sub
 		
 L1: 
 		' This database error number gets the same result as the duplicate pre-check, Retorno 15
 		' with no message. Callers therefore see one outcome for both.
-		If Err.Number = -2147217900 Then
+		If Err.Number = -2147217873 Then
 			mRetorno = 15
 			Resume L0
 		End If
