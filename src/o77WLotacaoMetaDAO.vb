@@ -154,6 +154,8 @@ Class o77WLotacaoMetaDAO
                 vCmd = fComando(vWSql, .Meta1, .Meta2, .Meta3, .Meta4, .CodEmpresa, .CodLotacao)
             End If
         End With
+        mDset.Close()
+        mDset = Nothing
 
         vCmd.Execute()
 
