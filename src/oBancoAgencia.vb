@@ -255,6 +255,7 @@ Friend Class oBancoAgencia
     ' The previous list is closed before it is replaced, so repeated calls don't leave recordsets
     ' open.
     If Not mvarDset Is Nothing Then mvarDset.Close()
+    mvarDset = Nothing
 
     vSQL = "SELECT * FROM BANCO_AGENCIA"
     If mvarTpAcesso = 1 Then
