@@ -383,6 +383,7 @@ TrataErro:
 		lStr = lStr & "bcoRamal = $[" & oLib.CR_fCheckTexto(mbcoRamal) & "],"
 		lStr = lStr & "bcoFax = $[" & oLib.CR_fCheckTexto(mbcoFax) & "],"
 		lStr = lStr & "bcoReserva = $[" & oLib.CR_fCheckTexto(mbcoReserva) & "],"
+		lStr = lStr & "bcoCodAgrup = %" & CStr(mbcoCodAgrup) & ","
 		lStr = lStr & "bcoHabilitado = %" & CStr(mbcoHabilitado)
 		lStr = lStr & " WHERE "
         ' The key itself is only used to find the row and is never rewritten by the UPDATE.
@@ -516,6 +517,7 @@ TrataErro:
 		lStr = lStr & " bcoRamal,"
 		lStr = lStr & " bcoFax,"
 		lStr = lStr & " bcoReserva,"
+		lStr = lStr & " bcoCodAgrup,"
 		lStr = lStr & " bcoHabilitado)"
 
 		lStr = lStr & " VALUES "
@@ -539,6 +541,7 @@ TrataErro:
 		lStr = lStr & "$[" & oLib.CR_fCheckTexto(mbcoRamal) & "], "
 		lStr = lStr & "$[" & oLib.CR_fCheckTexto(mbcoFax) & "], "
 		lStr = lStr & "$[" & oLib.CR_fCheckTexto(mbcoReserva) & "], "
+		lStr = lStr & "%" & CStr(mbcoCodAgrup) & ", "
 		lStr = lStr & "%" & CStr(mbcoHabilitado)
 		lStr = lStr & ")"
 
@@ -625,8 +628,11 @@ TrataErro:
             Exit Sub
         End If
 
-        ' The previous set is dropped first, so LeProximo always walks the set from the latest
+        ' The previous set is closed and dropped first, so LeProximo always walks the set from the latest
         ' MontaSet call.
+        If Not mRst Is Nothing Then
+            If (mRst.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then mRst.Close()
+        End If
         mRst = Nothing
         mRst = New ADODB.Recordset
 
