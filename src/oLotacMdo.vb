@@ -175,7 +175,7 @@ NRO_REG_ERR:
 
     Public WriteOnly Property BDEsquema() As String
         Set(ByVal Value As String)
-            mvarBDEsquema = ""
+            mvarBDEsquema = Value
         End Set
     End Property
 
@@ -226,7 +226,7 @@ NRO_REG_ERR:
             mvarDset = fExecutaEmpresa(CR77Lib.oSQL.CR_SQLGerado)
         Else
             CR77Lib.oErr.CR_TrataErros(Err.Number, CR77Lib.oSQL.CR_MsgErro, 0, "Método: MontaSet")
-            mvarRetorno = 1
+            mvarRetorno = 2
             Exit Sub
         End If
 
@@ -291,7 +291,7 @@ MONTA_SET_ERR:
             mvarDset = mvarCn.Execute(CR77Lib.oSQL.CR_SQLGerado, , 0)
         Else
             CR77Lib.oErr.CR_TrataErros(Err.Number, CR77Lib.oSQL.CR_MsgErro, 0, "Método: MontaSet")
-            mvarRetorno = 1
+            mvarRetorno = 2
             Exit Sub
         End If
 
