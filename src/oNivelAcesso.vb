@@ -134,6 +134,7 @@ MONTASET_ERR:
 
         mvarRetorno = 0
 SALVA_END:
+        If Dset IsNot Nothing AndAlso Dset.State = ADODB.ObjectStateEnum.adStateOpen Then Dset.Close()
         Dset = Nothing
         Exit Sub
 SALVA_ERR:
