@@ -121,6 +121,7 @@ Friend Class oParamFilial
 			' Closes the previous result before reopening, so only one recordset is held at a
 			' time.
 			mvarDset.Close()
+			mvarDset = Nothing
 		End If
 		
 		'monta instrucao sql
