@@ -104,6 +104,7 @@ Friend Class oParamGlobal
 		
 		On Error GoTo vTrata
 		
+		If Not mvarDset Is Nothing AndAlso mvarDset.State = ADODB.ObjectStateEnum.adStateOpen Then mvarDset.Close()
 		mvarDset = Nothing
 		
 		'monta instrucao sql
