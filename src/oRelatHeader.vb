@@ -115,12 +115,12 @@ Trata:
 				pNewFlag = 1
 			Else
 				mvarRetorno = 45
-				Exit Sub
+				GoTo finaliza
 			End If
 		Else
 			If pModo = 1 Then
 				mvarRetorno = 15
-				Exit Sub
+				GoTo finaliza
 			Else
 				pNewFlag = 0
 			End If
