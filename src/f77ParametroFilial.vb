@@ -61,6 +61,7 @@ Friend Class f77ParametroFilial
             ' The P_ values must already hold the selected row, filled by grCot_Click or
             ' grCot_DblClick.
             Case "EDITA"
+                If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.Atualizar, 0) Then Exit Sub
                 CRTBAR1.CR_SetBarra("2112101")
                 P_ModoOperacao = 0
                 f77ParametroFilialEdita.Show(1, Nothing)
