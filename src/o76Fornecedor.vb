@@ -508,6 +508,7 @@ trata_erro:
         ' position of the previous listing.
         If Not mvarDset Is Nothing Then
             mvarDset.Close()
+            mvarDset = Nothing
         End If
 
         xSQL = "SELECT *"

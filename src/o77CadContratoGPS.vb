@@ -247,6 +247,7 @@ tBuscaChave:
     'Se já existir um recordset fechamos ele
     If Not mvarDset Is Nothing Then
       mvarDset.Close()
+      mvarDset = Nothing
     End If
 
     mSQL = "SELECT * FROM CONTRATO_GPS"

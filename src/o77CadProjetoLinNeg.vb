@@ -179,6 +179,7 @@ TrataErro:
         ' recordset.
         If Not mvarDset Is Nothing Then
             mvarDset.Close()
+            mvarDset = Nothing
         End If
 
         SQL = "SELECT * FROM PROJETO_LINHA_NEGOCIO"

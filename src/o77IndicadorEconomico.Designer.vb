@@ -112,6 +112,7 @@ Friend Class o77IndicadorEconomico
 		' Verifica se já montou algum recordset anteriormente e fecha-o
 		If Not mvarDset Is Nothing Then
 			mvarDset.Close()
+			mvarDset = Nothing
 		End If
 		
 		vSQL = "SELECT * FROM INDIC_ECONOMICO "

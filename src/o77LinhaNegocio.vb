@@ -165,6 +165,7 @@ L_Erro:
 		
 		If Not mvarDset Is Nothing Then
 			mvarDset.Close()
+			mvarDset = Nothing
 		End If
 		
 		SQL = "SELECT * FROM LINHA_NEGOCIO "

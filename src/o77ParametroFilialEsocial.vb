@@ -98,6 +98,7 @@ Friend Class o77ParametroFilialEsocial
             On Error GoTo Trata_Erro
             If Not (mvarDset Is Nothing) Then
                 mvarDset.Close()
+                mvarDset = Nothing
             End If
             wSQL = "SELECT * FROM PARAMETRO_ESOCIAL_FILIAL WHERE parFilCodEmpresa = '" & Replace(mparFilCodEmpresa, "'", "''") & "'"
             wSQL = wSQL & " AND parFilNroFilial = " & CStr(mparFilNroFilial)

@@ -103,6 +103,7 @@ Class oVincCResultado
 			
 			If mvarDset IsNot Nothing Then
 				mvarDset.Close()
+				mvarDset = Nothing
 			End If
 			
 			SQL = "SELECT * FROM VINC_CENTRO_RESULTADO, CENTRO_CUSTO "
