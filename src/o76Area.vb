@@ -85,6 +85,7 @@ Friend Class o76Area
             Exit Sub
         End If
         If Not (mvarDset Is Nothing) Then mvarDset.Close()
+        mvarDset = Nothing
         If mvarTotalSet Then
             mvarDset = fComando("SELECT * FROM CAD_AREA ORDER BY CodArea").Execute()
         Else

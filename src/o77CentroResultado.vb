@@ -120,6 +120,7 @@ Trata_erro:
             Exit Sub
         End If
         If Not (mvarDset Is Nothing) Then mvarDset.Close()
+        mvarDset = Nothing
         mvarSql = "SELECT * FROM CENTRO_RESULTADO "
         mvarSql = mvarSql & " WHERE crsCodEmpresa = '" & fTextoSql(mcrsCodEmpresa) & "'"
         ' False opens only the current code. True opens every centre of the company in code order,

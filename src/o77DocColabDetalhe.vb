@@ -114,6 +114,7 @@ Friend Class o77DocColabDetalhe
 		End If
 		On Error GoTo Trata
 		If Not (mvarDset Is Nothing) Then mvarDset.Close()
+		mvarDset = Nothing
 		
 		If mvarTotalSet Then
 			lCmd = fComando("SELECT * FROM DOCUMENTO_DETALHE WHERE CodGrupo = ? ORDER BY CodDocumento", mCodGrupo)

@@ -66,6 +66,7 @@ Friend Class o77DocColabGrupo
 		End If
 		On Error GoTo Trata
 		If Not (mvarDset Is Nothing) Then mvarDset.Close()
+		mvarDset = Nothing
 		
 		mvarDset = mvarCn.Execute("SELECT * FROM DOCUMENTO_GRUPO ORDER BY CodGrupo")
 		

@@ -89,6 +89,7 @@ Friend Class o77DocColabParametros
 		End If
 		On Error GoTo Trata
 		If Not (mvarDset Is Nothing) Then mvarDset.Close()
+		mvarDset = Nothing
 		
 		If mvarTotalSet Then
 			mvarDset = mvarCn.Execute("SELECT * FROM DOCUMENTO_PARAMETRO ORDER BY TipoArquivo")

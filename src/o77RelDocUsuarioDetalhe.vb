@@ -173,6 +173,7 @@ Friend Class o77RelDocUsuarioDetalhe
 		End If
 		On Error GoTo Trata
 		If Not (mvarDset Is Nothing) Then mvarDset.Close()
+		mvarDset = Nothing
 		
 		lCmd = New ADODB.Command
 		lCmd.ActiveConnection = mvarCn

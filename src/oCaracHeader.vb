@@ -89,6 +89,7 @@ Friend Class oCaracHeader
     ' The previous list is closed before it is replaced, so repeated calls don't leave recordsets
     ' open.
     If Not mvarDset Is Nothing Then mvarDset.Close()
+    mvarDset = Nothing
 
     vSQL = "SELECT * FROM CARACTERISTICA_HEADER"
     If mvarOrdemSet = 0 Then

@@ -78,6 +78,7 @@ Friend Class oRelatHeader
 		End If
 		On Error GoTo Trata
 		If Not (mvarDset Is Nothing) Then mvarDset.Close()
+		mvarDset = Nothing
 		
 		sSql = "SELECT * FROM RELDOC_HEADER ORDER BY rlhCodIdent"
 		mvarDset = mvarCn.Execute(sSql)
