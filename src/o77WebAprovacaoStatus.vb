@@ -221,6 +221,7 @@ Friend Class o77WebAprovacaoStatus
         On Error GoTo TrataErro
 
         If (mvarDset Is Nothing) = False Then mvarDset.Close()
+        mvarDset = Nothing
 
         CmdTxt = "SELECT * FROM WEB_APROVACAO_STATUS"
 
@@ -472,6 +473,7 @@ TrataErro:
         ' The query result replaces the shared set, so a walk through an earlier MontaSet set is
         ' lost.
         If (mvarDset Is Nothing) = False Then mvarDset.Close()
+        mvarDset = Nothing
 
         CmdTxt = "SELECT * FROM WEB_APROVACAO_STATUS"
 
@@ -508,6 +510,7 @@ TrataErro:
         On Error GoTo TrataErro
 
         If (mvarDset Is Nothing) = False Then mvarDset.Close()
+        mvarDset = Nothing
 
         CmdTxt = "SELECT * FROM WEB_APROVACAO_STATUS"
 
@@ -545,6 +548,7 @@ TrataErro:
         On Error GoTo TrataErro
 
         If (mvarDset Is Nothing) = False Then mvarDset.Close()
+        mvarDset = Nothing
 
         CmdTxt = "SELECT WEB_APROVACAO_STATUS.*, MTE1.MTENROMATREXTERNO M1MATR, MTE1.MTENOMEEXTENSO M1NOME, "
         CmdTxt &= " MTE2.MTENROMATREXTERNO M2MATR, MTE2.MTENOMEEXTENSO M2NOME, MTE3.MTENROMATREXTERNO M3MATR, MTE3.MTENOMEEXTENSO M3NOME "
@@ -726,6 +730,7 @@ TrataErro:
         On Error GoTo TrataErro
 
         If (mvarDset Is Nothing) = False Then mvarDset.Close()
+        mvarDset = Nothing
 
         ' This removes every level of the routine in one statement.
         CmdTxt = "DELETE FROM WEB_APROVACAO_STATUS"
