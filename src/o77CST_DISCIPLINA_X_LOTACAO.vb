@@ -237,6 +237,7 @@ L1:
 		End If
 		
 		'-Monta o SQL necessario para campos SELECT------------------
+		If Not mRst Is Nothing AndAlso mRst.State <> ObjectStateEnum.adStateClosed Then mRst.Close()
 		mRst = Nothing
 		
 		pSql = "SELECT *"

@@ -112,6 +112,7 @@ Friend Class o77LinhaNegocioLotac
 			Exit Sub
 		End If
 		
+		If Not mDset Is Nothing AndAlso mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
 		mDset = Nothing
 		
 		mSql = "SELECT * FROM LINHA_NEGOCIO_LOTACAO"

@@ -108,6 +108,7 @@ Public Sub MontaSet()
         Exit Sub
     End If
 
+    If Not mDset Is Nothing AndAlso mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
     mDset = Nothing
 
    sSQL = "SELECT * FROM SINDICATO_DIAS_EXCL_FCOLET"

@@ -377,6 +377,7 @@ L1:
 		'-Monta o SQL necessario para campos SELECT------------------
 		
 		'- Cria uma Instância do Objeto de RecordSet
+		If Not mRst Is Nothing AndAlso mRst.State <> ObjectStateEnum.adStateClosed Then mRst.Close()
 		mRst = Nothing
 		mRst = New Recordset
 		

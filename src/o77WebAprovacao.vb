@@ -325,6 +325,7 @@ Friend Class o77WebAprovacao
 		Else
 			sCmd = sCmd & " ORDER BY Rotina DESC"
 		End If
+		If Not mvarDset Is Nothing AndAlso mvarDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mvarDset.Close()
 		' The first row is loaded into the properties right away. LeProximo continues from this
 		' row, so MontaSet must run before any stepping.
 		mvarDset = mvarCn.Execute(sCmd, , 0)
