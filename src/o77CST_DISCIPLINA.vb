@@ -147,12 +147,13 @@ Friend Class o77CST_DISCIPLINA
 		Else
 			iRet = CR77Lib.oErr.CR_ExibeErros(1019, oSQL.CR_MsgErro & vbNewLine & oSQL.CR_SQLGerado, 16, "Método: Edita", 0)
 			mRetorno = 2
-			Exit Sub
+			GoTo L0
 		End If
 		oSQL = Nothing
 		mRetorno = 0
 		
 L0: 
+		If Not pRs Is Nothing AndAlso pRs.State <> ObjectStateEnum.adStateClosed Then pRs.Close()
 		pRs = Nothing
 		Exit Sub
 		
@@ -259,12 +260,13 @@ L1:
 		Else
 			iRet = CR77Lib.oErr.CR_ExibeErros(1019, oSQL.CR_MsgErro & vbNewLine & oSQL.CR_SQLGerado, 16, "Método: Inclui", 0)
 			mRetorno = 2
-			Exit Sub
+			GoTo L0
 		End If
 		oSQL = Nothing
 		mRetorno = 0
 		
 L0: 
+		If Not pRs Is Nothing AndAlso pRs.State <> ObjectStateEnum.adStateClosed Then pRs.Close()
 		pRs = Nothing
 		Exit Sub
 		
