@@ -164,6 +164,7 @@ Module P_CAD
 		End If
 		
 TrataExisteTipoBeneficio: 
+		If Not Rst Is Nothing AndAlso Rst.State <> ADODB.ObjectStateEnum.adStateClosed Then Rst.Close()
 		Rst = Nothing
 		Exit Function
 		

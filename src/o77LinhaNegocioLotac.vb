@@ -177,10 +177,12 @@ Trata_Erro:
 		oSQL = Nothing
 		
 		If Not mRS.EOF Then
+			mRS.Close()
 			Call CR77Lib.oErr.CR_ExibeErros(15, "", vbCritical, "Método: Salva", 1)
 			mRetorno = 2
 			Exit Sub
 		End If
+		mRS.Close()
 		
 Insert_Vo: 
 		mSql = "INSERT INTO LINHA_NEGOCIO_LOTACAO("

@@ -161,6 +161,7 @@ Public Function BuscaChave() As Boolean
    rst = mCnx.Execute(sSQL, , 0)
 
    mChaveExiste = Not rst.EOF
+   rst.Close()
    BuscaChave = mChaveExiste
    mBuscaChave = True
    Exit Function

@@ -316,6 +316,7 @@ Friend Class oBancoAgenciaNew
 
 TrataFim:
         'Libera os objetos auxiliares desta função
+        If Not lRst Is Nothing AndAlso (lRst.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then lRst.Close()
         lRst = Nothing
 
         Exit Function
@@ -405,6 +406,7 @@ TrataErro:
 
 TrataFim: 
 	'Libera os objetos auxiliares desta função
+	If Not lRst Is Nothing AndAlso (lRst.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then lRst.Close()
 	lRst=Nothing
 
 	Exit Sub
@@ -561,6 +563,7 @@ TrataErro:
 
 TrataFim: 
 	'Libera os objetos auxiliares desta função
+	If Not lRst Is Nothing AndAlso (lRst.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then lRst.Close()
 	lRst=Nothing
 
 	Exit Sub
