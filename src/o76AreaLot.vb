@@ -520,6 +520,7 @@ Exclui_Error:
 	Private Sub Class_Terminate_VB6()
 		' Evento Terminate
 		On Error Resume Next
+		If Not mDset Is Nothing Then mDset.Close()
 		mDset = Nothing
 		mCnx = Nothing
 

@@ -607,6 +607,7 @@ End Sub
 Private Sub Class_Terminate_VB6()
    'Finalizando
    On Error Resume Next
+   If Not mDset Is Nothing Then mDset.Close()
    mDset = Nothing         'fecha o recordset
    mCnx = Nothing
 End Sub

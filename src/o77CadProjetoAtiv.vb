@@ -427,10 +427,11 @@ TrataErro:
   Private Sub Class_Initialize_VB6()
   End Sub
   ''' <summary>
-  ''' Releases both references. Neither the recordset nor the connection is closed here.
+  ''' Closes the recordset and releases both references. The connection is not closed here.
   ''' </summary>
   Private Sub Class_Terminate_VB6()
     On Error Resume Next
+    If Not mDset Is Nothing Then mDset.Close()
     mDset = Nothing
     mCnx = Nothing
   End Sub

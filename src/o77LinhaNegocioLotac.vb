@@ -313,6 +313,7 @@ Trata_Erro:
 	
 	Private Sub Class_Terminate_VB6()
 		On Error Resume Next
+		If Not mDset Is Nothing Then mDset.Close()
 		mDset = Nothing
 		mCnx = Nothing
 	End Sub

@@ -378,10 +378,11 @@ Trata_erro:
     End Sub
 #End Region
     ''' <summary>
-    ''' This only drops the references. The recordset and connection are not closed here.
+    ''' The recordset is closed and both references are dropped. The connection is not closed here.
     ''' </summary>
     Private Sub Class_Terminate_VB6()
         On Error Resume Next
+        If Not mDset Is Nothing Then mDset.Close()
         mDset = Nothing
         mCnx = Nothing
     End Sub

@@ -461,6 +461,7 @@ L1:
 	Private Sub Class_Terminate_VB6()
 		'- Libera Recordsets
 		On Error Resume Next
+		If Not mRst Is Nothing Then mRst.Close()
 		mRst = Nothing
 		mCnx = Nothing
 	End Sub

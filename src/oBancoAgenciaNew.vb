@@ -792,6 +792,7 @@ TrataErro:
 	Private Sub Class_Terminate_VB6()
 		'Libera os objetos auxiliares desta função
 		On Error Resume Next
+		If Not mRst Is Nothing Then mRst.Close()
 		mRst = Nothing
 		mCnx = Nothing
 	End Sub
