@@ -81,7 +81,7 @@ Friend Class f77AreaImprime
         End If
         ' The second argument is the formula slot; slot 2 is set below according to the chosen
         ' option.
-        Report1.SetFormula(("NomEmpr= '" + CR77LibLogin.HSIS.NomeEmpresa + "'"), 0)
+        Report1.SetFormula(("NomEmpr= '" + Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") + "'"), 0)
 
 
         Report1.SetFormula(("P_EmpLotac= '" + cr77Lib.P_EmpLotac + "'"), 1)

@@ -48,7 +48,7 @@ Friend Class f77CentroResultadoImprime
         End If
 
         ' Formula slots 0 and 1 take quoted text values.
-        Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
         Report1.SetFormula("P_EmpCCusto= '" & P_EmpCCusto & "'", 1)
 
         ' Only Item(0) selects rpcres; every other option prints rpcrcc.

@@ -53,7 +53,7 @@ Friend Class f77IndicEconCotacaoImprime
 
 
         End If
-        Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 1)
+        Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 1)
         Report1.ReportFileName = CR_f76MontaNomeExterno("rpIdft", False, 0)
         ' Report failures come back as a False result with the report's own code and message, not
         ' through Err, so they are shown here.
@@ -98,7 +98,7 @@ cmdImprime_Click_Error:
                 If optOpc(1).Value = True Then
                     Report1.SelectionFormula = "{INDICE_FATOR.ifaCodIndicEconomico} = '" & mCodInd & "'and {INDICE_FATOR.ifaDtInicVigencia} in Date(" & CStr(Year(CDate(mDataI))) & "," & CStr(Month(CDate(mDataI))) & "," & CStr(Day(CDate(mDataI))) & ") to  Date(" & CStr(Year(CDate(mDataF))) & "," & CStr(Month(CDate(mDataF))) & "," & CStr(Day(CDate(mDataF))) & ")"
                 End If
-                Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 1)
+                Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 1)
                 Report1.ReportFileName = CR_f76MontaNomeExterno("rpIdft", False, 0)
                 If Not Report1.Action(1) Then
                     mReturn = oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, 16, "Impressão", 0)

@@ -84,7 +84,7 @@ Trata_Erro:
                                             "{LOTACAO.LOTHABILITADO}=0 and (IsNull({PESSOA_FIS_FUNC.PFFDTRESCISAO}) or {PESSOA_FIS_FUNC.PFFDTRESCISAO} >= Date (" & Strings.Right(mskDtResc.Text, 4) & "," & Mid(mskDtResc.Text, 3, 2) & "," & Strings.Left(mskDtResc.Text, 2) & "))"
         End If
 
-        Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
 
 
         ' Whenever option 1 is not set, the report for work locations without a business line is

@@ -155,7 +155,7 @@ Friend Class f77LotacaoImprime
         ' FIM TRATAMENTO DE LOTAÇÕES INATIVAS
         Report1.SelectionFormula = SelectionFormula
 
-        Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
         Report1.SetFormula("maskImpLot= '" & NomPImpLot & "'", 1)
         Report1.SetFormula("", 3)
 

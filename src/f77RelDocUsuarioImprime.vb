@@ -33,7 +33,7 @@ Friend Class f77RelDocUsuarioImprime
                     Report1.SelectionFormula = "{RELDOC_HEADER.rlhCodIdent} = '" & P_CAD.P_rlhCodIdent & "'"
                 End If
 
-                Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 1)
+                Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 1)
                 Report1.ReportFileName = CR_f76MontaNomeExterno("rpRlDc", False, 0)
                 If Not Report1.Action(1) Then oErr.CR_ExibeErros((Report1.CodErro), (Report1.MsgErro), 16, "Impressão", 0)
 
