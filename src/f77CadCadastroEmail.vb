@@ -307,7 +307,7 @@ TratErro:
                 With Report1
                     .LogOnServer(CR77Lib.CR_oRegConexao.FonteDados, CR77Lib.CR_oRegConexao.UserID, CR77Lib.CR_oRegConexao.UserPWD)
                     .SelectionFormula = ""
-                    .SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 1)
+                    .SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 1)
                     .ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rpCadEml", False, 0)
                     If Not .Action(1) Then
                         CR77Lib.oErr.CR_ExibeErros(.CodErro, .MsgErro, 16, "Impressão", 0)

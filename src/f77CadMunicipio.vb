@@ -198,7 +198,7 @@ Friend Class f77CadMunicipio
                     If s = " " Then Exit For Else If s = "@" Then c = c & "X" Else If s = "\" Then Else c = c & Mid(CodMnIBGEFormat, i, 1)
                 Next
                 Report1.LogOnServer(CR77Lib.CR_oRegConexao.FonteDados, CR77Lib.CR_oRegConexao.UserID, CR77Lib.CR_oRegConexao.UserPWD)
-                Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+                Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
                 Report1.SetFormula("maskImpCodMunIBGE= '" & c & "'", 1)
                 Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rpcmun", False)
                 If Not Report1.Action(1) Then i = CR77Lib.oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, 16, "Impressão", 0)

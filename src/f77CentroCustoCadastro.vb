@@ -208,7 +208,7 @@ Friend Class f77CentroCustoCadastro
                 Next
                 Report1.LogOnServer(CR77Lib.CR_oRegConexao.FonteDados, CR77Lib.CR_oRegConexao.UserID, CR77Lib.CR_oRegConexao.UserPWD)
                 Report1.SelectionFormula = "{CENTRO_CUSTO.ccuCodEmpresa} = '" & P_EmpCCusto & "'"
-                Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+                Report1.SetFormula("NomEmpr= '" & VB.Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
                 Report1.SetFormula("maskImpCCu= '" & maskImpCCu & "'", 1)
                 Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rpccus", False, 0)
                 If Not Report1.Action(1) Then CR77Lib.oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, 16, "Impressão", 0)

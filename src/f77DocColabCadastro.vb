@@ -118,7 +118,7 @@ Partial Class f77DocColabCadastro
                     ' Report1 is reused for every print, so any earlier selection formula is
                     ' cleared first.
                     .SelectionFormula = ""
-                    .SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 1)
+                    .SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 1)
                     .ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rpdccl", False, 0)
                     If Not .Action(1) Then
                         CR77Lib.oErr.CR_ExibeErros(.CodErro, .MsgErro, 16, "Impressão", 0)

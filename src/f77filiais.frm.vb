@@ -326,7 +326,7 @@ Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button)
          If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crImprimir, 0) Then Exit Sub
          Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
          Call Report1.LogOnServer(CR_oRegConexao.FonteDados, CR_oRegConexao.UserID, CR_oRegConexao.UserPWD)
-         Call Report1.SetFormula("NomEmpr= '" & Me.stBar.Panels.Item(2).Text & "'", 0)
+         Call Report1.SetFormula("NomEmpr= '" & Replace(Me.stBar.Panels.Item(2).Text, "'", "''") & "'", 0)
          Report1.SelectionFormula = "{FILIAL.filCodEmpresa} = '" & mCodEmpresa & "'"
          Report1.ReportFileName = CR_f76MontaNomeExterno("rpfili", False, 0)
          If Not Report1.Action(1) Then Call oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, vbCritical, "Impressão", 0)
