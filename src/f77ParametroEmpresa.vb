@@ -115,7 +115,7 @@ Friend Class f77ParametroEmpresa
                 ' Restricts the report to the current company's rows. The code is placed inside
                 ' quotes.
                 Report1.SelectionFormula = "{PARAMETRO_EMPRESA.parEmpCodEmpresa} = '" & HSIS.CodEmpresa & "'"
-                Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+                Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
                 Report1.ReportFileName = CR_f76MontaNomeExterno("rpPrEm", False, 0)
 
                 If Not Report1.Action(1) Then

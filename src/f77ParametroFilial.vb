@@ -119,7 +119,7 @@ Friend Class f77ParametroFilial
                 ' Restricts the report to the picked branch's rows. The company code is placed
                 ' inside quotes.
                 Report1.SelectionFormula = "{PARAMETRO_FILIAL.parFilCodEmpresa} = '" & HSIS.CodEmpresa & "' AND {PARAMETRO_FILIAL.parFilNroFilial} = " & fNroFilial()
-                Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+                Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
                 Report1.ReportFileName = CR_f76MontaNomeExterno("rpPrFi", False, 0)
 
                 If Not Report1.Action(1) Then

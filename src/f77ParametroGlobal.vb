@@ -99,7 +99,7 @@ Partial Friend Class f77ParametroGlobal
                 If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPriv_Imprime, 0) Then Exit Sub
                 Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
                 Report1.LogOnServer(CR_oRegConexao.FonteDados, CR_oRegConexao.UserID, CR_oRegConexao.UserPWD)
-                Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 1)
+                Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 1)
                 Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rpprgl", False, 0)
                 ' On failure, the report manager's own error code and message are shown.
                 If Not Report1.Action(1) Then

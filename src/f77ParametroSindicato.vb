@@ -115,7 +115,7 @@ Friend Class f77ParametroSindicato
                 ' Restricts the report to the union's rows. The code is placed inside
                 ' quotes.
                 Report1.SelectionFormula = "{SINDICATO_PARAM_GERAIS.spgCodSindicato} = '" & P_SindCodSindicato & "'"
-                Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+                Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
                 Report1.ReportFileName = CR_f76MontaNomeExterno("rpPrSi", False, 0)
 
                 If Not Report1.Action(1) Then

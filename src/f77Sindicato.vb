@@ -138,7 +138,7 @@ Partial Friend Class f77Sindicato
 				If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.Imprimir, 0) Then Exit Sub
 				MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
 				Report1.LogOnServer(CR77Lib.CR_oRegConexao.FonteDados, CR77Lib.CR_oRegConexao.UserID, CR77Lib.CR_oRegConexao.UserPWD)
-				Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+				Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
 				Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rpSind", False, 0)
 				If Not Report1.Action(1) Then Call CR77Lib.oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, 16, "Impressão", 0)
 				
