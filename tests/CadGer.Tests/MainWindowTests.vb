@@ -122,6 +122,21 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub SpecialReports_NeedOnlyTheReadPrivilege()
+        Dim lMDI As MDICadastros = Sessao.AbreMDI()
+        Dim lPrivilegio As String = CR77LibLogin.HSIS.UsrPrivilegioNivel
+        Try
+            ' A level-1 user who may only read: picking the company checks the menus against that.
+            CR77LibLogin.HSIS.UsrNivel = 1 : CR77LibLogin.HSIS.UsrPrivilegioNivel = "100000000"
+            lMDI.cbEmpresa.ListIndex = 0
+            Assert.True(lMDI.mnuRelOpc_000.Enabled)
+        Finally
+            CR77LibLogin.HSIS.UsrNivel = 0 : CR77LibLogin.HSIS.UsrPrivilegioNivel = lPrivilegio
+            Sessao.FechaMDI()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Customizations_AreMenuItems_AndTheChosenOneRuns()
         Sessao.Conecta()
         Sessao.Sql("DELETE FROM SIS_CUSTOMIZACAO")
