@@ -689,11 +689,11 @@ L1:
     End Sub
 
     Private Sub txMesContrib_KeyPress(ByRef KeyAscii As Short) Handles txMesContrib.KeyPress
-        ' Any key outside 0-9 beeps, and a DEL keystroke is sent after the typed character.
-        If KeyAscii < Asc("0") Or KeyAscii > Asc("9") Then
+        ' Any key outside 0-9 and backspace beeps and is dropped.
+        If (KeyAscii < Asc("0") Or KeyAscii > Asc("9")) And KeyAscii <> 8 Then
             Beep()
             Beep()
-            My.Computer.Keyboard.SendKeys("{DEL}", True)
+            KeyAscii = 0
         End If
     End Sub
 
