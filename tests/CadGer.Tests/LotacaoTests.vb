@@ -276,6 +276,36 @@ Public Class LotacaoTests
     End Sub
 
     <Fact>
+    Public Sub CostCentres_ShareEdited_KeepsTheStoredReserve_AndANewLinkHasNone()
+        Prepara()
+        Sessao.Sql("INSERT INTO LOTACAO (lotCodEmpresa, lotCodLotacao, lotDenominacao, lotNodoPai) VALUES ('1', '01', 'Diretoria Geral', '01')")
+        Sessao.Sql("INSERT INTO CENTRO_CUSTO (ccuCodEmpresa, ccuCodCentroCusto, ccuDenominacao) VALUES ('1', '1000', 'Administração'), ('1', '2000', 'Produção')")
+        Sessao.Sql("INSERT INTO MAPA_CUSTO VALUES ('1', '01', '1000', 60, 'RES')")
+        Dim f As f77LotacaoCadastro = AbreLotacoes()
+        Try
+            Sessao.ClicaGrade(f.grCot, 1)
+            NaJanela(Of f77LotacaoVinculoCCusto)(Sub() f.cmdVcCCusto.PerformClick(),
+                Sub(v)
+                    Sessao.ClicaGrade(v.grCot, 1)
+                    Sessao.Clica(v.CRTBAR1, "EDITA")
+                    v.txParticipacao.Text = "70"
+                    Sessao.Clica(v.CRTBAR1, "SALVA")
+                    Sessao.Clica(v.CRTBAR1, "INCLUI")
+                    Sessao.EscolheNaLista(1)
+                    v.cmdPList.PerformClick()
+                    v.txParticipacao.Text = "30"
+                    Sessao.Clica(v.CRTBAR1, "SALVA")
+                    Sessao.Clica(v.CRTBAR1, "SAI")
+                End Sub)
+            Assert.Equal(70D, CDec(Sessao.Valor("SELECT mapParticipacao FROM MAPA_CUSTO WHERE mapCodCentroCusto = '1000'")))
+            Assert.Equal("RES", Sessao.Valor("SELECT mapReserva FROM MAPA_CUSTO WHERE mapCodCentroCusto = '1000'"))
+            Assert.Equal("", Sessao.Valor("SELECT mapReserva FROM MAPA_CUSTO WHERE mapCodCentroCusto = '2000'"))
+        Finally
+            Fecha(f)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AlternativeCostCentres_LinkedWithShares_ThenRemoved()
         Prepara()
         Sessao.Sql("INSERT INTO LOTACAO (lotCodEmpresa, lotCodLotacao, lotDenominacao, lotNodoPai) VALUES ('1', '01', 'Diretoria Geral', '01')")
