@@ -216,4 +216,19 @@ Public Class BancoTests
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
+    <Fact>
+    Public Sub GrupoBancario_New_ProposesTheCodeAfterTheHighest()
+        Dim f As f77BancoCadastro = AbreBancos("0001")
+        Sessao.Sql("INSERT INTO BANCO_AGRUPAMENTO VALUES (2, 'GRUPO NORTE'), (3, 'GRUPO LESTE')")
+        Dim v As f77VincAgenciaxGrupo = AbreGruposDaAgencia(f, 1)
+        v.cmdGrupo.PerformClick()
+        Application.DoEvents()
+        Dim g As frmCadGrupo = Global.CadGer.My.MyProject.Forms.frmCadGrupo
+        Sessao.Clica(g.CRTBAR1, "INCLUI")
+        Assert.Equal("4", g.txtCod.Text)
+        VBLibrary.VB6Methods.Unload6(g)
+        VBLibrary.VB6Methods.Unload6(v)
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
 End Class
