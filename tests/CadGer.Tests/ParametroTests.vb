@@ -134,6 +134,29 @@ Public Class ParametroTests
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
+    <Fact>
+    Public Sub Globais_IncludeLeftWithABadContent_IsRefused_ThenSavedOnceFixed()
+        Sessao.AbreEmpresa()
+        JanelasModais.Limpa()
+        Sessao.Sql("DELETE FROM PARAMETRO_GLOBAL")
+        Dim f As f77ParametroGlobal = Sessao.AbreMenu(Of f77ParametroGlobal)("mnuParOpc_000")
+        Application.DoEvents()
+        JanelasModais.QuandoAbrir(Of f77ParametroGlobalEdita)(
+            Sub(e)
+                e.cmdPlstPr.PerformClick()
+                e.txContParam.Text = "x"
+                Sessao.Clica(e.CRTBAR1, "SAI")
+                Assert.True(e.Visible)
+                e.txContParam.Text = "7"
+                Sessao.Clica(e.CRTBAR1, "SALVA")
+            End Sub)
+        JanelasModais.QuandoAbrir(Of f77ParametroGlobalLista)(Sub(l) Sessao.ClicaGrade(l.grCot, 8))
+        Sessao.Clica(f.CRTBAR1, "INCLUI")
+        Verifica()
+        Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM PARAMETRO_GLOBAL WHERE parGloNroSequencial = 8 AND parGloConteudoParam = '7'")))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
     ' ---- Empresa ----
 
     Private Sub IncluiEmpresa(ByVal f As f77ParametroEmpresa, ByVal pLinhaLista As Integer, ByVal pPreenche As Action(Of f77ParametroEmpresaEdita))
