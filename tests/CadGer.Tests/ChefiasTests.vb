@@ -230,6 +230,19 @@ Public Class ChefiasTests
     End Sub
 
     <Fact>
+    Public Sub Structured_SubordinatesWindow_ListsEachCompanyOnce()
+        Semeia()
+        Dim f As f77ChefiasEstrutHierarquicaNew = AbreEstruturada()
+        Dim lEmpresas As Integer
+        NoModal(Of f77SubordinadosNew)(Sub(s) lEmpresas = s.cbEmpresas.ListCount)
+        Sessao.Clica(f.CRTBAR1, "INCLUI")
+        ConfereModal()
+        ' Companies 1, 2 and 001.
+        Assert.Equal(3, lEmpresas)
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
     Public Sub Structured_InactiveChiefsAreReportedOnOpening()
         Semeia()
         Sessao.Sql("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = 105 WHERE pfuCodPessoa = 102")
