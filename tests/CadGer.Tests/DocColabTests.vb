@@ -171,4 +171,15 @@ Public Class DocColabTests
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
+    <Fact>
+    Public Sub Grupos_Closed_LeaveTheUserReportsWindowOpen()
+        Dim f As f77DocColabCadastro = AbreGrupos()
+        ' Cadastros > Relatórios e Documentos de Usuário, opened alongside.
+        Dim r As f77RelDocUsuario = Sessao.AbreMenu(Of f77RelDocUsuario)("mnuCadOpc_021")
+        VBLibrary.VB6Methods.Unload6(f)
+        Application.DoEvents()
+        Assert.False(r.IsDisposed)
+        VBLibrary.VB6Methods.Unload6(r)
+    End Sub
+
 End Class
