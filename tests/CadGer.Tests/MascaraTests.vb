@@ -50,6 +50,21 @@ Public Class MascaraTests
     End Sub
 
     <Fact>
+    Public Sub Mascaras_IncludedAfterABankRowIsPicked_AreGlobal()
+        Dim f As f77MascaraEdicaoCadastro = AbreMascaras()
+        Sessao.Sql("INSERT INTO MASCARA_EDICAO (masNroCampo, masCampoDesemp, masDenominacaoCampo, masEdicao, masEdicaoFormat, masEdicaoMask) VALUES " &
+                   "(1, '001', 'Banco', 'DDD', '@@@', '###')")
+        VBLibrary.VB6Methods.Unload6(f)
+        f = Sessao.AbreMenu(Of f77MascaraEdicaoCadastro)("mnuCadOpc_027")
+        ' The bank row picked, then Cancelar, then Incluir.
+        Sessao.ClicaGrade(f.grCot, 1)
+        Sessao.Clica(f.CRTBAR1, "CANCELA")
+        Inclui(f, 3, "DD\.DDD\.DDD\/DDDD\-DD")
+        Assert.Equal("global", Sessao.Valor("SELECT masCampoDesemp FROM MASCARA_EDICAO WHERE masNroCampo = 4"))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
     Public Sub Mascaras_EmptyMaskIsRefused_AndNothingWritten()
         Dim f As f77MascaraEdicaoCadastro = AbreMascaras()
         Inclui(f, 0, "")
