@@ -67,9 +67,7 @@ Partial Friend Class f77ChefiasEstrutHierarquica
 		oEstrChefia.BDConexao = HSIS.BDConexao
 		oEstrChefia.BDClasse = HSIS.BDClasse
 		oEstrChefia.CodEmpresa = HSIS.CodEmpresa
-		' CShort limits pCodPessoa to 32767. A larger code overflows into TrataErro before
-		' Exclui runs.
-		oEstrChefia.EstrutBase = CShort(pCodPessoa)
+		oEstrChefia.EstrutBase = pCodPessoa
 		' Exclui runs before the new row is built. If a later step fails, the function returns
 		' False after the Exclui call has already been made.
 		oEstrChefia.Exclui()

@@ -24,7 +24,7 @@ Friend Class o77EstrutChefias
     Private mechEstrutEspecifica As String = ""
     Private mechEstrutNavegacao As String = ""
     Private mechCodGPS As Short
-    Private mEstrutBase As Short
+    Private mEstrutBase As Integer
     'Dados do colaborador lido
     Private mpfuCodPessoaSuperv As Integer
     Private mmteNroMatrExterno As Integer
@@ -147,11 +147,11 @@ Friend Class o77EstrutChefias
     End Property
 
     ''' <summary>The collaborator whose row of company CodEmpresa Exclui deletes.</summary>
-    Public Property EstrutBase() As Short
+    Public Property EstrutBase() As Integer
         Get
             EstrutBase = mEstrutBase
         End Get
-        Set(ByVal Value As Short)
+        Set(ByVal Value As Integer)
             mEstrutBase = Value
         End Set
     End Property
@@ -375,7 +375,7 @@ Trata_Erro:
         On Error GoTo Trata_Erro
 
         If Not fConexaoOk("Método: Exclui") Then Exit Sub
-        Comando("DELETE FROM ESTRUTURA_CHEFIAS WHERE echCodPessoa = ? AND echCodEmpresa = ?", CInt(mEstrutBase), mechCodEmpresa).Execute()
+        Comando("DELETE FROM ESTRUTURA_CHEFIAS WHERE echCodPessoa = ? AND echCodEmpresa = ?", mEstrutBase, mechCodEmpresa).Execute()
         mRetorno = 0
         Exit Sub
 
