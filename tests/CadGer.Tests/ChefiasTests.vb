@@ -243,6 +243,29 @@ Public Class ChefiasTests
     End Sub
 
     <Fact>
+    Public Sub Structured_ABranchUnderADismissedChief_HidesOnlyThatBranch()
+        Semeia()
+        For Each p As Object() In {New Object() {106, "1006", "Fabio Chefe", "ADM", "1"}, New Object() {107, "1007", "Gil Coord", "ADM", "1"}}
+            Sessao.Sql(String.Format("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteNroMatrExterno, mteNomeExtenso, mteCodEmpresa, mteNroFilial, mteCodAgrupMatr, mteUltSituacao, mteCandidato)" &
+                                     " VALUES ({0}, '{1}', '{2}', '001', 1, 'M1', '{4}', 0)", p))
+            Sessao.Sql(String.Format("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuCodLotacao, pfuNroRegistro) VALUES ({0}, '{3}', 'R{0}')", p))
+        Next
+        ' Dismissed 105 over 102 over 103; then active 106 over 107. Person, level, supervisor, navigation path.
+        For Each r As Object() In {New Object() {105, 1, 0, "000000000105"}, New Object() {102, 2, 105, "000000000105000000000102"},
+                                   New Object() {103, 3, 102, "000000000105000000000102000000000103"},
+                                   New Object() {106, 1, 0, "000000000106"}, New Object() {107, 2, 106, "000000000106000000000107"}}
+            Sessao.Sql(String.Format("INSERT INTO ESTRUTURA_CHEFIAS (echCodPessoa, echCodEmpresa, echNroFilial, echCodEmpLotac, echCodLotacao, echNivelChefia, echEstrutEspecifica, echEstrutNavegacao) VALUES ({0}, '001', 1, '001', 'ADM', {1}, '{3}', '{3}')", r))
+            If CInt(r(2)) <> 0 Then Sessao.Sql(String.Format("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = {1} WHERE pfuCodPessoa = {0}", r))
+        Next
+        Dim f As f77ChefiasEstrutHierarquicaNew = AbreEstruturada()
+        Dim lChaves As List(Of String) = f.TVChefias.Nodes.Cast(Of VBLibrary.VB6Node)().Select(Function(n) n.Key).ToList()
+        Assert.Contains("PES105", lChaves)
+        Assert.DoesNotContain("PES102", lChaves)
+        Assert.Contains("PES106", lChaves)
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
     Public Sub Structured_InactiveChiefsAreReportedOnOpening()
         Semeia()
         Sessao.Sql("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = 105 WHERE pfuCodPessoa = 102")
