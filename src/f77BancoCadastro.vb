@@ -208,7 +208,7 @@ Partial Friend Class f77BancoCadastro
                 If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivImprime, 0) Then Exit Sub
                 Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
                 Report1.LogOnServer(CR77Lib.CR_oRegConexao.FonteDados, CR77Lib.CR_oRegConexao.UserID, CR77Lib.CR_oRegConexao.UserPWD)
-                Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+                Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
                 Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rpcbco", False, 0)
                 If Not Report1.Action(1) Then CR77Lib.oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, 16, "Impressão", 0)
 
@@ -391,8 +391,8 @@ logErr1:
                 ' TipoBancoAgencia is 1-based: 1 selects opTpBanco(0) and 2 selects opTpBanco(1).
                 ' Any other value raises an error and goes to logErr1.
                 opTpBanco(.TipoBancoAgencia - 1).Value = True
-                ' frBanco is enabled here whatever the type.
-                Me.frBanco.Enabled = True
+                ' frBanco is enabled here only for the bank type.
+                Me.frBanco.Enabled = opTpBanco(0).Value
                 ' Masks are looked up only when the type is not 2. A nonzero return means the
                 ' lookup for this code failed, so the "global" mask is tried next. If that also
                 ' fails, a message is shown and no field is filled.

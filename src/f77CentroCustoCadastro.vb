@@ -208,7 +208,7 @@ Friend Class f77CentroCustoCadastro
                 Next
                 Report1.LogOnServer(CR77Lib.CR_oRegConexao.FonteDados, CR77Lib.CR_oRegConexao.UserID, CR77Lib.CR_oRegConexao.UserPWD)
                 Report1.SelectionFormula = "{CENTRO_CUSTO.ccuCodEmpresa} = '" & P_EmpCCusto & "'"
-                Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+                Report1.SetFormula("NomEmpr= '" & VB.Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
                 Report1.SetFormula("maskImpCCu= '" & maskImpCCu & "'", 1)
                 Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rpccus", False, 0)
                 If Not Report1.Action(1) Then CR77Lib.oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, 16, "Impressão", 0)
@@ -629,7 +629,7 @@ fim_sBuscaestrut:
     End Sub
 
     ''' <summary>
-    ''' Reads with P_EmpLotac as the company, while the list and the delete use P_EmpCCusto. The
+    ''' Reads with P_EmpCCusto as the company, the same one the list and the delete use. The
     ''' patrimônio and checkbox values are only loaded when allocation is on.
     ''' </summary>
     Private Sub sBuscaCCusto()
@@ -640,7 +640,7 @@ fim_sBuscaestrut:
         fLoading = True
         'busca as informações referentes ao centro de custo
         With oCCusto
-            .CodEmpresa = P_EmpLotac
+            .CodEmpresa = P_EmpCCusto
             .CodCentroCusto = sCodCCusto
             .TotalSet = False
             .MontaSet(crEnumCCustoSelectSet.cr0CCusto)

@@ -67,9 +67,7 @@ Partial Friend Class f77ChefiasEstrutHierarquica
 		oEstrChefia.BDConexao = HSIS.BDConexao
 		oEstrChefia.BDClasse = HSIS.BDClasse
 		oEstrChefia.CodEmpresa = HSIS.CodEmpresa
-		' CShort limits pCodPessoa to 32767. A larger code overflows into TrataErro before
-		' Exclui runs.
-		oEstrChefia.EstrutBase = CShort(pCodPessoa)
+		oEstrChefia.EstrutBase = pCodPessoa
 		' Exclui runs before the new row is built. If a later step fails, the function returns
 		' False after the Exclui call has already been made.
 		oEstrChefia.Exclui()
@@ -144,9 +142,11 @@ TrataErro:
 		lfChefiaSetada = False
 		cbFilialLot.Enabled = True
 		cmdPlist(1).Enabled = True
+		lfLoading = True
 		txGrauChefia.Text = ""
 		opStatusChefia(0).Value = False
 		opStatusChefia(1).Value = False
+		lfLoading = False
 	End Sub
 
 	''' <summary>
@@ -493,7 +493,7 @@ TrataErro:
 
 					Exit Sub
 				End If
-				If lCodPessoa = 0 Then
+				If lCodPessoa = 0 Or lCodPessoa = -1 Then
 					oErr.CR_Msg(24, 64, "Crítica")
 					Exit Sub
 				End If

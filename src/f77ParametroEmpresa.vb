@@ -59,6 +59,7 @@ Friend Class f77ParametroEmpresa
             ' The P_ values must already hold the selected row, filled by grCot_Click or
             ' grCot_DblClick.
             Case "EDITA"
+                If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.Atualizar, 0) Then Exit Sub
                 CRTBAR1.CR_SetBarra("2112101")
                 P_ModoOperacao = 0
                 f77ParametroEmpresaEdita.Show(1, Nothing)
@@ -114,7 +115,7 @@ Friend Class f77ParametroEmpresa
                 ' Restricts the report to the current company's rows. The code is placed inside
                 ' quotes.
                 Report1.SelectionFormula = "{PARAMETRO_EMPRESA.parEmpCodEmpresa} = '" & HSIS.CodEmpresa & "'"
-                Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+                Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
                 Report1.ReportFileName = CR_f76MontaNomeExterno("rpPrEm", False, 0)
 
                 If Not Report1.Action(1) Then

@@ -46,6 +46,7 @@ Partial Friend Class f77ParametroGlobal
                     CR77Lib.fVerificaChaveCripto()
                 End If
             Case Is = "EDITA"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPriv_Inclui, 0) Then Exit Sub
                 CRTBAR1.CR_SetBarra("2112102")
                 P_CAD.P_ModoOperacao = 0
                 f77ParametroGlobalEdita.Show(1, Nothing)
@@ -98,7 +99,7 @@ Partial Friend Class f77ParametroGlobal
                 If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPriv_Imprime, 0) Then Exit Sub
                 Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
                 Report1.LogOnServer(CR_oRegConexao.FonteDados, CR_oRegConexao.UserID, CR_oRegConexao.UserPWD)
-                Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 1)
+                Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 1)
                 Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rpprgl", False, 0)
                 ' On failure, the report manager's own error code and message are shown.
                 If Not Report1.Action(1) Then
@@ -236,7 +237,7 @@ trataErro:
                 Exit Sub
             Else
                 ' A double-click requires the insert privilege and then raises EDITA through the
-                ' toolbar. The EDITA branch checks no privilege itself.
+                ' toolbar. The EDITA branch checks the same privilege itself.
                 If CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPriv_Inclui, 0) Then
                     Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
                     P_CAD.P_GloNroSeql = .Text

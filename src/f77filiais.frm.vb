@@ -49,7 +49,7 @@ Private Sub sBuscaFiliais()
                .ColAlignment(1) = MSFlexGridLib.AlignmentSettings.flexAlignLeftBottom
                .Text = Me.oFilial.NomeFilial
                .Col = 2
-               .ColAlignment(1) = MSFlexGridLib.AlignmentSettings.flexAlignLeftBottom
+               .ColAlignment(2) = MSFlexGridLib.AlignmentSettings.flexAlignLeftBottom
                ' Habilitado = 1 marks the branch as disabled, so the "Habilitada" column shows
                ' "Não" for 1 and "Sim" for anything else. The "Desabilitada" checkbox loads this
                ' same value, so a checked box means disabled.
@@ -326,7 +326,7 @@ Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button)
          If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crImprimir, 0) Then Exit Sub
          Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
          Call Report1.LogOnServer(CR_oRegConexao.FonteDados, CR_oRegConexao.UserID, CR_oRegConexao.UserPWD)
-         Call Report1.SetFormula("NomEmpr= '" & Me.stBar.Panels.Item(2).Text & "'", 0)
+         Call Report1.SetFormula("NomEmpr= '" & Replace(Me.stBar.Panels.Item(2).Text, "'", "''") & "'", 0)
          Report1.SelectionFormula = "{FILIAL.filCodEmpresa} = '" & mCodEmpresa & "'"
          Report1.ReportFileName = CR_f76MontaNomeExterno("rpfili", False, 0)
          If Not Report1.Action(1) Then Call oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, vbCritical, "Impressão", 0)

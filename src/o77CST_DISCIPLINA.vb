@@ -147,12 +147,13 @@ Friend Class o77CST_DISCIPLINA
 		Else
 			iRet = CR77Lib.oErr.CR_ExibeErros(1019, oSQL.CR_MsgErro & vbNewLine & oSQL.CR_SQLGerado, 16, "Método: Edita", 0)
 			mRetorno = 2
-			Exit Sub
+			GoTo L0
 		End If
 		oSQL = Nothing
 		mRetorno = 0
 		
 L0: 
+		If Not pRs Is Nothing AndAlso pRs.State <> ObjectStateEnum.adStateClosed Then pRs.Close()
 		pRs = Nothing
 		Exit Sub
 		
@@ -259,12 +260,13 @@ L1:
 		Else
 			iRet = CR77Lib.oErr.CR_ExibeErros(1019, oSQL.CR_MsgErro & vbNewLine & oSQL.CR_SQLGerado, 16, "Método: Inclui", 0)
 			mRetorno = 2
-			Exit Sub
+			GoTo L0
 		End If
 		oSQL = Nothing
 		mRetorno = 0
 		
 L0: 
+		If Not pRs Is Nothing AndAlso pRs.State <> ObjectStateEnum.adStateClosed Then pRs.Close()
 		pRs = Nothing
 		Exit Sub
 		
@@ -319,6 +321,7 @@ L1:
 		End If
 		
 		'-Monta o SQL necessario para campos SELECT------------------
+		If Not mRst Is Nothing AndAlso mRst.State <> ObjectStateEnum.adStateClosed Then mRst.Close()
 		mRst = Nothing
 		
 		pSql = "SELECT *"
@@ -400,6 +403,7 @@ L1:
 	Private Sub Class_Terminate_VB6()
 		'- Libera Recordsets
 		On Error Resume Next
+		If Not mRst Is Nothing Then mRst.Close()
 		mRst = Nothing
 		mCnx = Nothing
 	End Sub

@@ -147,6 +147,9 @@ Friend Class o77CadProjetoLinNeg
         mBuscaChave = True
 
 Saida:
+        If Not rs Is Nothing Then
+            rs.Close()
+        End If
         rs = Nothing
         Exit Function
 
@@ -176,6 +179,7 @@ TrataErro:
         ' recordset.
         If Not mvarDset Is Nothing Then
             mvarDset.Close()
+            mvarDset = Nothing
         End If
 
         SQL = "SELECT * FROM PROJETO_LINHA_NEGOCIO"

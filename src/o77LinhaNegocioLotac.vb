@@ -112,6 +112,7 @@ Friend Class o77LinhaNegocioLotac
 			Exit Sub
 		End If
 		
+		If Not mDset Is Nothing AndAlso mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
 		mDset = Nothing
 		
 		mSql = "SELECT * FROM LINHA_NEGOCIO_LOTACAO"
@@ -176,10 +177,12 @@ Trata_Erro:
 		oSQL = Nothing
 		
 		If Not mRS.EOF Then
+			mRS.Close()
 			Call CR77Lib.oErr.CR_ExibeErros(15, "", vbCritical, "Método: Salva", 1)
 			mRetorno = 2
 			Exit Sub
 		End If
+		mRS.Close()
 		
 Insert_Vo: 
 		mSql = "INSERT INTO LINHA_NEGOCIO_LOTACAO("
@@ -310,6 +313,7 @@ Trata_Erro:
 	
 	Private Sub Class_Terminate_VB6()
 		On Error Resume Next
+		If Not mDset Is Nothing Then mDset.Close()
 		mDset = Nothing
 		mCnx = Nothing
 	End Sub

@@ -248,12 +248,13 @@ L1:
 		Else
 			iRet = CR77Lib.oErr.CR_ExibeErros(1019, oSQL.CR_MsgErro & vbNewLine & oSQL.CR_SQLGerado, 16, "Método: Inclui", 0)
 			mRetorno = 2
-			Exit Sub
+			GoTo L0
 		End If
 		oSQL = Nothing
 		mRetorno = 0
 		
 L0: 
+		If Not pRs Is Nothing AndAlso pRs.State <> ObjectStateEnum.adStateClosed Then pRs.Close()
 		pRs = Nothing
 		Exit Sub
 		
@@ -312,6 +313,7 @@ L1:
 		End If
 		
 		'-Monta o SQL necessario para campos SELECT------------------
+		If Not mRst Is Nothing AndAlso mRst.State <> ObjectStateEnum.adStateClosed Then mRst.Close()
 		mRst = Nothing
 		
 		pSql = "SELECT X.CodEmpresaLotacao, X.CodLotacao, X.CodSindicato, X.CodMO"
@@ -412,6 +414,7 @@ L1:
 	Private Sub Class_Terminate_VB6()
 		'- Libera Recordsets
 		On Error Resume Next
+		If Not mRst Is Nothing Then mRst.Close()
 		mRst = Nothing
 		mCnx = Nothing
 	End Sub

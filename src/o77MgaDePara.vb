@@ -98,6 +98,7 @@ Friend Class o77MgaDePara
             mRetorno = 2
             Exit Sub
         End If
+        If mDset IsNot Nothing AndAlso mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
         mDset = Nothing
         mDset = New ADODB.Recordset
         slSQL = "SELECT * FROM MGA_DEPARA"
@@ -179,6 +180,7 @@ Trata_erro:
         ' This is set only when the query ran, so an error leaves Salva blocked.
         mBuscaChave = True
 TerminaBusca:
+        If rstBusca IsNot Nothing AndAlso rstBusca.State = ADODB.ObjectStateEnum.adStateOpen Then rstBusca.Close()
         rstBusca = Nothing
         Exit Function
 
@@ -245,6 +247,7 @@ Monta_comando:
                 End If
             Else
                 Call oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
             End If
         End With
@@ -375,10 +378,11 @@ Trata_erro:
     End Sub
 #End Region
     ''' <summary>
-    ''' This only drops the references. The recordset and connection are not closed here.
+    ''' The recordset is closed and both references are dropped. The connection is not closed here.
     ''' </summary>
     Private Sub Class_Terminate_VB6()
         On Error Resume Next
+        If Not mDset Is Nothing Then mDset.Close()
         mDset = Nothing
         mCnx = Nothing
     End Sub

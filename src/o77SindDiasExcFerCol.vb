@@ -108,6 +108,7 @@ Public Sub MontaSet()
         Exit Sub
     End If
 
+    If Not mDset Is Nothing AndAlso mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
     mDset = Nothing
 
    sSQL = "SELECT * FROM SINDICATO_DIAS_EXCL_FCOLET"
@@ -160,6 +161,7 @@ Public Function BuscaChave() As Boolean
    rst = mCnx.Execute(sSQL, , 0)
 
    mChaveExiste = Not rst.EOF
+   rst.Close()
    BuscaChave = mChaveExiste
    mBuscaChave = True
    Exit Function

@@ -316,6 +316,7 @@ Friend Class oBancoAgenciaNew
 
 TrataFim:
         'Libera os objetos auxiliares desta função
+        If Not lRst Is Nothing AndAlso (lRst.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then lRst.Close()
         lRst = Nothing
 
         Exit Function
@@ -383,6 +384,7 @@ TrataErro:
 		lStr = lStr & "bcoRamal = $[" & oLib.CR_fCheckTexto(mbcoRamal) & "],"
 		lStr = lStr & "bcoFax = $[" & oLib.CR_fCheckTexto(mbcoFax) & "],"
 		lStr = lStr & "bcoReserva = $[" & oLib.CR_fCheckTexto(mbcoReserva) & "],"
+		lStr = lStr & "bcoCodAgrup = %" & CStr(mbcoCodAgrup) & ","
 		lStr = lStr & "bcoHabilitado = %" & CStr(mbcoHabilitado)
 		lStr = lStr & " WHERE "
         ' The key itself is only used to find the row and is never rewritten by the UPDATE.
@@ -404,6 +406,7 @@ TrataErro:
 
 TrataFim: 
 	'Libera os objetos auxiliares desta função
+	If Not lRst Is Nothing AndAlso (lRst.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then lRst.Close()
 	lRst=Nothing
 
 	Exit Sub
@@ -516,6 +519,7 @@ TrataErro:
 		lStr = lStr & " bcoRamal,"
 		lStr = lStr & " bcoFax,"
 		lStr = lStr & " bcoReserva,"
+		lStr = lStr & " bcoCodAgrup,"
 		lStr = lStr & " bcoHabilitado)"
 
 		lStr = lStr & " VALUES "
@@ -539,6 +543,7 @@ TrataErro:
 		lStr = lStr & "$[" & oLib.CR_fCheckTexto(mbcoRamal) & "], "
 		lStr = lStr & "$[" & oLib.CR_fCheckTexto(mbcoFax) & "], "
 		lStr = lStr & "$[" & oLib.CR_fCheckTexto(mbcoReserva) & "], "
+		lStr = lStr & "%" & CStr(mbcoCodAgrup) & ", "
 		lStr = lStr & "%" & CStr(mbcoHabilitado)
 		lStr = lStr & ")"
 
@@ -558,6 +563,7 @@ TrataErro:
 
 TrataFim: 
 	'Libera os objetos auxiliares desta função
+	If Not lRst Is Nothing AndAlso (lRst.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then lRst.Close()
 	lRst=Nothing
 
 	Exit Sub
@@ -625,8 +631,11 @@ TrataErro:
             Exit Sub
         End If
 
-        ' The previous set is dropped first, so LeProximo always walks the set from the latest
+        ' The previous set is closed and dropped first, so LeProximo always walks the set from the latest
         ' MontaSet call.
+        If Not mRst Is Nothing Then
+            If (mRst.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then mRst.Close()
+        End If
         mRst = Nothing
         mRst = New ADODB.Recordset
 
@@ -783,6 +792,7 @@ TrataErro:
 	Private Sub Class_Terminate_VB6()
 		'Libera os objetos auxiliares desta função
 		On Error Resume Next
+		If Not mRst Is Nothing Then mRst.Close()
 		mRst = Nothing
 		mCnx = Nothing
 	End Sub

@@ -78,6 +78,7 @@ Friend Class oRelatHeader
 		End If
 		On Error GoTo Trata
 		If Not (mvarDset Is Nothing) Then mvarDset.Close()
+		mvarDset = Nothing
 		
 		sSql = "SELECT * FROM RELDOC_HEADER ORDER BY rlhCodIdent"
 		mvarDset = mvarCn.Execute(sSql)
@@ -115,12 +116,12 @@ Trata:
 				pNewFlag = 1
 			Else
 				mvarRetorno = 45
-				Exit Sub
+				GoTo finaliza
 			End If
 		Else
 			If pModo = 1 Then
 				mvarRetorno = 15
-				Exit Sub
+				GoTo finaliza
 			Else
 				pNewFlag = 0
 			End If
