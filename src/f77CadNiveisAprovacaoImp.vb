@@ -464,7 +464,7 @@ Friend Class f77CadNiveisAprovacaoImp
 
                             ChaveTMP = "HIST_WEB_TRN_SOLIC_TREIN"
 
-                            '*** Rotina de Solicitações de Treinamentos (referente ao JIRA ERS-3845)
+                            '*** Rotina de Solicitações de Treinamentos
                             'Preenche tabela temporária com os cód de pessoas que as solicitações foram feitas
                             'para em seguida juntar nos arquivos e no relatório
                             SQLCmd = String.Format("DELETE FROM TEMP_HIST_WEB_TRN_SOLIC_TREIN WHERE NroEstacao = {0}", CR77LibLogin.HSIS.NroEstacao)

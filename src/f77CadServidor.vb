@@ -289,8 +289,8 @@ Trata_Erro:
     Me.Show()
   End Sub
 
-  Public  Sub MostraTituloTBar(Mostra As Boolean) 'EC50465
-    CRTBAR1.CR_MostraTitulo(Mostra)  'EC50465
+  Public  Sub MostraTituloTBar(Mostra As Boolean)
+    CRTBAR1.CR_MostraTitulo(Mostra)
   End Sub
 
   Private Sub sCarregaGrade()

@@ -181,7 +181,6 @@ Trata_Erro:
             ' otherwise.
             Select Case .CustomID
                 Case "CST0027"
-                    'CR068-REQ-146
                     'Clinica Médica - exclusivo deste cliente
                     chkClinica.Visible = True
             End Select
