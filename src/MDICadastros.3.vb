@@ -410,7 +410,7 @@ TrataErro:
         GetPosMonitor()
     End Sub
 
-    Private Sub MDIAvalDesemp_Resize() Handles Me.Resize
+    Private Sub MDICadastros_Resize() Handles Me.Resize
 
         GetPosMonitor()
         CR_s76SetaImgFundo(HSIS.CustomID)

@@ -333,11 +333,11 @@ Friend Class f77CadEmailAssinatura
         End Try
     End Sub
 
-    Private Sub txDescricao_Change() Handles txtDescricao.Change
+    Private Sub txtDescricao_Change() Handles txtDescricao.Change
         If Not fLoading Then CRTBAR1.CR_SetBotao(crEnumTBBotoes.tbGravar, crEnumTBBotaoStatus.tbAtivo)
     End Sub
 
-    Private Sub txtLinkHref_Change() Handles txtLinkHrefImagem.Change
+    Private Sub txtLinkHrefImagem_Change() Handles txtLinkHrefImagem.Change
         If Not fLoading Then CRTBAR1.CR_SetBotao(crEnumTBBotoes.tbGravar, crEnumTBBotaoStatus.tbAtivo)
     End Sub
 
