@@ -440,7 +440,6 @@ TrataErro:
 
         Dim tmpLista As List(Of Integer)
 
-        tmpLista = New List(Of Integer)
         tmpLista = fRelacaoAprovadoresDemitidosComPend()
 
         ' Only the count is used. A query error returns an empty or partial list, and then the
@@ -449,8 +448,6 @@ TrataErro:
             MessageBox.Show("Existem aprovadores demitidos vinculados em rotinas do fluxo! É necessário substituir os aprovadores para manter as pendências em funcionamento. " + vbNewLine + vbNewLine +
                    "Acesse o cadastro de Níveis de aprovação (Portal) e clique no botão 'Inconsistências' para visualizar e ajustar.", "Aviso", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
-
-        tmpLista = Nothing
 
     End Sub
 
