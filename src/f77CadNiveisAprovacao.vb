@@ -334,7 +334,7 @@ LOCAL_Erro:
         chkDesativado.Value = 0
         For i = 0 To 9
             mCodPessoa(i) = 0
-            CType(Controls6("optNivel" & CStr(i + 1), 0), VBLibrary.VB6OptionButton).Value = True
+            CType(Controls6("optNivel" & (i + 1), 0), VBLibrary.VB6OptionButton).Value = True
             txSN(i).Text = ""
             txSN(i).Enabled = False
             CRMATR(i).CR_Inicializa()
@@ -435,13 +435,13 @@ LOCAL_Erro:
                 Case 1
                     If Trim(txSN(i).Text) = "" Or Not IsNumeric(txSN(i).Text) Then
                         SSTabNiveis.Tab = i
-                        VBLibrary.VB6Methods.MsgBox6("Nenhum nível de chefia foi informado para o Nível de aprovação " & CStr(cbNiveis.List(i)), vbCritical, "Aviso")
+                        VBLibrary.VB6Methods.MsgBox6("Nenhum nível de chefia foi informado para o Nível de aprovação " & cbNiveis.List(i), vbCritical, "Aviso")
                         Return False
                     End If
                 Case 2
                     If mCodPessoa(i) = 0 Then
                         SSTabNiveis.Tab = i
-                        VBLibrary.VB6Methods.MsgBox6("Nenhum colaborador selecionado para o Nível de aprovação " & CStr(cbNiveis.List(i)), vbCritical, "Aviso")
+                        VBLibrary.VB6Methods.MsgBox6("Nenhum colaborador selecionado para o Nível de aprovação " & cbNiveis.List(i), vbCritical, "Aviso")
                         Return False
                     End If
             End Select
@@ -518,17 +518,17 @@ LOCAL_Erro:
                     .Niveis = CShort(cbNiveis.Text)
                     For i = 0 To 9
                         If i > cbNiveis.ListIndex Then
-                            CallByName(oWebAprov, "SN" & CStr(i + 1), CallType.Let, 0)
-                            CallByName(oWebAprov, "CodPessoa" & CStr(i + 1), CallType.Let, 0)
+                            CallByName(oWebAprov, "SN" & (i + 1), CallType.Let, 0)
+                            CallByName(oWebAprov, "CodPessoa" & (i + 1), CallType.Let, 0)
                         Else
-                            CallByName(oWebAprov, "SN" & CStr(i + 1), CallType.Let, fOpcaoNivel(i))
+                            CallByName(oWebAprov, "SN" & (i + 1), CallType.Let, fOpcaoNivel(i))
                             Select Case fOpcaoNivel(i)
                                 Case 1
-                                    CallByName(oWebAprov, "CodPessoa" & CStr(i + 1), CallType.Let, CInt(txSN(i).Text))
+                                    CallByName(oWebAprov, "CodPessoa" & (i + 1), CallType.Let, CInt(txSN(i).Text))
                                 Case 2
-                                    CallByName(oWebAprov, "CodPessoa" & CStr(i + 1), CallType.Let, mCodPessoa(i))
+                                    CallByName(oWebAprov, "CodPessoa" & (i + 1), CallType.Let, mCodPessoa(i))
                                 Case Else
-                                    CallByName(oWebAprov, "CodPessoa" & CStr(i + 1), CallType.Let, 0)
+                                    CallByName(oWebAprov, "CodPessoa" & (i + 1), CallType.Let, 0)
                             End Select
                         End If
                     Next i
@@ -538,7 +538,7 @@ LOCAL_Erro:
                     .Salva(liModoEdicao)
                     ' 15: the routine already has levels (inclusion); 45: it has none (edit).
                     If .Retorno > 2 Then
-                        CR77Lib.oErr.CR_Msg(.Retorno, 16, "Salva")
+                        CR77Lib.oErr.CR_Msg(.Retorno, vbCritical, "Salva")
                     ElseIf .Retorno = 0 Then
                         CR77Lib.oAudit.CR_Registra("Níveis de Aprovação/" & If(liModoEdicao = 1, "Inclui", "Edita") & ": Rotina " & liRotina)
                         CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.btnIrGrid)
