@@ -8,8 +8,7 @@ Public Class BranchTests
         Sessao.Sql("INSERT INTO ESTADO VALUES ('PR', 'Paraná'), ('SC', 'Santa Catarina')")
         Sessao.Sql("INSERT INTO TPLOGRAD VALUES ('AV', 'Avenida'), ('R', 'Rua')")
         ' As the menu entry (Cadastros > Branch, custom CST0003) opens it.
-        Dim f As f77CadBranch = Sessao.AbreMenu(Of f77CadBranch)("mnuCadOpc_045")
-        Return f
+        Return Sessao.AbreMenu(Of f77CadBranch)("mnuCadOpc_045")
     End Function
 
     Private Sub Inclui(ByVal f As f77CadBranch, ByVal pCodigo As String, ByVal pDescricao As String, ByVal pEstado As Integer)

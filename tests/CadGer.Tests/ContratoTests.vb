@@ -7,8 +7,7 @@ Public Class ContratoTests
         Sessao.Sql("DELETE FROM CONTRATO_GPS") : Sessao.Sql("DELETE FROM GPRS")
         Sessao.Sql("INSERT INTO GPRS VALUES ('1', 2100, 'GPS Matriz'), ('1', 2200, 'GPS Obras'), ('2', 2300, 'GPS Filial')")
         ' As the menu entry (Cadastros > Contratos, custom CST0117) opens it.
-        Dim f As f77CadContratoGPS = Sessao.AbreMenu(Of f77CadContratoGPS)("mnuCadOpc_046")
-        Return f
+        Return Sessao.AbreMenu(Of f77CadContratoGPS)("mnuCadOpc_046")
     End Function
 
     Private Sub Inclui(ByVal f As f77CadContratoGPS, ByVal pCodigo As String, ByVal pNome As String, ByVal pLinhaGPS As Integer)
