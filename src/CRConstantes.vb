@@ -1,5 +1,5 @@
 ''' <summary>
-''' The toolbar and privilege names that f77CACadastroDetalhe uses unqualified (its .4 part imports
+''' The toolbar and privilege names that f77CACadastroDetalhe uses unqualified (its Events part imports
 ''' them as CR77Lib.CRConstantes): the privilege places of CR_f76ChecaUsrPriv and the toolbar
 ''' buttons and states of CRToolBar80.
 ''' </summary>
