@@ -237,7 +237,7 @@ Partial Class f77CadEmailCorpor
         Me.txSenhaEmail.Location = New System.Drawing.Point(328, 88)
         Me.txSenhaEmail.MaxLength = 70
         Me.txSenhaEmail.Name = "txSenhaEmail"
-        Me.txSenhaEmail.PasswordChar_ = "*"c
+        Me.txSenhaEmail.PasswordChar = "*"c
         Me.txSenhaEmail.Size = New System.Drawing.Size(192, 20)
         Me.txSenhaEmail.TabIndex = 4
         '

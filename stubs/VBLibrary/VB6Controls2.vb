@@ -147,15 +147,6 @@ Namespace VBLibrary
             End Set
         End Property
 
-        Public Property PasswordChar_ As Char
-            Get
-                Return PasswordChar
-            End Get
-            Set(value As Char)
-                PasswordChar = value
-            End Set
-        End Property
-
         Public Shadows Property Left As Integer
             Get
                 Return ToTwips(MyBase.Left)
