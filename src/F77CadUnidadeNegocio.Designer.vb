@@ -76,7 +76,7 @@ Partial Class F77CadUnidadeNegocio
 		'Picture1
 		'
 		Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-		Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vb6FixedSingle
+		Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
 		Me.Picture1.Controls.Add(Me.Label20)
 		Me.Picture1.Controls.Add(Me.Label17)
 		Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top

@@ -43,7 +43,7 @@ Partial Class F77CadUnidadeNegocioImprime
         'Picture1
         '
         Me.Picture1.BackColor = System.Drawing.Color.White
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.Fixed
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.lblTitulo)
         Me.Picture1.Controls.Add(Me.Label12)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top

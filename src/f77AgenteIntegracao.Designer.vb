@@ -77,7 +77,7 @@ Partial Class f77AgenteIntegracao
         'Picture1
         '
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vb6FixedSingle
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.Label20)
         Me.Picture1.Controls.Add(Me.Label19)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top

@@ -93,7 +93,7 @@ Partial Class f77CACadastroHeader
         'Picture1
         '
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vb6BSFixedSingle
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.Label1)
         Me.Picture1.Controls.Add(Me.Label2)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top

@@ -40,7 +40,7 @@ Partial Class f77CAHeaderImprime
         'Picture1
         '
         Me.Picture1.BackColor = System.Drawing.Color.White
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbBSSolid
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.lblTitulo)
         Me.Picture1.Controls.Add(Me.Label12)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top

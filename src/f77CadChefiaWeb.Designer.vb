@@ -107,7 +107,7 @@
         'picTitulo
         '
         Me.picTitulo.BackColor = System.Drawing.SystemColors.HighlightText
-        Me.picTitulo.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+        Me.picTitulo.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.picTitulo.Controls.Add(Me.lblTitulo)
         Me.picTitulo.Controls.Add(Me.lblSubtitulo)
         Me.picTitulo.Dock = System.Windows.Forms.DockStyle.Top
@@ -292,7 +292,7 @@
         'lblLotacao
         '
         Me.lblLotacao.BackColor = System.Drawing.SystemColors.Control
-        Me.lblLotacao.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+        Me.lblLotacao.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblLotacao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblLotacao.ForeColor = System.Drawing.SystemColors.Highlight
         Me.lblLotacao.Location = New System.Drawing.Point(80, 88)

@@ -54,7 +54,7 @@ Partial Class f77CadEmailAssinatura
         'picTitulo
         '
         Me.picTitulo.BackColor = System.Drawing.SystemColors.HighlightText
-        Me.picTitulo.BorderStyle = VBLibrary.VB6BorderStyleConstants.VB6_FixedSingle
+        Me.picTitulo.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.picTitulo.Controls.Add(Me.lblTitulo)
         Me.picTitulo.Controls.Add(Me.lblSubtitulo)
         Me.picTitulo.Dock = System.Windows.Forms.DockStyle.Top

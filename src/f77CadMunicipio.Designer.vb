@@ -69,7 +69,7 @@ Partial Class f77CadMunicipio
         'picTitulo
         '
         Me.picTitulo.BackColor = System.Drawing.SystemColors.HighlightText
-        Me.picTitulo.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbBSFixedSingle
+        Me.picTitulo.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.picTitulo.Controls.Add(Me.lblTitulo)
         Me.picTitulo.Controls.Add(Me.lblSubtitulo)
         Me.picTitulo.Dock = System.Windows.Forms.DockStyle.Top

@@ -90,7 +90,7 @@ Partial Class f77CadNiveisAprovacaoIncons
         'Picture1
         '
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VB6BorderStyleConstants.FixedSingle
+        Me.Picture1.BorderStyle = VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.Label20)
         Me.Picture1.Controls.Add(Me.Label19)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -186,7 +186,7 @@ Partial Class f77CadNiveisAprovacaoIncons
         Me.picOK.AutoSize = True
         Me.picOK.BackColor = System.Drawing.SystemColors.Window
         Me.picOK.BackgroundImage = CType(resources.GetObject("picOK.BackgroundImage"), System.Drawing.Image)
-        Me.picOK.BorderStyle = VB6BorderStyleConstants.FixedSingle
+        Me.picOK.BorderStyle = VB6BorderStyleConstants.vbFixedSingle
         Me.picOK.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.picOK.ForeColor = System.Drawing.SystemColors.WindowText
         Me.picOK.Location = New System.Drawing.Point(357, 91)

@@ -106,7 +106,7 @@ Partial Class f77CentroResultadoVincula
 		'
 		Me.Picture1.AutoSize = True
 		Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-		Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+		Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
 		Me.Picture1.Controls.Add(Me.Label4)
 		Me.Picture1.Controls.Add(Me.Label9)
 		Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top

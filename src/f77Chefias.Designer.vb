@@ -106,7 +106,7 @@ Partial Class f77Chefias
 		'picTitulo
 		'
 		Me.picTitulo.BackColor = System.Drawing.SystemColors.HighlightText
-		Me.picTitulo.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+		Me.picTitulo.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
 		Me.picTitulo.Controls.Add(Me.lblTitulo)
 		Me.picTitulo.Controls.Add(Me.lblSubtitulo)
 		Me.picTitulo.Dock = System.Windows.Forms.DockStyle.Top
@@ -351,7 +351,7 @@ Partial Class f77Chefias
 		'lblLotac
 		'
 		Me.lblLotac.BackColor = System.Drawing.SystemColors.Control
-		Me.lblLotac.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+		Me.lblLotac.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
 		Me.lblLotac.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.lblLotac.ForeColor = System.Drawing.Color.Blue
 		Me.lblLotac.Location = New System.Drawing.Point(8, 108)
@@ -473,7 +473,7 @@ Partial Class f77Chefias
 		'lblNome
 		'
 		Me.lblNome.BackColor = System.Drawing.SystemColors.Control
-		Me.lblNome.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+		Me.lblNome.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
 		Me.lblNome.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.lblNome.ForeColor = System.Drawing.Color.Blue
 		Me.lblNome.Location = New System.Drawing.Point(8, 140)
@@ -529,7 +529,7 @@ Partial Class f77Chefias
 		'lblStatus
 		'
 		Me.lblStatus.BackColor = System.Drawing.SystemColors.Control
-		Me.lblStatus.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+		Me.lblStatus.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
 		Me.lblStatus.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.lblStatus.ForeColor = System.Drawing.SystemColors.Highlight
 		Me.lblStatus.Location = New System.Drawing.Point(348, 468)

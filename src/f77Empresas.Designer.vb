@@ -150,7 +150,7 @@
         'Picture2
         '
         Me.Picture2.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture2.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+        Me.Picture2.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture2.Controls.Add(Me.Label11)
         Me.Picture2.Controls.Add(Me.Label12)
         Me.Picture2.Dock = System.Windows.Forms.DockStyle.Top
@@ -528,7 +528,7 @@
         'picLogo
         '
         Me.picLogo.BackColor = System.Drawing.SystemColors.Control
-        Me.picLogo.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+        Me.picLogo.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.picLogo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.picLogo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.picLogo.Location = New System.Drawing.Point(8, 8)

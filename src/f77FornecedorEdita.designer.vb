@@ -98,7 +98,7 @@ Partial Class f77FornecedorEdita
 		'Picture1
 		'
 		Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-		Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+		Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
 		Me.Picture1.Controls.Add(Me.label17)
 		Me.Picture1.Controls.Add(Me.lblOperacao)
 		Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top

@@ -82,7 +82,7 @@ Partial Friend Class f77InstEnsino
         'Picture1
         '
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.ccFixedSingle
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.Label20)
         Me.Picture1.Controls.Add(Me.Label19)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top

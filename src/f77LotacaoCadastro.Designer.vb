@@ -127,7 +127,7 @@ Partial Class f77LotacaoCadastro
         '
         Me.Picture1.AutoSize = True
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = Global.VBLibrary.VB6BorderStyleConstants.VB6FixedSingle
+        Me.Picture1.BorderStyle = Global.VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.Label4)
         Me.Picture1.Controls.Add(Me.Label9)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -565,7 +565,7 @@ Partial Class f77LotacaoCadastro
         'lblChave
         '
         Me.lblChave.BackColor = System.Drawing.SystemColors.Control
-        Me.lblChave.BorderStyle = Global.VBLibrary.VB6BorderStyleConstants.VB6FixedSingle
+        Me.lblChave.BorderStyle = Global.VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblChave.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblChave.ForeColor = System.Drawing.Color.Blue
         Me.lblChave.Location = New System.Drawing.Point(12, 200)
@@ -723,7 +723,7 @@ Partial Class f77LotacaoCadastro
         'lblFormato
         '
         Me.lblFormato.BackColor = System.Drawing.SystemColors.Control
-        Me.lblFormato.BorderStyle = Global.VBLibrary.VB6BorderStyleConstants.VB6FixedSingle
+        Me.lblFormato.BorderStyle = Global.VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblFormato.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblFormato.ForeColor = System.Drawing.Color.Blue
         Me.lblFormato.Location = New System.Drawing.Point(116, 404)

@@ -53,7 +53,7 @@ Partial Class f77ParametroEmpresaEdita
         'picTitulo
         '
         Me.picTitulo.BackColor = System.Drawing.SystemColors.HighlightText
-        Me.picTitulo.BorderStyle = VBLibrary.VB6BorderStyleConstants.VB6FixedSingle
+        Me.picTitulo.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.picTitulo.Controls.Add(Me.lblTitulo)
         Me.picTitulo.Controls.Add(Me.lblSubtitulo)
         Me.picTitulo.Dock = System.Windows.Forms.DockStyle.Top
@@ -240,7 +240,7 @@ Partial Class f77ParametroEmpresaEdita
         'pnlMsg
         '
         Me.pnlMsg.BackColor = System.Drawing.SystemColors.Control
-        Me.pnlMsg.BorderStyle = VBLibrary.VB6BorderStyleConstants.VB6FixedSingle
+        Me.pnlMsg.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.pnlMsg.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.pnlMsg.ForeColor = System.Drawing.Color.Blue
         Me.pnlMsg.Location = New System.Drawing.Point(8, 200)

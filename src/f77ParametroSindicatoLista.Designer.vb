@@ -35,7 +35,7 @@ Partial Friend Class f77ParametroSindicatoLista
         'picTitulo
         '
         Me.picTitulo.BackColor = System.Drawing.SystemColors.HighlightText
-        Me.picTitulo.BorderStyle = VBLibrary.VB6BorderStyleConstants.vb6FixedSingle
+        Me.picTitulo.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.picTitulo.Controls.Add(Me.lblTitulo)
         Me.picTitulo.Controls.Add(Me.lblSubtitulo)
         Me.picTitulo.Dock = System.Windows.Forms.DockStyle.Top

@@ -106,7 +106,7 @@ Partial Class f77RelDocUsuario
         'Picture1
         '
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbBSSolid
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.Label18)
         Me.Picture1.Controls.Add(Me.Label17)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top

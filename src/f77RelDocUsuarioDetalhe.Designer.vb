@@ -243,7 +243,7 @@ Partial Class f77RelDocUsuarioDetalhe
         'Picture1
         '
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vb6FixedSingle
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.Label18)
         Me.Picture1.Controls.Add(Me.Label17)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top

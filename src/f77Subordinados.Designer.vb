@@ -140,7 +140,7 @@ Partial Class f77Subordinados
         'picTitulo
         '
         Me.picTitulo.BackColor = System.Drawing.SystemColors.HighlightText
-        Me.picTitulo.BorderStyle = VBLibrary.VB6BorderStyleConstants.fvbFixedSingle
+        Me.picTitulo.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.picTitulo.Controls.Add(Me.lblTitulo)
         Me.picTitulo.Controls.Add(Me.lblSubtitulo)
         Me.picTitulo.Dock = System.Windows.Forms.DockStyle.Top
@@ -299,7 +299,7 @@ Partial Class f77Subordinados
         'lblModo
         '
         Me.lblModo.BackColor = System.Drawing.SystemColors.Control
-        Me.lblModo.BorderStyle = VBLibrary.VB6BorderStyleConstants.fvbFixedSingle
+        Me.lblModo.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblModo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblModo.ForeColor = System.Drawing.Color.Blue
         Me.lblModo.Location = New System.Drawing.Point(456, 92)
@@ -322,7 +322,7 @@ Partial Class f77Subordinados
         'lblFilial
         '
         Me.lblFilial.BackColor = System.Drawing.SystemColors.Control
-        Me.lblFilial.BorderStyle = VBLibrary.VB6BorderStyleConstants.fvbFixedSingle
+        Me.lblFilial.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblFilial.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblFilial.ForeColor = System.Drawing.Color.Blue
         Me.lblFilial.Location = New System.Drawing.Point(44, 116)
@@ -346,7 +346,7 @@ Partial Class f77Subordinados
         'lblLotac
         '
         Me.lblLotac.BackColor = System.Drawing.SystemColors.Control
-        Me.lblLotac.BorderStyle = VBLibrary.VB6BorderStyleConstants.fvbFixedSingle
+        Me.lblLotac.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblLotac.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblLotac.ForeColor = System.Drawing.Color.Blue
         Me.lblLotac.Location = New System.Drawing.Point(180, 116)
@@ -370,7 +370,7 @@ Partial Class f77Subordinados
         'lblSuperv
         '
         Me.lblSuperv.BackColor = System.Drawing.SystemColors.Control
-        Me.lblSuperv.BorderStyle = VBLibrary.VB6BorderStyleConstants.fvbFixedSingle
+        Me.lblSuperv.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblSuperv.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSuperv.ForeColor = System.Drawing.Color.Blue
         Me.lblSuperv.Location = New System.Drawing.Point(44, 92)

@@ -7,21 +7,6 @@ Namespace VBLibrary
     Public Enum VB6BorderStyleConstants
         vbBSNone = 0
         vbFixedSingle = 1
-        FixedSingle = 1
-        Fixed = 1
-        fvbFixedSingle = 1
-        ccFixedSingle = 1
-        VB6_1_FixedSingle = 1
-        VB6_FIXED_SINGLE = 1
-        VB6_FixedSingle = 1
-        vb6BSFixedSingle = 1
-        VB6FixedSingle = 1
-        vbBSFixedSingle = 1
-        vbBSSingle = 1
-        vbBSSolid = 1
-        ' Only a picture box's title frame uses it, as its siblings use fixed single; a VB6
-        ' picture box has no other border.
-        vb3DBorder = 1
     End Enum
 
     ''' <summary>VB6 BackStyle of labels: 0 transparent, 1 opaque.</summary>
