@@ -91,7 +91,7 @@ Partial Class F77CadUnidadeNegocio
 		'
 		Me.Label20.AutoSize = True
 		Me.Label20.BackColor = System.Drawing.SystemColors.Control
-		Me.Label20.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+		Me.Label20.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label20.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label20.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label20.Location = New System.Drawing.Point(8, 4)
@@ -104,7 +104,7 @@ Partial Class F77CadUnidadeNegocio
 		'
 		Me.Label17.AutoSize = True
 		Me.Label17.BackColor = System.Drawing.SystemColors.Control
-		Me.Label17.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+		Me.Label17.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label17.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label17.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label17.Location = New System.Drawing.Point(32, 24)
@@ -345,7 +345,7 @@ Partial Class F77CadUnidadeNegocio
 		'
 		Me.Label1.AutoSize = True
 		Me.Label1.BackColor = System.Drawing.SystemColors.Control
-		Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+		Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label1.Location = New System.Drawing.Point(43, 19)
@@ -359,7 +359,7 @@ Partial Class F77CadUnidadeNegocio
 		'
 		Me.Label2.AutoSize = True
 		Me.Label2.BackColor = System.Drawing.SystemColors.Control
-		Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+		Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label2.Location = New System.Drawing.Point(11, 52)

@@ -92,7 +92,7 @@ Partial Class f77AgenteIntegracao
         '
         Me.Label20.AutoSize = True
         Me.Label20.BackColor = System.Drawing.SystemColors.Control
-        Me.Label20.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label20.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label20.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label20.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label20.Location = New System.Drawing.Point(12, 8)
@@ -105,7 +105,7 @@ Partial Class f77AgenteIntegracao
         '
         Me.Label19.AutoSize = True
         Me.Label19.BackColor = System.Drawing.SystemColors.Control
-        Me.Label19.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label19.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label19.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label19.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label19.Location = New System.Drawing.Point(20, 28)
@@ -362,7 +362,7 @@ Partial Class f77AgenteIntegracao
         '
         Me.Label16.AutoSize = True
         Me.Label16.BackColor = System.Drawing.SystemColors.Control
-        Me.Label16.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label16.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label16.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label16.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label16.Location = New System.Drawing.Point(369, 111)
@@ -376,7 +376,7 @@ Partial Class f77AgenteIntegracao
         Me.Label12.Appearance = VBLibrary.VB6AppearanceConstants.vb6Flat
         Me.Label12.AutoSize = True
         Me.Label12.BackColor = System.Drawing.SystemColors.Window
-        Me.Label12.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label12.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label12.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label12.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label12.Location = New System.Drawing.Point(165, 111)
@@ -390,7 +390,7 @@ Partial Class f77AgenteIntegracao
         Me.Label11.Appearance = VBLibrary.VB6AppearanceConstants.vb6Flat
         Me.Label11.AutoSize = True
         Me.Label11.BackColor = System.Drawing.SystemColors.Window
-        Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label11.Location = New System.Drawing.Point(28, 111)
@@ -404,7 +404,7 @@ Partial Class f77AgenteIntegracao
         Me.Label10.Appearance = VBLibrary.VB6AppearanceConstants.vb6Flat
         Me.Label10.AutoSize = True
         Me.Label10.BackColor = System.Drawing.SystemColors.Window
-        Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label10.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label10.Location = New System.Drawing.Point(343, 83)
@@ -418,7 +418,7 @@ Partial Class f77AgenteIntegracao
         Me.Label9.Appearance = VBLibrary.VB6AppearanceConstants.vb6Flat
         Me.Label9.AutoSize = True
         Me.Label9.BackColor = System.Drawing.SystemColors.Window
-        Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label9.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label9.Location = New System.Drawing.Point(32, 83)
@@ -432,7 +432,7 @@ Partial Class f77AgenteIntegracao
         Me.Label2.Appearance = VBLibrary.VB6AppearanceConstants.vb6Flat
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Window
-        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label2.Location = New System.Drawing.Point(212, 55)
@@ -446,7 +446,7 @@ Partial Class f77AgenteIntegracao
         Me.Label8.Appearance = VBLibrary.VB6AppearanceConstants.vb6Flat
         Me.Label8.AutoSize = True
         Me.Label8.BackColor = System.Drawing.SystemColors.Window
-        Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label8.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label8.Location = New System.Drawing.Point(23, 55)
@@ -460,7 +460,7 @@ Partial Class f77AgenteIntegracao
         Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.vb6Flat
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.SystemColors.Window
-        Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label6.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label6.Location = New System.Drawing.Point(7, 27)
@@ -519,7 +519,7 @@ Partial Class f77AgenteIntegracao
         '
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.SystemColors.Control
-        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label1.Location = New System.Drawing.Point(21, 15)
@@ -532,7 +532,7 @@ Partial Class f77AgenteIntegracao
         '
         Me.Label3.AutoSize = True
         Me.Label3.BackColor = System.Drawing.SystemColors.Control
-        Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label3.Location = New System.Drawing.Point(26, 39)
@@ -545,7 +545,7 @@ Partial Class f77AgenteIntegracao
         '
         Me.Label7.AutoSize = True
         Me.Label7.BackColor = System.Drawing.SystemColors.Control
-        Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label7.Location = New System.Drawing.Point(63, 63)

@@ -122,7 +122,7 @@
         '
         Me.lblTitulo.AutoSize = True
         Me.lblTitulo.BackColor = System.Drawing.SystemColors.Control
-        Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTitulo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblTitulo.Location = New System.Drawing.Point(12, 8)
@@ -135,7 +135,7 @@
         '
         Me.lblSubtitulo.AutoSize = True
         Me.lblSubtitulo.BackColor = System.Drawing.SystemColors.Control
-        Me.lblSubtitulo.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.lblSubtitulo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblSubtitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSubtitulo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblSubtitulo.Location = New System.Drawing.Point(28, 28)
@@ -373,7 +373,7 @@
         '
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Control
-        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label2.Location = New System.Drawing.Point(12, 67)

@@ -69,7 +69,7 @@ Partial Class f77CadEmailAssinatura
         '
         Me.lblTitulo.AutoSize = True
         Me.lblTitulo.BackColor = System.Drawing.SystemColors.Control
-        Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.VB6_Transparent
+        Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTitulo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblTitulo.Location = New System.Drawing.Point(12, 8)
@@ -82,7 +82,7 @@ Partial Class f77CadEmailAssinatura
         '
         Me.lblSubtitulo.AutoSize = True
         Me.lblSubtitulo.BackColor = System.Drawing.SystemColors.Control
-        Me.lblSubtitulo.BackStyle = VBLibrary.VB6BackStyleConstants.VB6_Transparent
+        Me.lblSubtitulo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblSubtitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSubtitulo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblSubtitulo.Location = New System.Drawing.Point(28, 28)
@@ -170,7 +170,7 @@ Partial Class f77CadEmailAssinatura
         '
         Me.VB6Label1.AutoSize = True
         Me.VB6Label1.BackColor = System.Drawing.SystemColors.Control
-        Me.VB6Label1.BackStyle = VBLibrary.VB6BackStyleConstants.VB6_Transparent
+        Me.VB6Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.VB6Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.VB6Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.VB6Label1.Location = New System.Drawing.Point(3, 56)
@@ -202,7 +202,7 @@ Partial Class f77CadEmailAssinatura
         '
         Me.lblId.AutoSize = True
         Me.lblId.BackColor = System.Drawing.SystemColors.Control
-        Me.lblId.BackStyle = VBLibrary.VB6BackStyleConstants.VB6_Transparent
+        Me.lblId.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblId.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblId.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblId.Location = New System.Drawing.Point(3, 9)
@@ -233,7 +233,7 @@ Partial Class f77CadEmailAssinatura
         '
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.SystemColors.Control
-        Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.VB6_Transparent
+        Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label5.Location = New System.Drawing.Point(100, 9)

@@ -108,7 +108,7 @@ Partial Class f77CadNiveisAprovacaoImp
         'CRMATRRequisitado
         '
         Me.CRMATRRequisitado.BackColor = System.Drawing.SystemColors.Control
-        Me.CRMATRRequisitado.BackStyle = VBLibrary.VB6BackStyleConstants.vb6BackTransparent
+        Me.CRMATRRequisitado.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.CRMATRRequisitado.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CRMATRRequisitado.Location = New System.Drawing.Point(8, 16)
         Me.CRMATRRequisitado.MaximumSize = New System.Drawing.Size(694, 98)
@@ -135,7 +135,7 @@ Partial Class f77CadNiveisAprovacaoImp
         '
         Me.CRMATR.AutoRedraw = True
         Me.CRMATR.BackColor = System.Drawing.SystemColors.Control
-        Me.CRMATR.BackStyle = VBLibrary.VB6BackStyleConstants.vb6BackTransparent
+        Me.CRMATR.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.CRMATR.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CRMATR.Location = New System.Drawing.Point(8, 16)
         Me.CRMATR.MaximumSize = New System.Drawing.Size(694, 98)
@@ -185,7 +185,7 @@ Partial Class f77CadNiveisAprovacaoImp
         '
         Me.lblStatus.AutoSize = True
         Me.lblStatus.BackColor = System.Drawing.SystemColors.Control
-        Me.lblStatus.BackStyle = VBLibrary.VB6BackStyleConstants.vb6BackTransparent
+        Me.lblStatus.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblStatus.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblStatus.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblStatus.Location = New System.Drawing.Point(248, 27)
@@ -198,7 +198,7 @@ Partial Class f77CadNiveisAprovacaoImp
         '
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.SystemColors.Control
-        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vb6BackTransparent
+        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label1.Location = New System.Drawing.Point(16, 27)
@@ -225,7 +225,7 @@ Partial Class f77CadNiveisAprovacaoImp
         '
         Me.Label20.AutoSize = True
         Me.Label20.BackColor = System.Drawing.SystemColors.Control
-        Me.Label20.BackStyle = VBLibrary.VB6BackStyleConstants.vb6BackTransparent
+        Me.Label20.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label20.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label20.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label20.Location = New System.Drawing.Point(12, 8)
@@ -238,7 +238,7 @@ Partial Class f77CadNiveisAprovacaoImp
         '
         Me.Label19.AutoSize = True
         Me.Label19.BackColor = System.Drawing.SystemColors.Control
-        Me.Label19.BackStyle = VBLibrary.VB6BackStyleConstants.vb6BackTransparent
+        Me.Label19.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label19.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label19.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label19.Location = New System.Drawing.Point(20, 28)

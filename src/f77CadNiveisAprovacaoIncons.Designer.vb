@@ -77,7 +77,7 @@ Partial Class f77CadNiveisAprovacaoIncons
         '
         Me.CRMATR1.AutoRedraw = True
         Me.CRMATR1.BackColor = System.Drawing.SystemColors.Control
-        Me.CRMATR1.BackStyle = VB6BackStyleConstants.Transparent
+        Me.CRMATR1.BackStyle = VB6BackStyleConstants.vbTransparent
         Me.CRMATR1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CRMATR1.Location = New System.Drawing.Point(8, 16)
         Me.CRMATR1.MaximumSize = New System.Drawing.Size(694, 98)
@@ -105,7 +105,7 @@ Partial Class f77CadNiveisAprovacaoIncons
         '
         Me.Label20.AutoSize = True
         Me.Label20.BackColor = System.Drawing.SystemColors.Control
-        Me.Label20.BackStyle = VB6BackStyleConstants.Transparent
+        Me.Label20.BackStyle = VB6BackStyleConstants.vbTransparent
         Me.Label20.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label20.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label20.Location = New System.Drawing.Point(12, 8)
@@ -118,7 +118,7 @@ Partial Class f77CadNiveisAprovacaoIncons
         '
         Me.Label19.AutoSize = True
         Me.Label19.BackColor = System.Drawing.SystemColors.Control
-        Me.Label19.BackStyle = VB6BackStyleConstants.Transparent
+        Me.Label19.BackStyle = VB6BackStyleConstants.vbTransparent
         Me.Label19.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label19.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label19.Location = New System.Drawing.Point(20, 28)
@@ -171,7 +171,7 @@ Partial Class f77CadNiveisAprovacaoIncons
         '
         Me.VB6Label1.AutoSize = True
         Me.VB6Label1.BackColor = System.Drawing.SystemColors.Control
-        Me.VB6Label1.BackStyle = VB6BackStyleConstants.Transparent
+        Me.VB6Label1.BackStyle = VB6BackStyleConstants.vbTransparent
         Me.VB6Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.VB6Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.VB6Label1.Location = New System.Drawing.Point(12, 92)

@@ -86,7 +86,7 @@ Partial Class f77CadServidor
     '
     Me.lblTitulo.AutoSize = True
     Me.lblTitulo.BackColor = System.Drawing.SystemColors.Control
-    Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.lblTitulo.ForeColor = System.Drawing.SystemColors.ControlText
     Me.lblTitulo.Location = New System.Drawing.Point(12, 8)
@@ -99,7 +99,7 @@ Partial Class f77CadServidor
     '
     Me.lblSubtitulo.AutoSize = True
     Me.lblSubtitulo.BackColor = System.Drawing.SystemColors.Control
-    Me.lblSubtitulo.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.lblSubtitulo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.lblSubtitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.lblSubtitulo.ForeColor = System.Drawing.SystemColors.ControlText
     Me.lblSubtitulo.Location = New System.Drawing.Point(28, 28)
@@ -293,7 +293,7 @@ Partial Class f77CadServidor
     '
     Me.Label7.AutoSize = True
     Me.Label7.BackColor = System.Drawing.SystemColors.Control
-    Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
     Me.Label7.Location = New System.Drawing.Point(496, 79)
@@ -306,7 +306,7 @@ Partial Class f77CadServidor
     '
     Me.Label6.AutoSize = True
     Me.Label6.BackColor = System.Drawing.SystemColors.Control
-    Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
     Me.Label6.Location = New System.Drawing.Point(176, 79)
@@ -319,7 +319,7 @@ Partial Class f77CadServidor
     '
     Me.Label1.AutoSize = True
     Me.Label1.BackColor = System.Drawing.SystemColors.Control
-    Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
     Me.Label1.Location = New System.Drawing.Point(173, 28)
@@ -332,7 +332,7 @@ Partial Class f77CadServidor
     '
     Me.Label0.AutoSize = True
     Me.Label0.BackColor = System.Drawing.SystemColors.Control
-    Me.Label0.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.Label0.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.Label0.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.Label0.ForeColor = System.Drawing.SystemColors.ControlText
     Me.Label0.Location = New System.Drawing.Point(14, 28)

@@ -121,7 +121,7 @@ Partial Class f77CentroResultadoVincula
 		'
 		Me.Label4.AutoSize = True
 		Me.Label4.BackColor = System.Drawing.SystemColors.Control
-		Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label4.Location = New System.Drawing.Point(12, 4)
@@ -134,7 +134,7 @@ Partial Class f77CentroResultadoVincula
 		'
 		Me.Label9.AutoSize = True
 		Me.Label9.BackColor = System.Drawing.SystemColors.Control
-		Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label9.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label9.Location = New System.Drawing.Point(32, 24)

@@ -121,7 +121,7 @@ Partial Class f77Chefias
 		'
 		Me.lblTitulo.AutoSize = True
 		Me.lblTitulo.BackColor = System.Drawing.SystemColors.Control
-		Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.lblTitulo.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.lblTitulo.Location = New System.Drawing.Point(12, 8)
@@ -134,7 +134,7 @@ Partial Class f77Chefias
 		'
 		Me.lblSubtitulo.AutoSize = True
 		Me.lblSubtitulo.BackColor = System.Drawing.SystemColors.Control
-		Me.lblSubtitulo.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.lblSubtitulo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.lblSubtitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.lblSubtitulo.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.lblSubtitulo.Location = New System.Drawing.Point(28, 28)
@@ -437,7 +437,7 @@ Partial Class f77Chefias
 		'
 		Me.Label7.AutoSize = True
 		Me.Label7.BackColor = System.Drawing.SystemColors.Control
-		Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label7.Location = New System.Drawing.Point(8, 20)

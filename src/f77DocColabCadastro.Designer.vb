@@ -93,7 +93,7 @@ Partial Class f77DocColabCadastro
         '
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.SystemColors.Control
-        Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label6.Location = New System.Drawing.Point(32, 23)
@@ -106,7 +106,7 @@ Partial Class f77DocColabCadastro
         '
         Me.Label7.AutoSize = True
         Me.Label7.BackColor = System.Drawing.SystemColors.Control
-        Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label7.Location = New System.Drawing.Point(12, 47)
@@ -133,7 +133,7 @@ Partial Class f77DocColabCadastro
         '
         Me.Label18.AutoSize = True
         Me.Label18.BackColor = System.Drawing.SystemColors.Control
-        Me.Label18.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label18.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label18.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label18.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label18.Location = New System.Drawing.Point(8, 4)
@@ -146,7 +146,7 @@ Partial Class f77DocColabCadastro
         '
         Me.Label17.AutoSize = True
         Me.Label17.BackColor = System.Drawing.SystemColors.Control
-        Me.Label17.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label17.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label17.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label17.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label17.Location = New System.Drawing.Point(32, 24)

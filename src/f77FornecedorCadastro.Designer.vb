@@ -64,7 +64,7 @@ Partial Class f77FornecedorCadastro
         '
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.SystemColors.Control
-        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label1.Location = New System.Drawing.Point(9, 8)
@@ -77,7 +77,7 @@ Partial Class f77FornecedorCadastro
         '
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Control
-        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label2.Location = New System.Drawing.Point(13, 24)

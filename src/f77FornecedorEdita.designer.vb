@@ -113,7 +113,7 @@ Partial Class f77FornecedorEdita
 		'
 		Me.label17.AutoSize = True
 		Me.label17.BackColor = System.Drawing.SystemColors.Control
-		Me.label17.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.label17.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.label17.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.label17.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.label17.Location = New System.Drawing.Point(12, 4)
@@ -126,7 +126,7 @@ Partial Class f77FornecedorEdita
 		'
 		Me.lblOperacao.AutoSize = True
 		Me.lblOperacao.BackColor = System.Drawing.SystemColors.Control
-		Me.lblOperacao.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.lblOperacao.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.lblOperacao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.lblOperacao.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.lblOperacao.Location = New System.Drawing.Point(44, 24)
@@ -384,7 +384,7 @@ Partial Class f77FornecedorEdita
 		'
 		Me.Label20.AutoSize = True
 		Me.Label20.BackColor = System.Drawing.SystemColors.Control
-		Me.Label20.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label20.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label20.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label20.ForeColor = System.Drawing.Color.Blue
 		Me.Label20.Location = New System.Drawing.Point(232, 140)
@@ -397,7 +397,7 @@ Partial Class f77FornecedorEdita
 		'
 		Me.Label18.AutoSize = True
 		Me.Label18.BackColor = System.Drawing.SystemColors.Control
-		Me.Label18.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label18.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label18.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label18.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label18.Location = New System.Drawing.Point(40, 139)
@@ -410,7 +410,7 @@ Partial Class f77FornecedorEdita
 		'
 		Me.Label16.AutoSize = True
 		Me.Label16.BackColor = System.Drawing.SystemColors.Control
-		Me.Label16.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label16.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label16.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label16.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label16.Location = New System.Drawing.Point(16, 83)
@@ -423,7 +423,7 @@ Partial Class f77FornecedorEdita
 		'
 		Me.Label19.AutoSize = True
 		Me.Label19.BackColor = System.Drawing.SystemColors.Control
-		Me.Label19.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label19.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label19.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label19.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label19.Location = New System.Drawing.Point(16, 111)
@@ -436,7 +436,7 @@ Partial Class f77FornecedorEdita
 		'
 		Me.Label7.AutoSize = True
 		Me.Label7.BackColor = System.Drawing.SystemColors.Control
-		Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label7.Location = New System.Drawing.Point(280, 111)
@@ -449,7 +449,7 @@ Partial Class f77FornecedorEdita
 		'
 		Me.Label5.AutoSize = True
 		Me.Label5.BackColor = System.Drawing.SystemColors.Control
-		Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label5.Location = New System.Drawing.Point(91, 29)
@@ -479,7 +479,7 @@ Partial Class f77FornecedorEdita
 		'lblTipoFornecedorDenominacao
 		'
 		Me.lblTipoFornecedorDenominacao.BackColor = System.Drawing.SystemColors.Control
-		Me.lblTipoFornecedorDenominacao.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.lblTipoFornecedorDenominacao.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.lblTipoFornecedorDenominacao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.lblTipoFornecedorDenominacao.ForeColor = System.Drawing.Color.Blue
 		Me.lblTipoFornecedorDenominacao.Location = New System.Drawing.Point(380, 15)
@@ -492,7 +492,7 @@ Partial Class f77FornecedorEdita
 		'
 		Me.lblTipoFornecedor.AutoSize = True
 		Me.lblTipoFornecedor.BackColor = System.Drawing.SystemColors.Control
-		Me.lblTipoFornecedor.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.lblTipoFornecedor.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.lblTipoFornecedor.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.lblTipoFornecedor.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.lblTipoFornecedor.Location = New System.Drawing.Point(186, 15)
@@ -506,7 +506,7 @@ Partial Class f77FornecedorEdita
 		'
 		Me.Label3.AutoSize = True
 		Me.Label3.BackColor = System.Drawing.SystemColors.Control
-		Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label3.Location = New System.Drawing.Point(31, 41)
@@ -715,7 +715,7 @@ Partial Class f77FornecedorEdita
 		'
 		Me.Label6.AutoSize = True
 		Me.Label6.BackColor = System.Drawing.SystemColors.Control
-		Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label6.Location = New System.Drawing.Point(6, 23)
@@ -728,7 +728,7 @@ Partial Class f77FornecedorEdita
 		'
 		Me.Label8.AutoSize = True
 		Me.Label8.BackColor = System.Drawing.SystemColors.Control
-		Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label8.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label8.Location = New System.Drawing.Point(395, 23)
@@ -741,7 +741,7 @@ Partial Class f77FornecedorEdita
 		'
 		Me.Label2.AutoSize = True
 		Me.Label2.BackColor = System.Drawing.SystemColors.Control
-		Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label2.Location = New System.Drawing.Point(14, 55)
@@ -754,7 +754,7 @@ Partial Class f77FornecedorEdita
 		'
 		Me.Label9.AutoSize = True
 		Me.Label9.BackColor = System.Drawing.SystemColors.Control
-		Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label9.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label9.Location = New System.Drawing.Point(232, 55)
@@ -767,7 +767,7 @@ Partial Class f77FornecedorEdita
 		'
 		Me.Label10.AutoSize = True
 		Me.Label10.BackColor = System.Drawing.SystemColors.Control
-		Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label10.Location = New System.Drawing.Point(26, 87)
@@ -780,7 +780,7 @@ Partial Class f77FornecedorEdita
 		'
 		Me.Label11.AutoSize = True
 		Me.Label11.BackColor = System.Drawing.SystemColors.Control
-		Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label11.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label11.Location = New System.Drawing.Point(298, 87)
@@ -793,7 +793,7 @@ Partial Class f77FornecedorEdita
 		'
 		Me.Label12.AutoSize = True
 		Me.Label12.BackColor = System.Drawing.SystemColors.Control
-		Me.Label12.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label12.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label12.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label12.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label12.Location = New System.Drawing.Point(412, 87)
@@ -806,7 +806,7 @@ Partial Class f77FornecedorEdita
 		'
 		Me.Label13.AutoSize = True
 		Me.Label13.BackColor = System.Drawing.SystemColors.Control
-		Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label13.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label13.Location = New System.Drawing.Point(18, 119)
@@ -819,7 +819,7 @@ Partial Class f77FornecedorEdita
 		'
 		Me.Label14.AutoSize = True
 		Me.Label14.BackColor = System.Drawing.SystemColors.Control
-		Me.Label14.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label14.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label14.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label14.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label14.Location = New System.Drawing.Point(270, 119)
@@ -832,7 +832,7 @@ Partial Class f77FornecedorEdita
 		'
 		Me.Label15.AutoSize = True
 		Me.Label15.BackColor = System.Drawing.SystemColors.Control
-		Me.Label15.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label15.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label15.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label15.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label15.Location = New System.Drawing.Point(42, 151)
@@ -845,7 +845,7 @@ Partial Class f77FornecedorEdita
 		'
 		Me.Label4.AutoSize = True
 		Me.Label4.BackColor = System.Drawing.SystemColors.Control
-		Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label4.Location = New System.Drawing.Point(262, 151)

@@ -142,7 +142,7 @@ Partial Class f77LotacaoCadastro
         '
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.SystemColors.Control
-        Me.Label4.BackStyle = Global.VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label4.BackStyle = Global.VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label4.Location = New System.Drawing.Point(16, 8)
@@ -155,7 +155,7 @@ Partial Class f77LotacaoCadastro
         '
         Me.Label9.AutoSize = True
         Me.Label9.BackColor = System.Drawing.SystemColors.Control
-        Me.Label9.BackStyle = Global.VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label9.BackStyle = Global.VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label9.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label9.Location = New System.Drawing.Point(40, 24)
@@ -515,7 +515,7 @@ Partial Class f77LotacaoCadastro
         '
         Me.lblMega.AutoSize = True
         Me.lblMega.BackColor = System.Drawing.SystemColors.Control
-        Me.lblMega.BackStyle = Global.VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.lblMega.BackStyle = Global.VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblMega.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblMega.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblMega.Location = New System.Drawing.Point(305, 121)
@@ -529,7 +529,7 @@ Partial Class f77LotacaoCadastro
         '
         Me.Label14.AutoSize = True
         Me.Label14.BackColor = System.Drawing.SystemColors.Control
-        Me.Label14.BackStyle = Global.VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label14.BackStyle = Global.VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label14.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label14.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label14.Location = New System.Drawing.Point(373, 16)
@@ -553,7 +553,7 @@ Partial Class f77LotacaoCadastro
         '
         Me.Label11.AutoSize = True
         Me.Label11.BackColor = System.Drawing.SystemColors.Control
-        Me.Label11.BackStyle = Global.VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label11.BackStyle = Global.VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label11.Location = New System.Drawing.Point(191, 16)
@@ -590,7 +590,7 @@ Partial Class f77LotacaoCadastro
         '
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.SystemColors.Control
-        Me.Label6.BackStyle = Global.VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label6.BackStyle = Global.VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label6.Location = New System.Drawing.Point(9, 16)
@@ -603,7 +603,7 @@ Partial Class f77LotacaoCadastro
         '
         Me.Label7.AutoSize = True
         Me.Label7.BackColor = System.Drawing.SystemColors.Control
-        Me.Label7.BackStyle = Global.VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label7.BackStyle = Global.VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label7.Location = New System.Drawing.Point(9, 56)
@@ -616,7 +616,7 @@ Partial Class f77LotacaoCadastro
         '
         Me.Label15.AutoSize = True
         Me.Label15.BackColor = System.Drawing.SystemColors.Control
-        Me.Label15.BackStyle = Global.VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label15.BackStyle = Global.VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label15.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label15.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label15.Location = New System.Drawing.Point(305, 159)
@@ -847,7 +847,7 @@ Partial Class f77LotacaoCadastro
         '
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.SystemColors.Control
-        Me.Label5.BackStyle = Global.VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label5.BackStyle = Global.VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label5.Location = New System.Drawing.Point(9, 83)
@@ -860,7 +860,7 @@ Partial Class f77LotacaoCadastro
         '
         Me.Label3.AutoSize = True
         Me.Label3.BackColor = System.Drawing.SystemColors.Control
-        Me.Label3.BackStyle = Global.VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label3.BackStyle = Global.VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label3.Location = New System.Drawing.Point(57, 55)
@@ -873,7 +873,7 @@ Partial Class f77LotacaoCadastro
         '
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Control
-        Me.Label2.BackStyle = Global.VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label2.BackStyle = Global.VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label2.Location = New System.Drawing.Point(77, 27)
@@ -886,7 +886,7 @@ Partial Class f77LotacaoCadastro
         '
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.SystemColors.Control
-        Me.Label1.BackStyle = Global.VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label1.BackStyle = Global.VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label1.Location = New System.Drawing.Point(58, 111)

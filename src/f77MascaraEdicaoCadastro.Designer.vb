@@ -261,7 +261,7 @@ Partial Class f77MascaraEdicaoCadastro
         Me.Label15.Appearance = VBLibrary.VB6AppearanceConstants.Flat
         Me.Label15.AutoSize = True
         Me.Label15.BackColor = System.Drawing.SystemColors.Window
-        Me.Label15.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label15.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label15.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label15.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label15.Location = New System.Drawing.Point(24, 196)
@@ -274,7 +274,7 @@ Partial Class f77MascaraEdicaoCadastro
         '
         Me.Label14.Appearance = VBLibrary.VB6AppearanceConstants.Flat
         Me.Label14.BackColor = System.Drawing.SystemColors.Window
-        Me.Label14.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label14.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label14.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label14.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label14.Location = New System.Drawing.Point(31, 172)
@@ -288,7 +288,7 @@ Partial Class f77MascaraEdicaoCadastro
         Me.Label13.Appearance = VBLibrary.VB6AppearanceConstants.Flat
         Me.Label13.AutoSize = True
         Me.Label13.BackColor = System.Drawing.SystemColors.Window
-        Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label13.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label13.Location = New System.Drawing.Point(16, 156)
@@ -302,7 +302,7 @@ Partial Class f77MascaraEdicaoCadastro
         Me.Label12.Appearance = VBLibrary.VB6AppearanceConstants.Flat
         Me.Label12.AutoSize = True
         Me.Label12.BackColor = System.Drawing.SystemColors.Window
-        Me.Label12.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label12.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label12.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label12.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label12.Location = New System.Drawing.Point(32, 140)
@@ -316,7 +316,7 @@ Partial Class f77MascaraEdicaoCadastro
         Me.Label11.Appearance = VBLibrary.VB6AppearanceConstants.Flat
         Me.Label11.AutoSize = True
         Me.Label11.BackColor = System.Drawing.SystemColors.Window
-        Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label11.Location = New System.Drawing.Point(32, 124)
@@ -330,7 +330,7 @@ Partial Class f77MascaraEdicaoCadastro
         Me.Label10.Appearance = VBLibrary.VB6AppearanceConstants.Flat
         Me.Label10.AutoSize = True
         Me.Label10.BackColor = System.Drawing.SystemColors.Window
-        Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label10.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label10.Location = New System.Drawing.Point(32, 108)
@@ -344,7 +344,7 @@ Partial Class f77MascaraEdicaoCadastro
         Me.Label9.Appearance = VBLibrary.VB6AppearanceConstants.Flat
         Me.Label9.AutoSize = True
         Me.Label9.BackColor = System.Drawing.SystemColors.Window
-        Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label9.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label9.Location = New System.Drawing.Point(16, 92)
@@ -358,7 +358,7 @@ Partial Class f77MascaraEdicaoCadastro
         Me.Label8.Appearance = VBLibrary.VB6AppearanceConstants.Flat
         Me.Label8.AutoSize = True
         Me.Label8.BackColor = System.Drawing.SystemColors.Window
-        Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label8.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label8.Location = New System.Drawing.Point(32, 68)
@@ -372,7 +372,7 @@ Partial Class f77MascaraEdicaoCadastro
         Me.Label7.Appearance = VBLibrary.VB6AppearanceConstants.Flat
         Me.Label7.AutoSize = True
         Me.Label7.BackColor = System.Drawing.SystemColors.Window
-        Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label7.Location = New System.Drawing.Point(32, 52)
@@ -386,7 +386,7 @@ Partial Class f77MascaraEdicaoCadastro
         Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.Flat
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.SystemColors.Window
-        Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label6.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label6.Location = New System.Drawing.Point(32, 36)
@@ -400,7 +400,7 @@ Partial Class f77MascaraEdicaoCadastro
         Me.Label5.Appearance = VBLibrary.VB6AppearanceConstants.Flat
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.SystemColors.Window
-        Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label5.Location = New System.Drawing.Point(16, 20)
@@ -466,7 +466,7 @@ Partial Class f77MascaraEdicaoCadastro
         'Label2
         '
         Me.Label2.BackColor = System.Drawing.SystemColors.Control
-        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label2.Location = New System.Drawing.Point(36, 65)
@@ -489,7 +489,7 @@ Partial Class f77MascaraEdicaoCadastro
         'Label19
         '
         Me.Label19.BackColor = System.Drawing.SystemColors.Control
-        Me.Label19.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label19.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label19.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label19.ForeColor = System.Drawing.Color.Blue
         Me.Label19.Location = New System.Drawing.Point(8, 276)
@@ -502,7 +502,7 @@ Partial Class f77MascaraEdicaoCadastro
         '
         Me.Label3.AutoSize = True
         Me.Label3.BackColor = System.Drawing.SystemColors.Control
-        Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label3.Location = New System.Drawing.Point(7, 232)
@@ -515,7 +515,7 @@ Partial Class f77MascaraEdicaoCadastro
         '
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.SystemColors.Control
-        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label1.Location = New System.Drawing.Point(8, 56)
@@ -528,7 +528,7 @@ Partial Class f77MascaraEdicaoCadastro
         '
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.SystemColors.Control
-        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label4.Location = New System.Drawing.Point(8, 100)
@@ -541,7 +541,7 @@ Partial Class f77MascaraEdicaoCadastro
         '
         Me.Label16.AutoSize = True
         Me.Label16.BackColor = System.Drawing.SystemColors.Control
-        Me.Label16.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label16.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label16.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label16.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label16.Location = New System.Drawing.Point(8, 8)
@@ -579,7 +579,7 @@ Partial Class f77MascaraEdicaoCadastro
         '
         Me.Label18.AutoSize = True
         Me.Label18.BackColor = System.Drawing.SystemColors.Control
-        Me.Label18.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label18.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label18.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label18.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label18.Location = New System.Drawing.Point(8, 4)
@@ -592,7 +592,7 @@ Partial Class f77MascaraEdicaoCadastro
         '
         Me.Label17.AutoSize = True
         Me.Label17.BackColor = System.Drawing.SystemColors.Control
-        Me.Label17.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label17.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label17.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label17.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label17.Location = New System.Drawing.Point(32, 24)

@@ -12,17 +12,6 @@ Namespace VBLibrary
     ''' <summary>VB6 BackStyle of labels: 0 transparent, 1 opaque.</summary>
     Public Enum VB6BackStyleConstants
         vbTransparent = 0
-        Transparent = 0
-        vbBSTransparent = 0
-        ccTransparent = 0
-        fvbTransparent = 0
-        VB6_0_Transparent = 0
-        VB6_Transparent = 0
-        VB6Transparent = 0
-        vb6BSTransparent = 0
-        vb6BackTransparent = 0
-        ' The two title labels that use it are transparent in every sibling form.
-        vb6BackColor = 0
         vbOpaque = 1
     End Enum
 
