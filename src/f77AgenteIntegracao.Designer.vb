@@ -373,7 +373,7 @@ Partial Class f77AgenteIntegracao
         '
         'Label12
         '
-        Me.Label12.Appearance = VBLibrary.VB6AppearanceConstants.vb6Flat
+        Me.Label12.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label12.AutoSize = True
         Me.Label12.BackColor = System.Drawing.SystemColors.Window
         Me.Label12.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -387,7 +387,7 @@ Partial Class f77AgenteIntegracao
         '
         'Label11
         '
-        Me.Label11.Appearance = VBLibrary.VB6AppearanceConstants.vb6Flat
+        Me.Label11.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label11.AutoSize = True
         Me.Label11.BackColor = System.Drawing.SystemColors.Window
         Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -401,7 +401,7 @@ Partial Class f77AgenteIntegracao
         '
         'Label10
         '
-        Me.Label10.Appearance = VBLibrary.VB6AppearanceConstants.vb6Flat
+        Me.Label10.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label10.AutoSize = True
         Me.Label10.BackColor = System.Drawing.SystemColors.Window
         Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -415,7 +415,7 @@ Partial Class f77AgenteIntegracao
         '
         'Label9
         '
-        Me.Label9.Appearance = VBLibrary.VB6AppearanceConstants.vb6Flat
+        Me.Label9.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label9.AutoSize = True
         Me.Label9.BackColor = System.Drawing.SystemColors.Window
         Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -429,7 +429,7 @@ Partial Class f77AgenteIntegracao
         '
         'Label2
         '
-        Me.Label2.Appearance = VBLibrary.VB6AppearanceConstants.vb6Flat
+        Me.Label2.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Window
         Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -443,7 +443,7 @@ Partial Class f77AgenteIntegracao
         '
         'Label8
         '
-        Me.Label8.Appearance = VBLibrary.VB6AppearanceConstants.vb6Flat
+        Me.Label8.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label8.AutoSize = True
         Me.Label8.BackColor = System.Drawing.SystemColors.Window
         Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -457,7 +457,7 @@ Partial Class f77AgenteIntegracao
         '
         'Label6
         '
-        Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.vb6Flat
+        Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.SystemColors.Window
         Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent

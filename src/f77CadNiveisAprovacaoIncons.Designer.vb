@@ -182,7 +182,7 @@ Partial Class f77CadNiveisAprovacaoIncons
         '
         'picOK
         '
-        Me.picOK.Appearance = VB6AppearanceConstants.Flat
+        Me.picOK.Appearance = VB6AppearanceConstants.vbAppearFlat
         Me.picOK.AutoSize = True
         Me.picOK.BackColor = System.Drawing.SystemColors.Window
         Me.picOK.BackgroundImage = CType(resources.GetObject("picOK.BackgroundImage"), System.Drawing.Image)

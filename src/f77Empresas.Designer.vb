@@ -426,7 +426,7 @@
         '
         'Label4
         '
-        Me.Label4.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.Label4.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.SystemColors.Window
         Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -440,7 +440,7 @@
         '
         'Label3
         '
-        Me.Label3.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.Label3.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label3.AutoSize = True
         Me.Label3.BackColor = System.Drawing.SystemColors.Window
         Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -454,7 +454,7 @@
         '
         'Label2
         '
-        Me.Label2.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.Label2.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Window
         Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -468,7 +468,7 @@
         '
         'Label1
         '
-        Me.Label1.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.Label1.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.SystemColors.Window
         Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent

@@ -193,7 +193,7 @@ Partial Class f77FilialCalendario
         '
         'VB6Label2
         '
-        Me.VB6Label2.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
+        Me.VB6Label2.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.VB6Label2.AutoSize = True
         Me.VB6Label2.BackColor = System.Drawing.SystemColors.Window
         Me.VB6Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -220,7 +220,7 @@ Partial Class f77FilialCalendario
         '
         'lblCor_003
         '
-        Me.lblCor_003.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
+        Me.lblCor_003.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.lblCor_003.BackColor = System.Drawing.SystemColors.Window
         Me.lblCor_003.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblCor_003.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -270,7 +270,7 @@ Partial Class f77FilialCalendario
         '
         'lblCor_002
         '
-        Me.lblCor_002.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
+        Me.lblCor_002.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.lblCor_002.BackColor = System.Drawing.SystemColors.Window
         Me.lblCor_002.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblCor_002.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -282,7 +282,7 @@ Partial Class f77FilialCalendario
         '
         'lblCor_001
         '
-        Me.lblCor_001.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
+        Me.lblCor_001.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.lblCor_001.BackColor = System.Drawing.SystemColors.Window
         Me.lblCor_001.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblCor_001.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -365,7 +365,7 @@ Partial Class f77FilialCalendario
         '
         'Label3
         '
-        Me.Label3.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
+        Me.Label3.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label3.AutoSize = True
         Me.Label3.BackColor = System.Drawing.SystemColors.Window
         Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -379,7 +379,7 @@ Partial Class f77FilialCalendario
         '
         'Label2
         '
-        Me.Label2.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
+        Me.Label2.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Window
         Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -698,7 +698,7 @@ Partial Class f77FilialCalendario
         '
         'Label4
         '
-        Me.Label4.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
+        Me.Label4.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.SystemColors.Window
         Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -712,7 +712,7 @@ Partial Class f77FilialCalendario
         '
         'Label5
         '
-        Me.Label5.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
+        Me.Label5.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.SystemColors.Window
         Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -1078,7 +1078,7 @@ Partial Class f77FilialCalendario
         '
         'lblfilial
         '
-        Me.lblfilial.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
+        Me.lblfilial.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.lblfilial.AutoSize = True
         Me.lblfilial.BackColor = System.Drawing.SystemColors.Window
         Me.lblfilial.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent

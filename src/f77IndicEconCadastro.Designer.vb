@@ -642,7 +642,7 @@ Partial Class f77IndicEconCadastro
         '
         'Label4
         '
-        Me.Label4.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.Label4.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.SystemColors.Window
         Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -656,7 +656,7 @@ Partial Class f77IndicEconCadastro
         '
         'Label5
         '
-        Me.Label5.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.Label5.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.SystemColors.Window
         Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent

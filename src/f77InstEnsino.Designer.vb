@@ -463,7 +463,7 @@ Partial Friend Class f77InstEnsino
         '
         'Label12
         '
-        Me.Label12.Appearance = VBLibrary.VB6AppearanceConstants.ccFlat
+        Me.Label12.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label12.AutoSize = True
         Me.Label12.BackColor = System.Drawing.SystemColors.Window
         Me.Label12.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -477,7 +477,7 @@ Partial Friend Class f77InstEnsino
         '
         'Label11
         '
-        Me.Label11.Appearance = VBLibrary.VB6AppearanceConstants.ccFlat
+        Me.Label11.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label11.AutoSize = True
         Me.Label11.BackColor = System.Drawing.SystemColors.Window
         Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -491,7 +491,7 @@ Partial Friend Class f77InstEnsino
         '
         'Label10
         '
-        Me.Label10.Appearance = VBLibrary.VB6AppearanceConstants.ccFlat
+        Me.Label10.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label10.AutoSize = True
         Me.Label10.BackColor = System.Drawing.SystemColors.Window
         Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -505,7 +505,7 @@ Partial Friend Class f77InstEnsino
         '
         'Label9
         '
-        Me.Label9.Appearance = VBLibrary.VB6AppearanceConstants.ccFlat
+        Me.Label9.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label9.AutoSize = True
         Me.Label9.BackColor = System.Drawing.SystemColors.Window
         Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -519,7 +519,7 @@ Partial Friend Class f77InstEnsino
         '
         'Label2
         '
-        Me.Label2.Appearance = VBLibrary.VB6AppearanceConstants.ccFlat
+        Me.Label2.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Window
         Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -533,7 +533,7 @@ Partial Friend Class f77InstEnsino
         '
         'Label8
         '
-        Me.Label8.Appearance = VBLibrary.VB6AppearanceConstants.ccFlat
+        Me.Label8.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label8.AutoSize = True
         Me.Label8.BackColor = System.Drawing.SystemColors.Window
         Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -547,7 +547,7 @@ Partial Friend Class f77InstEnsino
         '
         'Label6
         '
-        Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.ccFlat
+        Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.SystemColors.Window
         Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent

@@ -258,7 +258,7 @@ Partial Class f77MascaraEdicaoCadastro
         '
         'Label15
         '
-        Me.Label15.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.Label15.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label15.AutoSize = True
         Me.Label15.BackColor = System.Drawing.SystemColors.Window
         Me.Label15.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -272,7 +272,7 @@ Partial Class f77MascaraEdicaoCadastro
         '
         'Label14
         '
-        Me.Label14.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.Label14.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label14.BackColor = System.Drawing.SystemColors.Window
         Me.Label14.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label14.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -285,7 +285,7 @@ Partial Class f77MascaraEdicaoCadastro
         '
         'Label13
         '
-        Me.Label13.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.Label13.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label13.AutoSize = True
         Me.Label13.BackColor = System.Drawing.SystemColors.Window
         Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -299,7 +299,7 @@ Partial Class f77MascaraEdicaoCadastro
         '
         'Label12
         '
-        Me.Label12.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.Label12.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label12.AutoSize = True
         Me.Label12.BackColor = System.Drawing.SystemColors.Window
         Me.Label12.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -313,7 +313,7 @@ Partial Class f77MascaraEdicaoCadastro
         '
         'Label11
         '
-        Me.Label11.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.Label11.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label11.AutoSize = True
         Me.Label11.BackColor = System.Drawing.SystemColors.Window
         Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -327,7 +327,7 @@ Partial Class f77MascaraEdicaoCadastro
         '
         'Label10
         '
-        Me.Label10.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.Label10.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label10.AutoSize = True
         Me.Label10.BackColor = System.Drawing.SystemColors.Window
         Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -341,7 +341,7 @@ Partial Class f77MascaraEdicaoCadastro
         '
         'Label9
         '
-        Me.Label9.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.Label9.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label9.AutoSize = True
         Me.Label9.BackColor = System.Drawing.SystemColors.Window
         Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -355,7 +355,7 @@ Partial Class f77MascaraEdicaoCadastro
         '
         'Label8
         '
-        Me.Label8.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.Label8.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label8.AutoSize = True
         Me.Label8.BackColor = System.Drawing.SystemColors.Window
         Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -369,7 +369,7 @@ Partial Class f77MascaraEdicaoCadastro
         '
         'Label7
         '
-        Me.Label7.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.Label7.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label7.AutoSize = True
         Me.Label7.BackColor = System.Drawing.SystemColors.Window
         Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -383,7 +383,7 @@ Partial Class f77MascaraEdicaoCadastro
         '
         'Label6
         '
-        Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.SystemColors.Window
         Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -397,7 +397,7 @@ Partial Class f77MascaraEdicaoCadastro
         '
         'Label5
         '
-        Me.Label5.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.Label5.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.SystemColors.Window
         Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent

@@ -487,7 +487,7 @@ Partial Class f77SindicatoNew
         '
         'Label6
         '
-        Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
+        Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.SystemColors.Window
         Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -501,7 +501,7 @@ Partial Class f77SindicatoNew
         '
         'Label8
         '
-        Me.Label8.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
+        Me.Label8.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label8.AutoSize = True
         Me.Label8.BackColor = System.Drawing.SystemColors.Window
         Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -515,7 +515,7 @@ Partial Class f77SindicatoNew
         '
         'Label2
         '
-        Me.Label2.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
+        Me.Label2.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Window
         Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -529,7 +529,7 @@ Partial Class f77SindicatoNew
         '
         'Label9
         '
-        Me.Label9.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
+        Me.Label9.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label9.AutoSize = True
         Me.Label9.BackColor = System.Drawing.SystemColors.Window
         Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -543,7 +543,7 @@ Partial Class f77SindicatoNew
         '
         'Label10
         '
-        Me.Label10.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
+        Me.Label10.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label10.AutoSize = True
         Me.Label10.BackColor = System.Drawing.SystemColors.Window
         Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -557,7 +557,7 @@ Partial Class f77SindicatoNew
         '
         'Label11
         '
-        Me.Label11.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
+        Me.Label11.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label11.AutoSize = True
         Me.Label11.BackColor = System.Drawing.SystemColors.Window
         Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -571,7 +571,7 @@ Partial Class f77SindicatoNew
         '
         'Label12
         '
-        Me.Label12.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
+        Me.Label12.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label12.AutoSize = True
         Me.Label12.BackColor = System.Drawing.SystemColors.Window
         Me.Label12.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -585,7 +585,7 @@ Partial Class f77SindicatoNew
         '
         'Label13
         '
-        Me.Label13.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
+        Me.Label13.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label13.AutoSize = True
         Me.Label13.BackColor = System.Drawing.SystemColors.Window
         Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -599,7 +599,7 @@ Partial Class f77SindicatoNew
         '
         'Label14
         '
-        Me.Label14.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
+        Me.Label14.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label14.AutoSize = True
         Me.Label14.BackColor = System.Drawing.SystemColors.Window
         Me.Label14.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -613,7 +613,7 @@ Partial Class f77SindicatoNew
         '
         'Label15
         '
-        Me.Label15.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
+        Me.Label15.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label15.AutoSize = True
         Me.Label15.BackColor = System.Drawing.SystemColors.Window
         Me.Label15.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -1166,7 +1166,7 @@ Partial Class f77SindicatoNew
         '
         'Label28
         '
-        Me.Label28.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
+        Me.Label28.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.Label28.AutoSize = True
         Me.Label28.BackColor = System.Drawing.SystemColors.Window
         Me.Label28.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent

@@ -408,7 +408,7 @@ Partial Class f77SubordinadosNew
         '
         'picOk
         '
-        Me.picOk.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
+        Me.picOk.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
         Me.picOk.BackColor = System.Drawing.SystemColors.Window
         Me.picOk.BackgroundImage = CType(resources.GetObject("picOk.BackgroundImage"), System.Drawing.Image)
         Me.picOk.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle

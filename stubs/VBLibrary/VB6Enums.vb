@@ -17,12 +17,7 @@ Namespace VBLibrary
 
     ''' <summary>VB6 Appearance: 0 flat, 1 3D.</summary>
     Public Enum VB6AppearanceConstants
-        vb6Flat = 0
-        Flat = 0
-        ccFlat = 0
         vbAppearFlat = 0
-        vbFlat = 0
-        vb63D = 1
     End Enum
 
     ''' <summary>VB6's global alignment constants, reachable without qualification where a file imports VBLibrary.</summary>
