@@ -346,7 +346,7 @@ Partial Class f77CadServidor
     Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
     Me.AutoSize = True
     Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
-    Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.FixedSingle
+    Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.vbFixedSingle
     Me.ClientSize = New System.Drawing.Size(589, 330)
     Me.Controls.Add(Me.CRTBAR1)
     Me.Controls.Add(Me.picTitulo)

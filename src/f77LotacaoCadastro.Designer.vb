@@ -900,7 +900,7 @@ Partial Class f77LotacaoCadastro
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.AutoSize = True
         Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
-        Me.BorderStyle = Global.VBLibrary.VBRUN.FormBorderStyleConstants.FixedSingle
+        Me.BorderStyle = Global.VBLibrary.VBRUN.FormBorderStyleConstants.vbFixedSingle
         Me.ClientSize = New System.Drawing.Size(799, 573)
         Me.Controls.Add(Me.chkLotAtivas)
         Me.Controls.Add(Me.chkOrdenaPeloPai)

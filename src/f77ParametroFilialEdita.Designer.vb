@@ -188,7 +188,7 @@ Partial Class f77ParametroFilialEdita
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.AutoSize = True
         Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
-        Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.FIXED_SINGLE
+        Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.vbFixedSingle
         Me.ClientSize = New System.Drawing.Size(592, 273)
         Me.ControlBox = False
         Me.Controls.Add(Me.CRTBAR1)

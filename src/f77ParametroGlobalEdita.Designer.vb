@@ -359,7 +359,7 @@ Partial Class f77ParametroGlobalEdita
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.AutoSize = True
         Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
-        Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.FixedSingle
+        Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.vbFixedSingle
         Me.ClientSize = New System.Drawing.Size(498, 288)
         Me.ControlBox = False
         Me.Controls.Add(Me.frGeral)

@@ -143,8 +143,6 @@ Namespace VBLibrary
         Public Enum FormBorderStyleConstants
             vbBSNone = 0
             vbFixedSingle = 1
-            FixedSingle = 1
-            FIXED_SINGLE = 1
             vbSizable = 2
             vbFixedDialog = 3
         End Enum
