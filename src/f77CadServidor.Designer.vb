@@ -58,7 +58,7 @@ Partial Class f77CadServidor
     '
     'CRTBAR1
     '
-    Me.CRTBAR1.Align = VBLibrary.VBRUN.AlignConstants.Top
+    Me.CRTBAR1.Align = VBLibrary.VBRUN.AlignConstants.vbAlignTop
     Me.CRTBAR1.AutoRedraw = True
     Me.CRTBAR1.BackColor = System.Drawing.SystemColors.Control
     Me.CRTBAR1.Dock = System.Windows.Forms.DockStyle.Top

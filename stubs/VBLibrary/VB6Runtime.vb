@@ -94,7 +94,6 @@ Namespace VBLibrary
         Public Enum AlignConstants
             vbAlignNone = 0
             vbAlignTop = 1
-            Top = 1
         End Enum
 
         Public Enum ScaleModeConstants
