@@ -145,21 +145,21 @@ Partial Class f77CadDisciplina
         'msfDados
         '
         Me.msfDados.AllowBigSelection = False
-        Me.msfDados.Appearance = VBLibrary.MSFlexGridLib.AppearanceSettings.Flat
+        Me.msfDados.Appearance = VBLibrary.MSFlexGridLib.AppearanceSettings.flexFlat
         Me.msfDados.BackColorBkg = System.Drawing.Color.Empty
         Me.msfDados.BackColorFixed = System.Drawing.Color.Empty
         Me.msfDados.BackColorSel = System.Drawing.Color.Empty
-        Me.msfDados.BorderStyle = VBLibrary.MSFlexGridLib.BorderStyleSettings.None
+        Me.msfDados.BorderStyle = VBLibrary.MSFlexGridLib.BorderStyleSettings.flexBorderNone
         Me.msfDados.FixedCols = 0
-        Me.msfDados.FocusRect = VBLibrary.MSFlexGridLib.FocusRectSettings.None
+        Me.msfDados.FocusRect = VBLibrary.MSFlexGridLib.FocusRectSettings.flexFocusNone
         Me.msfDados.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.msfDados.ForeColorFixed = System.Drawing.Color.Empty
         Me.msfDados.ForeColorSel = System.Drawing.Color.Empty
         Me.msfDados.FormatString = Nothing
         Me.msfDados.GridColor = System.Drawing.Color.Empty
         Me.msfDados.GridColorFixed = System.Drawing.Color.Empty
-        Me.msfDados.GridLines = VBLibrary.MSFlexGridLib.GridLineSettings.None
-        Me.msfDados.GridLinesFixed = VBLibrary.MSFlexGridLib.GridLineSettings.None
+        Me.msfDados.GridLines = VBLibrary.MSFlexGridLib.GridLineSettings.flexGridNone
+        Me.msfDados.GridLinesFixed = VBLibrary.MSFlexGridLib.GridLineSettings.flexGridNone
         Me.msfDados.GridLineWidth = 0
         Me.msfDados.HighLight = VBLibrary.MSFlexGridLib.HighLightSettings.flexHighlightNever
         Me.msfDados.Location = New System.Drawing.Point(12, 20)

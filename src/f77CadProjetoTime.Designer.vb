@@ -193,7 +193,7 @@ Partial Class f77CadProjetoTime
         Me.grCot.Location = New System.Drawing.Point(8, 96)
         Me.grCot.Name = "grCot"
         Me.grCot.Redraw = False
-        Me.grCot.ScrollBars = VBLibrary.MSFlexGridLib.ScrollBarsSettings.flexScrollVertical
+        Me.grCot.ScrollBars = VBLibrary.MSFlexGridLib.ScrollBarsSettings.flexScrollBarVertical
         Me.grCot.SelectionMode = VBLibrary.MSFlexGridLib.SelectionModeSettings.flexSelectionByRow
         Me.grCot.Size = New System.Drawing.Size(527, 237)
         Me.grCot.TabIndex = 10

@@ -588,22 +588,18 @@ Namespace VBLibrary
 
         Public Enum AppearanceSettings
             flexFlat = 0
-            Flat = 0
         End Enum
 
         Public Enum BorderStyleSettings
             flexBorderNone = 0
-            None = 0
         End Enum
 
         Public Enum FocusRectSettings
             flexFocusNone = 0
-            None = 0
         End Enum
 
         Public Enum GridLineSettings
             flexGridNone = 0
-            None = 0
             flexGridFlat = 1
             flexGridInset = 2
         End Enum
@@ -614,7 +610,6 @@ Namespace VBLibrary
 
         Public Enum ScrollBarsSettings
             flexScrollBarVertical = 2
-            flexScrollVertical = 2
             flexScrollBarBoth = 3
         End Enum
 
