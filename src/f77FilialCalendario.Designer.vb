@@ -333,7 +333,7 @@ Partial Class f77FilialCalendario
         '
         'txeDataFinal
         '
-        Me.txeDataFinal.ClipMode = VBLibrary.MSMask.ClipModeConstants.vbIncludeLiterals
+        Me.txeDataFinal.ClipMode = VBLibrary.MSMask.ClipModeConstants.mskIncludeLiterals
         Me.txeDataFinal.CutCopyMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
         Me.txeDataFinal.Enabled = False
         Me.txeDataFinal.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -349,7 +349,7 @@ Partial Class f77FilialCalendario
         '
         'txeDataInicio
         '
-        Me.txeDataInicio.ClipMode = VBLibrary.MSMask.ClipModeConstants.vbIncludeLiterals
+        Me.txeDataInicio.ClipMode = VBLibrary.MSMask.ClipModeConstants.mskIncludeLiterals
         Me.txeDataInicio.CutCopyMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
         Me.txeDataInicio.Enabled = False
         Me.txeDataInicio.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -844,7 +844,7 @@ Partial Class f77FilialCalendario
         '
         'txeDataFeriado
         '
-        Me.txeDataFeriado.ClipMode = VBLibrary.MSMask.ClipModeConstants.vbIncludeLiterals
+        Me.txeDataFeriado.ClipMode = VBLibrary.MSMask.ClipModeConstants.mskIncludeLiterals
         Me.txeDataFeriado.CutCopyMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
         Me.txeDataFeriado.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txeDataFeriado.HidePromptOnLeave = True

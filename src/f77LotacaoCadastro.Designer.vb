@@ -462,7 +462,7 @@ Partial Class f77LotacaoCadastro
         '
         'txCodLotacao
         '
-        Me.txCodLotacao.ClipMode = Global.VBLibrary.MSMask.ClipModeConstants.VB6WholeField
+        Me.txCodLotacao.ClipMode = Global.VBLibrary.MSMask.ClipModeConstants.mskExcludeLiterals
         Me.txCodLotacao.CutCopyMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
         Me.txCodLotacao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txCodLotacao.HidePromptOnLeave = True

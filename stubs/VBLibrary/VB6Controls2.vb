@@ -277,7 +277,7 @@ Namespace VBLibrary
             End Get
             Set(value As MSMask.ClipModeConstants)
                 mClipMode = value
-                CutCopyMaskFormat = If(value = MSMask.ClipModeConstants.vbIncludeLiterals, MaskFormat.IncludeLiterals, MaskFormat.ExcludePromptAndLiterals)
+                CutCopyMaskFormat = If(value = MSMask.ClipModeConstants.mskIncludeLiterals, MaskFormat.IncludeLiterals, MaskFormat.ExcludePromptAndLiterals)
             End Set
         End Property
 

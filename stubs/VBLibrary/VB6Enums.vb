@@ -60,9 +60,8 @@ Namespace VBLibrary
 
         ''' <summary>What a mask edit box copies and cuts: with or without the mask's literals.</summary>
         Public Enum ClipModeConstants
-            vbIncludeLiterals = 0
+            mskIncludeLiterals = 0
             mskExcludeLiterals = 1
-            VB6WholeField = 1
         End Enum
 
     End Namespace
