@@ -1,6 +1,6 @@
 ' Stand-in for VBLibrary's control enums (part of the VB6 migration runtime stand-in).
-' The forms name one VB6 constant by many spellings; each spelling is a member here with the
-' VB6 value (VB ignores case, so a spelling that differs only in case is the same member).
+' Each member has its VB6 name and value (VB ignores case, so a name that differs only in case is
+' the same member).
 Namespace VBLibrary
 
     ''' <summary>VB6 BorderStyle of labels and picture boxes: 0 none, 1 fixed single.</summary>
