@@ -412,7 +412,7 @@ L1:
 		'- Cria uma Instância do Objeto de RecordSet
 		If Not mRst Is Nothing AndAlso mRst.State <> ObjectStateEnum.adStateClosed Then mRst.Close()
 		mRst = Nothing
-		' The previous result set is dropped, so any ongoing LeProximo walk ends here.
+		' The previous result set is closed and dropped, so any ongoing LeProximo walk ends here.
 		mRst = New Recordset
 		
 		pSql = "SELECT *"

@@ -787,7 +787,8 @@ TrataErro:
 	End Sub
 	
 	''' <summary>
-	''' Drops the recordset and connection references when the object is disposed.
+	''' Closes the recordset and drops the recordset and connection references when the object
+	''' is disposed.
 	''' </summary>
 	Private Sub Class_Terminate_VB6()
 		'Libera os objetos auxiliares desta função
