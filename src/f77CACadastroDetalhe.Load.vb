@@ -588,8 +588,8 @@ Partial Class f77CACadastroDetalhe
         ' below are overwritten only for the tables that If lists.
         txDenom.MaxLength = 30
         Select Case P_CAD.P_cahIdTab
-            ' For TPOCDISC, the 50 set below is the same value the final If assigns to any table
-            ' it does not list.
+            ' For TPOCDISC, the 50 set below is the same value the final If assigns to a table it
+            ' does not list and that is still at 30.
             Case "AFARAIS", "AFAREMAG", "CARGOSIN", "TPOCDISC"
                 txCodCaract.MaxLength = 2
                 If P_CAD.P_cahIdTab = "TPOCDISC" Then

@@ -80,7 +80,7 @@ Friend Class f77CadNiveisAprovacaoImp
     End Sub
     ''' <summary>
     ''' A failed selection clears the code to 0, meaning no requester filter, and resets the
-    ''' selector. The toolbar is updated only outside loading.
+    ''' selector. The toolbar is updated only outside loading and once a routine is chosen.
     ''' </summary>
     Private Sub CRMATR_Resposta(ByVal Status As Boolean) Handles CRMATR.Resposta
         If Status = True Then
@@ -724,8 +724,7 @@ LOCAL_Erro:
         CRLibMatric.CR_fStartMATRIC(CRMATRRequisitado)
         CRLibMatric.CR_fStartMATRIC(CRMATR)
 
-        ' The toolbar starts with the all-zero mask, and selecting a routine or a person changes
-        ' it.
+        ' The toolbar starts with the all-zero mask, and selecting a routine changes it.
         CRTBAR1.CR_SetBarra("0000000")
 
         Exit Sub

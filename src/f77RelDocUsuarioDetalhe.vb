@@ -79,8 +79,8 @@ Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button) Handles CRTBAR1
             txCodDetalhe.Enabled = True
             txCodDetalhe.SetFocus()
 
-            ' A new entry starts with scope 0 and the user's own level; an edit takes these values
-            ' from the loaded record instead.
+            ' A new entry starts with scope 0, the current module and the user's own level and
+            ' name; an edit takes these values from the loaded record instead.
             P_rldEscopo = 0
             P_rldNivel = HSIS.UsrNivel
             P_rldModulo = HSIS.NroModulo

@@ -975,7 +975,7 @@ Erro_ListaT:
     Private Function fBuscaChefiasRecursiva(ByVal pCodPessoa As Long) As String
         ' Returns the person followed by every supervisor above, comma separated. Example: 10
         ' supervised by 20, and 20 supervised by 30 with none above, gives "10,20,30". A
-        ' supervisor code not greater than zero ends the chain.
+        ' supervisor code not greater than zero, or one already in the chain, ends the chain.
         Dim sSql As String = ""
         Dim lrs As ADODB.RecordSet = Nothing
         Dim lCodPessoa As String = CStr(pCodPessoa)
