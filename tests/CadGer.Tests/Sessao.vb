@@ -114,6 +114,8 @@ Friend Module Sessao
         AddHandler lTimer.Tick, Sub()
                                     Dim lForm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
                                     If lForm Is Nothing OrElse Not lForm.Visible Then Return
+                                    ' A tick from a DoEvents inside the form's own work (its Load, say) waits.
+                                    If New Diagnostics.StackTrace().ToString().Contains("DoEvents") Then Return
                                     lTimer.Stop()
                                     lVisto = True
                                     Try
