@@ -99,15 +99,16 @@ Partial Friend Class f77HistChefias
                 Me.mTipoPessoa = .CR_oTpPessoaCodigo
 
                 sBuscaSupervisores()
+                CRTBAR1.CR_SetBarra("1222200")
 
             Else
                 ' Clearing the employee empties the list and returns the toolbar to the state it
-                ' has on load.
+                ' has on load, with Incluir disabled until an employee is chosen.
                 grSupervisores.Clear()
                 sMontaGrid()
 
                 Me.mCodPessoa = 0
-                CRTBAR1.CR_SetBarra("1222200")
+                CRTBAR1.CR_SetBarra("2222200")
             End If
         End With
     End Sub
@@ -152,6 +153,8 @@ Partial Friend Class f77HistChefias
                 Me.frEdicao.Caption = "Inclusão"
                 Me.frEdicao.ZOrder(0)
                 Me.txeDataAlteracao.Text = ""
+                ' A clicked row's supervisor is not the new entry's.
+                Me.mCodPessoaSuperv = 0
 
                 Me.frEdicao.Visible = True
 
@@ -282,7 +285,7 @@ Trata_Erro:
         Me.Left = (FMDI.Width - Me.Width) / 2
 
         CRTBAR1.CR_MostraTitulo(HSIS.MostraTituloTBar)
-        CRTBAR1.CR_SetBarra("1222200")
+        CRTBAR1.CR_SetBarra("2222200")
 
         With oHistChefias
 

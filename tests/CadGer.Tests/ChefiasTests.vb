@@ -152,7 +152,22 @@ Public Class ChefiasTests
 
         ' Histórico: Bruno's supervisors, Ana then Davi; a past change included and removed.
         NoModal(Of f77HistChefias)(Sub(h)
+                                       ' No employee: nothing to include for.
+                                       h.CRMATR1.CR_Reset()
+                                       Assert.False(h.CRTBAR1.CR_BotaoAtivo(3))
+                                       ' A row clicked for Carla does not stay selected for Bruno.
+                                       h.CRMATR1.CR_SetPessoa(103)
+                                       Sessao.ClicaGrade(h.grSupervisores, 1)
+                                       Assert.True(h.CRTBAR1.CR_BotaoAtivo(5))
                                        h.CRMATR1.CR_SetPessoa(102)
+                                       Assert.False(h.CRTBAR1.CR_BotaoAtivo(5))
+                                       ' Nor is a clicked row's supervisor taken for a new entry.
+                                       Sessao.ClicaGrade(h.grSupervisores, 1)
+                                       Sessao.Clica(h.CRTBAR1, "INCLUI")
+                                       h.txeDataAlteracao.Text = "01/03/2020"
+                                       Sessao.Clica(h.CRTBAR1, "SALVA")
+                                       Assert.Contains("Nenhum supervisor selecionado!", Sessao.Mensagens)
+                                       Sessao.Clica(h.CRTBAR1, "CANCELA")
                                        Assert.NotEqual(-1, Linha(h.grSupervisores, 4, "Ana Chefe"))
                                        Assert.NotEqual(-1, Linha(h.grSupervisores, 4, "Davi Lima"))
                                        Sessao.Clica(h.CRTBAR1, "INCLUI")
