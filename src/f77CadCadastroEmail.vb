@@ -828,6 +828,7 @@ TratErro:
     End Sub
 
     Private Sub sCarregaObjeto()
+        Dim lAssinatura As oEmailAssinatura
 
         On Error GoTo TratErro
 
@@ -852,12 +853,22 @@ TratErro:
                     ' Descricao
                     Me.txDescricao.Text = .Descricao
 
-                    ' Codigo Email Corporativo
+                    ' Codigo Email Corporativo, with the account's description beside it
                     Me.txCodEmailCorp.Text = .CodEmailCorp
+                    Me.lblEmailCorp.Caption = ""
+                    If Trim(.CodEmailCorp) <> "" Then
+                        oCadEmlCorpor.Carrega(.CodEmailCorp)
+                        If oCadEmlCorpor.Contador > 0 Then Me.lblEmailCorp.Caption = oCadEmlCorpor.Item(1).Descricao
+                    End If
 
                     ' A signature code of zero or less means no signature and is shown as an empty
                     ' field.
                     Me.txCodAssinaturaEmail.Text = IIf(.CodAssinatura <= 0, "", .CodAssinatura)
+                    Me.lblAssinaturaEmail.Caption = ""
+                    If .CodAssinatura > 0 Then
+                        lAssinatura = New oCadEmailAssinatura(CR77LibLogin.HSIS.BDConexao).Buscar(.CodAssinatura)
+                        If Not lAssinatura Is Nothing Then Me.lblAssinaturaEmail.Caption = lAssinatura.Descricao
+                    End If
 
                     ' Tipo de Email
                     Me.cmbTipoEmail.ListIndex = .TipoEmail - 1

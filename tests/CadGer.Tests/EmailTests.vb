@@ -256,9 +256,11 @@ Public Class EmailTests
         f.grGrid.Row = 2 : f.grGrid.Col = 2
         Assert.Equal("4-Vencto. Férias", f.grGrid.Text)
 
-        ' Edit the first: its whole text comes back from its parts.
+        ' Edit the first: its whole text comes back from its parts, its account and signature with their names.
         Sessao.ClicaGrade(f.grGrid, 1)
         Assert.Equal(lTexto, f.txTextoEmail1.Text)
+        Assert.Equal("Conta Vendas", f.lblEmailCorp.Caption)
+        Assert.Equal("Assinatura RH", f.lblAssinaturaEmail.Caption)
         Sessao.Clica(f.CRTBAR1, "EDITA")
         f.txDescricao.Text = "Boas-vindas ao colaborador"
         Sessao.Clica(f.CRTBAR1, "SALVA")
