@@ -168,8 +168,6 @@ Trata_erro:
         Else
             If pModo <> 1 Then mvarTipoTransacao = 0 Else mvarRetorno = 15 : GoTo SAI_SALVA
         End If
-' The handler resumes here when CR_TrataErros returns 4, rebuilding and rerunning the statement.
-' If the existence check itself failed, mvarTipoTransacao is still 0, giving an UPDATE.
 MONTA_SQL:
         If mvarTipoTransacao = 1 Then
             mvarSql = "INSERT INTO CENTRO_RESULTADO("
@@ -197,7 +195,8 @@ SAI_SALVA:
    Exit Sub
 Trata_Erro:
    If oErr.CR_TrataErros(Err.Number, Err.Description, , "Método: Salva") = 4 Then
-      Resume MONTA_SQL
+      ' Retry runs the failed statement again: the key check, or the write.
+      Resume
    Else
       mvarRetorno = 2
       Resume SAI_SALVA
