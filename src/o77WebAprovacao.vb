@@ -371,8 +371,9 @@ TrataErro:
 		
 		On Error GoTo TrataErro
 		' The open set from MontaSet is closed first, so stepping with LeProximo has to restart
-		' with a new MontaSet.
+		' with a new MontaSet, and a second call finds no set to close.
 		If Not mvarDset Is Nothing Then mvarDset.Close()
+		mvarDset = Nothing
 		
 		' *****************************************************
 		' EXCLUI ROTINA

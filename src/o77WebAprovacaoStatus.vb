@@ -737,6 +737,7 @@ TrataErro:
         CmdTxt = CmdTxt & " WHERE Rotina = " & mRotina
 
         mvarCn.Execute(CmdTxt)
+        mvarRetorno = 0
 
         Exit Sub
 
