@@ -85,9 +85,8 @@ Private Sub cmbTipoDePara_Click() Handles cmbTipoDePara.Click
 End Sub
 
 ''' <summary>
-''' PL1 is one picklist shared by every type. A case that does not set Tipo, Campo1, Campo2 or the
-''' ordering keeps the values left by the previous pick. Cases 2, 3, 5 and 8, for example, set only
-''' Sql and Titulo.
+''' PL1 is one picklist shared by every type, so each case sets its Tipo: the characteristic tables
+''' of cases 2, 3, 5 and 8 are listed in line, the other tables by their Campo columns.
 ''' </summary>
 Private Sub cmdPlist_Click(ByRef Index As Short)
 
@@ -114,10 +113,12 @@ Private Sub cmdPlist_Click(ByRef Index As Short)
                     PL1.SqlOrdAlfa = " ORDER BY tppDenominacao ASC"
                 Case 2 ' "TIPO_RECEBIMENTO                  - Tipo de Recebimento"
                     frHabilidades.Visible = False
+                    PL1.Tipo = CRPLst80.crEnumTipoPickList.crListEmLinha
                     PL1.Sql = "CODRECEB"
                     PL1.Titulo = "Códigos de Recebimento"
                 Case 3 ' "TIPO_SALARIO                      - Tipo de Salário"
                     frHabilidades.Visible = False
+                    PL1.Tipo = CRPLst80.crEnumTipoPickList.crListEmLinha
                     PL1.Sql = "TIPOSAL"
                     PL1.Titulo = "Tipos de Salário"
                 Case 4 ' "TIPO_BENEFICIARIO                 - Tipo de Beneficiário"
@@ -131,6 +132,7 @@ Private Sub cmdPlist_Click(ByRef Index As Short)
                     PL1.SqlOrdAlfa = "ORDER BY tdpDescTpDepend ASC"
                 Case 5 ' "TIPO_VINCULO                      - Tipo de Vinculo"
                     frHabilidades.Visible = False
+                    PL1.Tipo = CRPLst80.crEnumTipoPickList.crListEmLinha
                     PL1.Sql = "VINCRAIS"
                     PL1.Titulo = "Tipos de Vínculo"
                 Case 6 ' "MUNICIPIO_NASC                    - Município de Nascimento"
@@ -169,6 +171,7 @@ Private Sub cmdPlist_Click(ByRef Index As Short)
                     PL1.SqlOrdAlfa = "RG.CodGrupo ASC, RH.Descricao ASC"
                 Case 8 ' "CATEGORIA_SEFIP                   - Categoria do Trabalhador"
                     frHabilidades.Visible = False
+                    PL1.Tipo = CRPLst80.crEnumTipoPickList.crListEmLinha
                     PL1.Sql = "CATEGTRA"
                     PL1.Titulo = "Categoria do Trabalhador"
                 Case 9 ' "CODIGO_CARGO                      - Código do Cargo"
@@ -187,6 +190,7 @@ Private Sub cmdPlist_Click(ByRef Index As Short)
                     frHabilidades.Visible = True
                 Case 11 ' "CENTRO_CUSTO                     - Centro de Custo"
                     frHabilidades.Visible = False
+                    PL1.Tipo = CRPLst80.crEnumTipoPickList.PLTPadrao
                     PL1.Titulo = "Centro de Custo"
                     PL1.Campo1 = "ccuCodCentroCusto"
                     PL1.Campo2 = "ccuDenominacao"
