@@ -32,28 +32,14 @@ Public Class CaracteristicaTests
     ''' </summary>
     Private Shared Sub NosItens(ByVal h As f77CACadastroHeader, ByVal pCodigo As String, ByVal pAcao As Action(Of f77CACadastroDetalhe))
         Sessao.ClicaGrade(h.grCot, Linha(h.grCot, pCodigo))
-        Dim lErro As Exception = Nothing
-        Dim lAberta As Boolean = False
-        Dim lTimer As New Timer With {.Interval = 50}
-        AddHandler lTimer.Tick, Sub()
-                                    Dim d As f77CACadastroDetalhe = Application.OpenForms.OfType(Of f77CACadastroDetalhe)().FirstOrDefault()
-                                    If d Is Nothing OrElse Not d.Visible Then Return
-                                    lTimer.Stop()
-                                    lAberta = True
-                                    Try
-                                        pAcao(d)
-                                    Catch ex As Exception
-                                        lErro = ex
-                                    Finally
-                                        VBLibrary.VB6Methods.Unload6(d)
-                                    End Try
-                                End Sub
-        lTimer.Start()
-        h.cmdCaract.PerformClick()
-        lTimer.Stop()
-        lTimer.Dispose()
-        Assert.True(lAberta, "Os itens da tabela " & pCodigo & " não se abriram. " & String.Join(" | ", Sessao.Mensagens))
-        If lErro IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(lErro).Throw()
+        NaJanela(Of f77CACadastroDetalhe)(Sub() h.cmdCaract.PerformClick(),
+                                          Sub(d)
+                                              Try
+                                                  pAcao(d)
+                                              Finally
+                                                  VBLibrary.VB6Methods.Unload6(d)
+                                              End Try
+                                          End Sub)
     End Sub
 
     Private Shared Sub Inclui(ByVal d As f77CACadastroDetalhe, ByVal pCodigo As String, ByVal pDenominacao As String)

@@ -174,19 +174,11 @@ Public Class CentroCustoTests
     ''' <summary>Opens the link screen of the result centre in grid row pLinha (modal) and runs pAcao in it, then closes it.</summary>
     Private Sub Vincula(ByVal f As f77CentroResultadoCadastro, ByVal pLinha As Integer, ByVal pAcao As Action(Of f77CentroResultadoVincula))
         Sessao.ClicaGrade(f.grCot, pLinha)
-        Dim lFeito As Boolean = False
-        Dim lTimer As New Timer With {.Interval = 100}
-        AddHandler lTimer.Tick, Sub()
-                                    Dim lVinc = Application.OpenForms.OfType(Of f77CentroResultadoVincula)().FirstOrDefault()
-                                    If lVinc Is Nothing OrElse Not lVinc.Visible Then Return
-                                    lTimer.Stop()
-                                    pAcao(lVinc)
-                                    Sessao.Clica(lVinc.CRTBAR1, "SAI")
-                                    lFeito = True
-                                End Sub
-        lTimer.Start()
-        f.cmdVincCRes.PerformClick()
-        Assert.True(lFeito)
+        NaJanela(Of f77CentroResultadoVincula)(Sub() f.cmdVincCRes.PerformClick(),
+                                               Sub(v)
+                                                   pAcao(v)
+                                                   Sessao.Clica(v.CRTBAR1, "SAI")
+                                               End Sub)
     End Sub
 
     <Fact>

@@ -10,8 +10,6 @@ Public Class ChefiasTests
         New Object() {104, "1004", "Davi Lima", "FIN", "1"},
         New Object() {105, "1005", "Eva Demitida", "ADM", "3"}}
 
-    Private mErroModal As Exception
-
     ''' <summary>
     ''' Company 001 picked (the subordinates screen reads a company code as the first three characters of its
     ''' list), with its filial, lotações, person type, grades and the five people above.
@@ -41,28 +39,15 @@ Public Class ChefiasTests
         Next
     End Sub
 
-    ''' <summary>Runs pAcao on the modal form of type T as soon as it shows (the caller then opens it), and closes it after.</summary>
-    Private Sub NoModal(Of T As Form)(ByVal pAcao As Action(Of T))
-        mErroModal = Nothing
-        Dim lTimer As New Timer With {.Interval = 100}
-        AddHandler lTimer.Tick, Sub()
-                                    Dim lForm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible AndAlso x.Modal)
-                                    If lForm Is Nothing Then Return
-                                    lTimer.Stop()
-                                    lTimer.Dispose()
-                                    Try
-                                        pAcao(lForm)
-                                    Catch ex As Exception
-                                        mErroModal = ex
-                                    Finally
-                                        If Not lForm.IsDisposed AndAlso lForm.Visible Then VBLibrary.VB6Methods.Unload6(lForm)
-                                    End Try
-                                End Sub
-        lTimer.Start()
-    End Sub
-
-    Private Sub ConfereModal()
-        If mErroModal IsNot Nothing Then Throw New Exception("Na janela modal: " & mErroModal.Message, mErroModal)
+    ''' <summary>Opens the modal form T with pAbre and runs pAcao on it, then closes it if it is still open.</summary>
+    Private Sub NoModal(Of T As Form)(ByVal pAbre As Action, ByVal pAcao As Action(Of T))
+        NaJanela(Of T)(pAbre, Sub(j)
+                                  Try
+                                      pAcao(j)
+                                  Finally
+                                      If Not j.IsDisposed AndAlso j.Visible Then VBLibrary.VB6Methods.Unload6(j)
+                                  End Try
+                              End Sub)
     End Sub
 
     ''' <summary>A click on a button or check box, as the user's click raises it.</summary>
@@ -110,15 +95,13 @@ Public Class ChefiasTests
         Assert.Equal(1, f.TVChefias.Nodes.Count)
 
         ' Incluir: Ana becomes the chief of Bruno and Carla.
-        NoModal(Of f77SubordinadosNew)(Sub(s)
+        NoModal(Of f77SubordinadosNew)(Sub() Sessao.Clica(f.CRTBAR1, "INCLUI"), Sub(s)
                                            s.CRMATR1.CR_SetPessoa(101)
                                            Sessao.ClicaGrade(s.grSubordinados, Linha(s.grSubordinados, 2, "1002"))
                                            Sessao.ClicaGrade(s.grSubordinados, Linha(s.grSubordinados, 2, "1003"))
                                            Sessao.Clica(s.CRTBAR1, "SALVA")
                                            Assert.Same(s.picOk.Picture, GetCellPicture(s.grSubordinados, Linha(s.grSubordinados, 2, "1002")))
                                        End Sub)
-        Sessao.Clica(f.CRTBAR1, "INCLUI")
-        ConfereModal()
         Assert.Equal(101, CInt(Superv(102)))
         Assert.Equal(101, CInt(Superv(103)))
         Assert.Equal(2L, Conta("LOTACAO_RESPONSAVEL WHERE ltrCodPessoa = 101 AND ltrCodEmpresa = '001' AND ltrNroFilial = 1 AND ltrCodLotacao IN ('ADM', 'FIN')"))
@@ -136,7 +119,7 @@ Public Class ChefiasTests
         ' Editar Ana, Substituição de Chefia: Davi takes Bruno (Carla unmarked stays with Ana).
         ClicaNo(f.TVChefias, "PES101")
         Assert.Equal("001 - Matriz Chefias", f.txEmpresa.Text)
-        NoModal(Of f77SubordinadosNew)(Sub(s)
+        NoModal(Of f77SubordinadosNew)(Sub() Sessao.Clica(f.CRTBAR1, "EDITA"), Sub(s)
                                            Dim lCarla As Integer = Linha(s.grSubordinados, 2, "1003")
                                            Assert.Same(s.picOk.Picture, GetCellPicture(s.grSubordinados, lCarla))
                                            Clica(s.chkSubstituiChefia)
@@ -144,14 +127,12 @@ Public Class ChefiasTests
                                            Sessao.ClicaGrade(s.grSubordinados, lCarla)
                                            Sessao.Clica(s.CRTBAR1, "SALVA")
                                        End Sub)
-        Sessao.Clica(f.CRTBAR1, "EDITA")
-        ConfereModal()
         Assert.Equal(104, CInt(Superv(102)))
         Assert.Equal(101, CInt(Superv(103)))
         Assert.Equal(1L, Conta("LOTACAO_RESPONSAVEL WHERE ltrCodPessoa = 104 AND ltrCodLotacao = 'ADM'"))
 
         ' Histórico: Bruno's supervisors, Ana then Davi; a past change included and removed.
-        NoModal(Of f77HistChefias)(Sub(h)
+        NoModal(Of f77HistChefias)(Sub() Clica(f.cmdHistorico), Sub(h)
                                        ' No employee: nothing to include for.
                                        h.CRMATR1.CR_Reset()
                                        Assert.False(h.CRTBAR1.CR_BotaoAtivo(3))
@@ -184,8 +165,6 @@ Public Class ChefiasTests
                                        Sessao.Clica(h.CRTBAR1, "EXCLUI")
                                        Assert.Equal(-1, Linha(h.grSupervisores, 0, "01/02/2020"))
                                    End Sub)
-        Clica(f.cmdHistorico)
-        ConfereModal()
         Assert.Equal(0L, Conta("HIST_CHEFIAS WHERE hchCodPessoa = 102 AND hchDataAlteracao = '2020-02-01'"))
         Assert.Equal(2L, Conta("HIST_CHEFIAS WHERE hchCodPessoa = 102"))
 
@@ -229,13 +208,11 @@ Public Class ChefiasTests
     Public Sub Structured_DismissedChiefIsRefused_AndNothingWritten()
         Semeia()
         Dim f As f77ChefiasEstrutHierarquicaNew = AbreEstruturada()
-        NoModal(Of f77SubordinadosNew)(Sub(s)
+        NoModal(Of f77SubordinadosNew)(Sub() Sessao.Clica(f.CRTBAR1, "INCLUI"), Sub(s)
                                            s.CRMATR1.CR_SetPessoa(105)
                                            Sessao.ClicaGrade(s.grSubordinados, 1)
                                            Sessao.Clica(s.CRTBAR1, "SALVA")
                                        End Sub)
-        Sessao.Clica(f.CRTBAR1, "INCLUI")
-        ConfereModal()
         Assert.Contains("Um colaborador demitido não pode ser utilizado nesse cadastro!", Sessao.Mensagens)
         Assert.Contains("Nenhuma chefia selecionada!", Sessao.Mensagens)
         Assert.Equal(0L, Conta("PESSOA_FUNC WHERE pfuCodPessoaSuperv IS NOT NULL"))
@@ -249,9 +226,7 @@ Public Class ChefiasTests
         Semeia()
         Dim f As f77ChefiasEstrutHierarquicaNew = AbreEstruturada()
         Dim lEmpresas As Integer
-        NoModal(Of f77SubordinadosNew)(Sub(s) lEmpresas = s.cbEmpresas.ListCount)
-        Sessao.Clica(f.CRTBAR1, "INCLUI")
-        ConfereModal()
+        NoModal(Of f77SubordinadosNew)(Sub() Sessao.Clica(f.CRTBAR1, "INCLUI"), Sub(s) lEmpresas = s.cbEmpresas.ListCount)
         ' Companies 1, 2 and 001.
         Assert.Equal(3, lEmpresas)
         VBLibrary.VB6Methods.Unload6(f)
@@ -350,15 +325,13 @@ Public Class ChefiasTests
 
             ' Subordinados of Ana in ADM: Bruno ticked and updated.
             ClicaNo(f.TVChefias, "LOT101_1_ADM")
-            NoModal(Of f77Subordinados)(Sub(s)
+            NoModal(Of f77Subordinados)(Sub() Clica(f.cmdSubordinados), Sub(s)
                                             Assert.Equal("MODO MAPEADO", s.lblModo.Caption)
                                             Dim lBruno As Integer = Enumerable.Range(0, s.List1.ListCount).First(Function(i) s.List1.List(i).StartsWith("1002-"))
                                             s.List1.ListIndex = lBruno
                                             s.List1.Selected(lBruno) = True
                                             Clica(s.cmdAtualiza)
                                         End Sub)
-            Clica(f.cmdSubordinados)
-            ConfereModal()
             Assert.Equal(101, CInt(Superv(102)))
 
             ' Estruturação Hierárquica, then the print of the lotação's chiefs.

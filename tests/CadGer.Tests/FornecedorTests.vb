@@ -2,8 +2,6 @@ Imports System.Windows.Forms
 
 Public Class FornecedorTests
 
-    Private mErroNaJanela As Exception
-
     Private Function AbreFornecedores() As f77FornecedorCadastro
         Sessao.AbreEmpresa()
         For Each lTabela As String In {"PRESTADOR_BENEFICIO", "PRESTADOR_VINC_BNF_GRP_RUB", "PRESTADOR_LINHA_DEPARA", "PRESTADOR_VINC_LOCAL",
@@ -24,27 +22,16 @@ Public Class FornecedorTests
     ''' <summary>Clicks the toolbar button that opens the modal supplier window, and works in that window
     ''' (pAcao) while it is open; the click returns once the window has closed.</summary>
     Private Sub ClicaNaEdicao(ByVal f As f77FornecedorCadastro, ByVal pChave As String, ByVal pAcao As Action(Of f77FornecedorEdita))
-        Dim lVista As Boolean
-        mErroNaJanela = Nothing
-        Dim lTimer As New Timer With {.Interval = 100}
-        AddHandler lTimer.Tick, Sub()
-                                    Dim lEdita = Application.OpenForms.OfType(Of f77FornecedorEdita)().FirstOrDefault()
-                                    If lEdita Is Nothing OrElse Not lEdita.Visible Then Return
-                                    lTimer.Stop()
-                                    lVista = True
-                                    Try
-                                        pAcao(lEdita)
-                                    Catch ex As Exception
-                                        mErroNaJanela = ex
-                                        Sessao.Responder(DialogResult.No)
-                                        VBLibrary.VB6Methods.Unload6(lEdita)
-                                    End Try
-                                End Sub
-        lTimer.Start()
-        Sessao.Clica(f.CRTBAR1, pChave)
-        lTimer.Stop()
-        If mErroNaJanela IsNot Nothing Then Throw New Exception("Na janela do fornecedor", mErroNaJanela)
-        Assert.True(lVista, "A janela do fornecedor não abriu: " & String.Join(" | ", Sessao.Mensagens))
+        NaJanela(Of f77FornecedorEdita)(Sub() Sessao.Clica(f.CRTBAR1, pChave),
+                                        Sub(e)
+                                            Try
+                                                pAcao(e)
+                                            Catch
+                                                Sessao.Responder(DialogResult.No)
+                                                VBLibrary.VB6Methods.Unload6(e)
+                                                Throw
+                                            End Try
+                                        End Sub)
     End Sub
 
     ''' <summary>A click on a supplier of the tree, by code.</summary>

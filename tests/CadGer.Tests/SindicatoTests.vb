@@ -22,19 +22,6 @@ Public Class SindicatoTests
         Return lForm
     End Function
 
-    ''' <summary>Runs pAcao on the next window of type T once it shows (a modal Show(1) blocks the caller).</summary>
-    Private Shared Sub NaJanela(Of T As Form)(ByVal pAcao As Action(Of T))
-        Dim lTimer As New Timer With {.Interval = 50}
-        AddHandler lTimer.Tick, Sub()
-                                    Dim lJanela As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
-                                    If lJanela Is Nothing OrElse Not lJanela.Visible Then Return
-                                    lTimer.Stop()
-                                    lTimer.Dispose()
-                                    pAcao(lJanela)
-                                End Sub
-        lTimer.Start()
-    End Sub
-
     Private Sub Inclui(ByVal f As f77SindicatoNew, ByVal pCodigo As String, ByVal pNome As String, ByVal pLinhaEstado As Integer)
         Sessao.Clica(f.CRTBAR1, "INCLUI")
         f.txCodSind.Text = pCodigo
@@ -176,31 +163,30 @@ Public Class SindicatoTests
         Assert.True(p.Visible)
 
         ' The first typed, the second picked from the list of the union's parameters.
-        NaJanela(Of f77ParametroSindicatoEdita)(Sub(e)
+        NaJanela(Of f77ParametroSindicatoEdita)(Sub() Sessao.Clica(p.CRTBAR1, "INCLUI"),
+                                                Sub(e)
                                                     e.txNroParam.Text = "10"
                                                     e.txDenom.Text = "Estabilidade de Férias"
                                                     e.txContParam.Text = "30"
                                                     Sessao.Clica(e.CRTBAR1, "SALVA")
                                                 End Sub)
-        Sessao.Clica(p.CRTBAR1, "INCLUI")
-        NaJanela(Of f77ParametroSindicatoEdita)(Sub(e)
-                                                    NaJanela(Of f77ParametroSindicatoLista)(Sub(l) Sessao.ClicaGrade(l.grCot, 2))
-                                                    e.cmdPList.PerformClick()
+        NaJanela(Of f77ParametroSindicatoEdita)(Sub() Sessao.Clica(p.CRTBAR1, "INCLUI"),
+                                                Sub(e)
+                                                    NaJanela(Of f77ParametroSindicatoLista)(Sub() e.cmdPList.PerformClick(), Sub(l) Sessao.ClicaGrade(l.grCot, 2))
                                                     e.txContParam.Text = "60"
                                                     Sessao.Clica(e.CRTBAR1, "SALVA")
                                                 End Sub)
-        Sessao.Clica(p.CRTBAR1, "INCLUI")
         Assert.Equal(2L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SINDICATO_PARAM_GERAIS WHERE spgCodSindicato = '001'")))
         Assert.Equal("Estabilidade por Data Base (dissidio)", Sessao.Valor("SELECT spgDescricao FROM SINDICATO_PARAM_GERAIS WHERE spgCodParam = 20"))
         p.grCot.Row = 2 : p.grCot.Col = 2
         Assert.Equal("60", p.grCot.Text)
 
         Sessao.ClicaGrade(p.grCot, 1)
-        NaJanela(Of f77ParametroSindicatoEdita)(Sub(e)
+        NaJanela(Of f77ParametroSindicatoEdita)(Sub() Sessao.Clica(p.CRTBAR1, "EDITA"),
+                                                Sub(e)
                                                     e.txContParam.Text = "45"
                                                     Sessao.Clica(e.CRTBAR1, "SALVA")
                                                 End Sub)
-        Sessao.Clica(p.CRTBAR1, "EDITA")
         Assert.Equal("45", Sessao.Valor("SELECT spgParametro FROM SINDICATO_PARAM_GERAIS WHERE spgCodParam = 10"))
 
         Sessao.ClicaGrade(p.grCot, 2)

@@ -45,16 +45,11 @@ Public Class StartTests
     Public Sub About_IsModal_ShowingTheSession_AndBlocksUntilClosed()
         Dim lMDI As MDICadastros = Sessao.AbreEmpresa()
         Dim lVisto As String = Nothing
-        Dim lTimer As New Timer With {.Interval = 100}
-        AddHandler lTimer.Tick, Sub()
-                                    Dim lSobre = Application.OpenForms.OfType(Of f77InfoSessao)().FirstOrDefault()
-                                    If lSobre Is Nothing OrElse Not lSobre.Visible Then Return
-                                    lTimer.Stop()
-                                    lVisto = lSobre.lblEmpresa.Text
-                                    lSobre.cmdOK.PerformClick()
-                                End Sub
-        lTimer.Start()
-        lMDI.mnuAjuOpc_002.PerformClick()
+        NaJanela(Of f77InfoSessao)(Sub() lMDI.mnuAjuOpc_002.PerformClick(),
+                                   Sub(s)
+                                       lVisto = s.lblEmpresa.Text
+                                       s.cmdOK.PerformClick()
+                                   End Sub)
         ' The menu's Show(1) returned only after the window was seen open and closed.
         Assert.Equal("1 - Matriz Teste", lVisto)
         Assert.Empty(Application.OpenForms.OfType(Of f77InfoSessao)())
